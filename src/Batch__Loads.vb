@@ -965,9 +965,9 @@ Public Class Batch__Loads
                         ' Number plus padding is 5 characters because Str adds a leading space for
                         ' positive numbers: i = 7 gives "7" and 4 spaces. Names are cut or padded
                         ' to 32 characters plus one space.
-                        str = i & StrDup(6 - Strings.Str(i).Length, " ") & batch_names(i).Substring(0, 32) & " "
+                        str = i & StrDup(6 - Conversion.Str(i).Length, " ") & batch_names(i).Substring(0, 32) & " "
                     Else
-                        str = i & StrDup(6 - Strings.Str(i).Length, " ") & batch_names(i) & StrDup(33 - batch_names(i).Length, " ")
+                        str = i & StrDup(6 - Conversion.Str(i).Length, " ") & batch_names(i) & StrDup(33 - batch_names(i).Length, " ")
                     End If
 
                     For j = 1 To 6

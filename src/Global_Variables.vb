@@ -19,6 +19,11 @@ Module Global_Variables
     Public num_shapes As Int32
 
     ''' <summary>
+    ''' The zero that counts and indices are compared with or reset to.
+    ''' </summary>
+    Public Const nul As Integer = 0
+
+    ''' <summary>
     ''' VB array bounds are inclusive, so each of these holds 101 entries (0 to 100), and num_shapes
     ''' must stay within that.
     ''' </summary>

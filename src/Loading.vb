@@ -165,7 +165,7 @@ Public Class Loading
 
         ' the following dims are local to this procedure:
         Dim Mx As Double
-        Dim My As Double
+        Dim M_y As Double
         Dim Mz As Double
 
         Dim x_loc As Double = Val(load_app_x.Text)
@@ -175,7 +175,7 @@ Public Class Loading
         ' Example: Pz = 100 at y_loc - zbar = 2 adds 200 to Mx, and the same Pz at x_loc - ybar =
         ' 3 takes 300 off My.
         Mx = Val(Mx_.Text) + Val(Pz_.Text) * (y_loc - zbar)
-        My = Val(My_.Text) - Val(Pz_.Text) * (x_loc - ybar)
+        M_y = Val(My_.Text) - Val(Pz_.Text) * (x_loc - ybar)
         ' Shears only make a twisting moment about z. Vy acts on the x offset and Vx on the y
         ' offset, with opposite signs.
         Mz = Val(Mz_.Text) + Val(Vy_.Text) * (x_loc - ybar) - Val(Vx_.Text) * (y_loc - zbar)
@@ -186,7 +186,7 @@ Public Class Loading
         sect_loads(2) = Val(Vy_.Text)
         sect_loads(3) = Val(Pz_.Text)
         sect_loads(4) = Mx
-        sect_loads(5) = My
+        sect_loads(5) = M_y
         sect_loads(6) = Mz
 
 

@@ -25,7 +25,7 @@ Module Section_Stresses
         Dim A_shape As Double, i As Double
         Dim shape_area As Double
         Dim x_bar As Double, y_bar As Double
-        Dim Pz As Double, Mx As Double, My As Double
+        Dim Pz As Double, Mx As Double, M_y As Double
         Dim sigzz_val As Double, epszz_val As Double
         Dim PlotPoint As DataVisualization.Charting.DataPoint
 
@@ -79,7 +79,7 @@ Module Section_Stresses
         '
         Pz = sect_loads(3)
         Mx = sect_loads(4)
-        My = sect_loads(5)
+        M_y = sect_loads(5)
         '
         '
         ' Calculate section stresses
@@ -118,7 +118,7 @@ Module Section_Stresses
                 '
                 ' Calculate strains/stresses
                 '
-                epszz_val = Stress_Adj * (1000 * (-((-My * ixx - Mx * ixy) / (ixx * iyy - ixy ^ 2)) * a - ((Mx * iyy + My * ixy) / (ixx * iyy - ixy ^ 2)) * b) + 1000 * Pz / A_shape)
+                epszz_val = Stress_Adj * (1000 * (-((-M_y * ixx - Mx * ixy) / (ixx * iyy - ixy ^ 2)) * a - ((Mx * iyy + M_y * ixy) / (ixx * iyy - ixy ^ 2)) * b) + 1000 * Pz / A_shape)
 
                 '
                 ' Calculate sigma zz
@@ -219,7 +219,7 @@ Module Section_Stresses
                         b = y_bar - ycoord
                         ' This must stay identical to the boundary-point expression above.
                         ' Otherwise the extremes and colour bands mix two formulas.
-                        epszz_val = Stress_Adj * (1000 * (-((-My * ixx - Mx * ixy) / (ixx * iyy - ixy ^ 2)) * a - ((Mx * iyy + My * ixy) / (ixx * iyy - ixy ^ 2)) * b) + 1000 * Pz / A_shape)
+                        epszz_val = Stress_Adj * (1000 * (-((-M_y * ixx - Mx * ixy) / (ixx * iyy - ixy ^ 2)) * a - ((Mx * iyy + M_y * ixy) / (ixx * iyy - ixy ^ 2)) * b) + 1000 * Pz / A_shape)
 
                         '
                         ' Calculate sigma zz
@@ -301,24 +301,24 @@ Module Section_Stresses
         ' as well as 'epszz_min' and 'epszz_max' to 
         ' calculate color intervals.
         '
-        stress_row2.Controls("sigxz_min_value").Text = "Coming Soon"
-        stress_row3.Controls("sigxz_max_value").Text = "Coming Soon"
-        stress_row2.Controls("sigyz_min_value").Text = "Coming Soon"
-        stress_row3.Controls("sigyz_max_value").Text = "Coming Soon"
+        MAD_Propz.stress_row2.Controls("sigxz_min_value").Text = "Coming Soon"
+        MAD_Propz.stress_row3.Controls("sigxz_max_value").Text = "Coming Soon"
+        MAD_Propz.stress_row2.Controls("sigyz_min_value").Text = "Coming Soon"
+        MAD_Propz.stress_row3.Controls("sigyz_max_value").Text = "Coming Soon"
         '
         ' Save sigzz in Global_Variables
-        stress_row2.Controls("sigzz_min_value").Text = Format(sigzz_min, "0.000e+0")
-        stress_row3.Controls("sigzz_max_value").Text = Format(sigzz_max, "0.000e+0")
+        MAD_Propz.stress_row2.Controls("sigzz_min_value").Text = Format(sigzz_min, "0.000e+0")
+        MAD_Propz.stress_row3.Controls("sigzz_max_value").Text = Format(sigzz_max, "0.000e+0")
         ' The maximum goes in the lower slot: 5 and 7 hold the maxima, 6 and 8 the minima.
         sect_stress(5) = sigzz_max
         sect_stress(6) = sigzz_min
         ' Save epszz in Global_Variables
-        stress_row2.Controls("epszz_min_value").Text = Format(epszz_min, "0.000e+0")
-        stress_row3.Controls("epszz_max_value").Text = Format(epszz_max, "0.000e+0")
+        MAD_Propz.stress_row2.Controls("epszz_min_value").Text = Format(epszz_min, "0.000e+0")
+        MAD_Propz.stress_row3.Controls("epszz_max_value").Text = Format(epszz_max, "0.000e+0")
         sect_stress(7) = epszz_max
         sect_stress(8) = epszz_min
         ' Twist not yet calculated
-        twist_row2.Controls("twist_value").Text = "Coming Soon"
+        MAD_Propz.twist_row2.Controls("twist_value").Text = "Coming Soon"
 
         '
         '
@@ -441,7 +441,7 @@ Module Section_Stresses
         ' Display statistics on
         ' Query dialog form.
         '
-        Dim shape_area As Double, Pz As Double, Mx As Double, My As Double
+        Dim shape_area As Double, Pz As Double, Mx As Double, M_y As Double
         Dim sigzz_min As Double, sigzz_avg As Double, sigzz_max As Double
         Dim epszz_min As Double, epszz_avg As Double, epszz_max As Double
         Dim sigzz_calc As Double
@@ -548,7 +548,7 @@ Module Section_Stresses
                     ' by Stress_Adj removes the scaling that calc_stresses applied, so the loads
                     ' come out unscaled. My is subtracted to keep its sign convention.
                     Mx += avg_sect_stress * (sigzz(k) / Stress_Adj) * (ycoord - y_bar)
-                    My -= avg_sect_stress * (sigzz(k) / Stress_Adj) * (xcoord - x_bar)
+                    M_y -= avg_sect_stress * (sigzz(k) / Stress_Adj) * (xcoord - x_bar)
                     shape_area += avg_sect_stress
                     '
                     ' Update extreme stress values
@@ -607,7 +607,7 @@ Module Section_Stresses
         Shape_Loading_Query.Vx.Text = "Coming Soon"
         Shape_Loading_Query.Vy.Text = "Coming Soon"
         Shape_Loading_Query.Mx.Text = Format(Mx, "0.000e+0")
-        Shape_Loading_Query.My_.Text = Format(My, "0.000e+0")
+        Shape_Loading_Query.My_.Text = Format(M_y, "0.000e+0")
         Shape_Loading_Query.Mz.Text = "Coming Soon"
         ' Stress statistics
         Shape_Loading_Query.sigzz_min.Text = Format(sigzz_min, "0.000e+0")
@@ -638,7 +638,7 @@ Module Section_Stresses
         ' it's boundary.
         '
         Dim shape_area As Double, avg_sect_stress As Double
-        Dim x_bar As Double, y_bar As Double, Pz As Double, Mx As Double, My As Double
+        Dim x_bar As Double, y_bar As Double, Pz As Double, Mx As Double, M_y As Double
         Dim weight_sum As Double, weight_x_sum As Double, weight_y_sum As Double
         Dim sigzz_min As Double, sigzz_avg As Double, sigzz_max As Double
         Dim epszz_min As Double, epszz_avg As Double, epszz_max As Double
@@ -709,7 +709,7 @@ Module Section_Stresses
                 '
                 Pz += avg_sect_stress * sigzz(k) / Stress_Adj
                 Mx += avg_sect_stress * (sigzz(k) / Stress_Adj) * ycoord
-                My -= avg_sect_stress * (sigzz(k) / Stress_Adj) * xcoord
+                M_y -= avg_sect_stress * (sigzz(k) / Stress_Adj) * xcoord
                 ' The same weights feed the centroid used to shift the moments below. total_area
                 ' sums the shares only, without the shape area.
                 weight_sum += shape_area * avg_sect_stress
@@ -756,7 +756,7 @@ Module Section_Stresses
         ' Mx and My were summed about (0,0). Removing Pz times the weighted centroid moves them to
         ' that centroid, using the same opposite sign for My as in the sum.
         Mx -= Pz * y_bar
-        My += Pz * x_bar
+        M_y += Pz * x_bar
 
         '
         ' Calculate average stresses
@@ -775,7 +775,7 @@ Module Section_Stresses
         Shape_Loading_Query.Vx.Text = "Coming Soon"
         Shape_Loading_Query.Vy.Text = "Coming Soon"
         Shape_Loading_Query.Mx.Text = Format(Mx, "0.000e+0")
-        Shape_Loading_Query.My_.Text = Format(My, "0.000e+0")
+        Shape_Loading_Query.My_.Text = Format(M_y, "0.000e+0")
         Shape_Loading_Query.Mz.Text = "Coming Soon"
         ' Stress statistics
         Shape_Loading_Query.sigzz_min.Text = Format(sigzz_min, "0.000e+0")
@@ -826,24 +826,24 @@ Module Section_Stresses
         '
         ' Reset section load values
         '
-        Loads_row2.Controls("Vx_value").Text = Nothing
-        Loads_row2.Controls("Vy_value").Text = Nothing
-        Loads_row2.Controls("Pz_value").Text = Nothing
-        Loads_row2.Controls("Mx_value").Text = Nothing
-        Loads_row2.Controls("My_value").Text = Nothing
-        Loads_row2.Controls("Mz_value").Text = Nothing
+        MAD_Propz.Loads_row2.Controls("Vx_value").Text = Nothing
+        MAD_Propz.Loads_row2.Controls("Vy_value").Text = Nothing
+        MAD_Propz.Loads_row2.Controls("Pz_value").Text = Nothing
+        MAD_Propz.Loads_row2.Controls("Mx_value").Text = Nothing
+        MAD_Propz.Loads_row2.Controls("My_value").Text = Nothing
+        MAD_Propz.Loads_row2.Controls("Mz_value").Text = Nothing
         '
         ' Reset stress values
         '
-        stress_row2.Controls("sigzz_min_value").Text = Nothing
-        stress_row3.Controls("sigzz_max_value").Text = Nothing
-        stress_row2.Controls("epszz_min_value").Text = Nothing
-        stress_row3.Controls("epszz_max_value").Text = Nothing
-        stress_row2.Controls("sigxz_min_value").Text = Nothing
-        stress_row3.Controls("sigxz_max_value").Text = Nothing
-        stress_row2.Controls("sigyz_min_value").Text = Nothing
-        stress_row3.Controls("sigyz_max_value").Text = Nothing
-        twist_row2.Controls("twist_value").Text = Nothing
+        MAD_Propz.stress_row2.Controls("sigzz_min_value").Text = Nothing
+        MAD_Propz.stress_row3.Controls("sigzz_max_value").Text = Nothing
+        MAD_Propz.stress_row2.Controls("epszz_min_value").Text = Nothing
+        MAD_Propz.stress_row3.Controls("epszz_max_value").Text = Nothing
+        MAD_Propz.stress_row2.Controls("sigxz_min_value").Text = Nothing
+        MAD_Propz.stress_row3.Controls("sigxz_max_value").Text = Nothing
+        MAD_Propz.stress_row2.Controls("sigyz_min_value").Text = Nothing
+        MAD_Propz.stress_row3.Controls("sigyz_max_value").Text = Nothing
+        MAD_Propz.twist_row2.Controls("twist_value").Text = Nothing
         '
         ' Reset stress and strain
         ' data in plot. Erase

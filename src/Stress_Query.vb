@@ -112,9 +112,9 @@ Public Class Stress_Query
             ' The first shape that holds the point or has it on its edge supplies E_mod, so with
             ' overlapping shapes the lower index wins.
             If Point_in_Chart_Polygon(x_input, y_input, _
-                    MAD_Propz.Chart.Series(shape_names.Item(i))) _
+                    MAD_Propz.Chart.Series(shape_names(i))) _
                     Or point_on_polygon_perimeter(x_input, y_input, _
-                    MAD_Propz.Chart.Series(shape_names.Item(i))) Then
+                    MAD_Propz.Chart.Series(shape_names(i))) Then
                 ' the point lies inside the polygon then:
 
                 dx = z - x_input

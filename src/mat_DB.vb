@@ -1,6 +1,5 @@
 Imports System.Windows.Forms.DataGridView
 Imports System.Windows.Forms.DataGridViewCellCollection
-Imports System.Windows.Forms.ComboBox
 Imports System.Windows.Forms.ComboBox.ObjectCollection
 Imports System.IO
 Imports System.Windows.Forms
