@@ -1579,8 +1579,8 @@ Module Shape_Modify
 
         num_shapes = 0
 
-        MAD_Propz.Chart.Series.Remove(MAD_Propz.Chart.Series("centroids"))
-        MAD_Propz.Chart.Series.Remove(MAD_Propz.Chart.Series("centroid"))
+        If shape_centroids_toggle = True Then MAD_Propz.Chart.Series.Remove(MAD_Propz.Chart.Series("centroids"))
+        If centroid_toggle = True Then MAD_Propz.Chart.Series.Remove(MAD_Propz.Chart.Series("centroid"))
         MAD_Propz.Chart.Series("prin1").Points.Clear()
         MAD_Propz.Chart.Series("prin2").Points.Clear()
 

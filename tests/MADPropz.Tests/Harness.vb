@@ -4,14 +4,16 @@ Imports System.Windows.Forms.DataVisualization.Charting
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Opens the program's main form as My.Forms does, and answers the message boxes that a test's
-''' path raises, so that none is left waiting: each box is recorded in Said and answered with the
-''' next queued answer (OK when none is queued).
+''' Opens the program's main form as My.Forms does, and answers the dialogs that a test's path
+''' raises, so that none is left waiting: each message box is recorded in Said and answered with
+''' the next queued answer (OK when none is queued); a file or folder dialog, or an input box, gets
+''' the next queued reply (a path, or the text typed) and OK, or Cancel when no reply is queued.
 ''' </summary>
 Public Module Harness
 
     Public ReadOnly Said As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
+    Public ReadOnly Replies As New Queue(Of String)
     Private WithEvents Watch As Timer
 
     ''' <summary>The main form, shown once with its Load run, with no other window open.</summary>
@@ -29,6 +31,15 @@ Public Module Harness
         f.Enabled = True
         Said.Clear()
         Answers.Clear()
+        Replies.Clear()
+        Return f
+    End Function
+
+    ''' <summary>The main form with an empty section and no loads, reached through the program's own deletes.</summary>
+    Public Function Fresh() As MAD_Propz.MAD_Propz
+        Dim f As MAD_Propz.MAD_Propz = Main()
+        If MAD_Propz.Global_Variables.num_shapes > 0 Then MAD_Propz.Shape_Modify.delete_section()
+        MAD_Propz.Section_Stresses.clear_all_loads()
         Return f
     End Function
 
@@ -48,11 +59,28 @@ Public Module Harness
     End Sub
 
     Private Sub Watch_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Watch.Tick
+        Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
         For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If box.GetType().Name <> "MessageBoxForm" Then Continue For
-            Dim field As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Said.Add(If(field Is Nothing, box.Text, CStr(field.GetValue(box))))
-            box.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+            If Not box.Modal Then Continue For
+            If box.GetType().Name = "MessageBoxForm" Then
+                Dim field As FieldInfo = box.GetType().GetField("msgbox_text", Hidden)
+                Said.Add(If(field Is Nothing, box.Text, CStr(field.GetValue(box))))
+                box.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+            ElseIf box.GetType().Name = "DialogForm" Then
+                If Replies.Count = 0 Then box.DialogResult = DialogResult.Cancel : Continue For
+                Dim owner As Object = box.GetType().GetField("owner", Hidden).GetValue(box)
+                If TypeOf owner Is FolderBrowserDialog Then
+                    CType(owner, FolderBrowserDialog).SelectedPath = Replies.Dequeue()
+                ElseIf TypeOf owner Is FileDialog Then
+                    CType(owner, FileDialog).FileName = Replies.Dequeue()
+                    GetType(FileDialog).GetMethod("OnFileOk", Hidden).Invoke(owner, New Object() {New ComponentModel.CancelEventArgs})
+                End If
+                box.DialogResult = DialogResult.OK
+            ElseIf box.GetType() Is GetType(Form) AndAlso box.Controls.OfType(Of TextBox)().Any() Then
+                If Replies.Count = 0 Then box.DialogResult = DialogResult.Cancel : Continue For
+                box.Controls.OfType(Of TextBox)().First().Text = Replies.Dequeue()
+                box.DialogResult = DialogResult.OK
+            End If
         Next
     End Sub
 

@@ -2,6 +2,9 @@ Public Class StartTests
 
     <Fact>
     Public Sub Start_shows_the_main_form_with_its_chart_series_and_intro()
+        Harness.Fresh()
+        ' A new default instance, as My.Forms makes it at start; showing it runs its Load.
+        MAD_Propz.My.MyProject.Forms.MAD_Propz = Nothing
         Dim f As MAD_Propz.MAD_Propz = MAD_Propz.My.MyProject.Forms.MAD_Propz
         f.Show()
         Application.DoEvents()
