@@ -239,7 +239,10 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
         Protected Sub SetValue(ByVal key As String, ByVal value As Object)
             Values(key) = value
+            Repaint()
         End Sub
+
+        Friend MustOverride Sub Repaint()
 
         Public Property Color As Color
             Get
@@ -388,6 +391,10 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Return Owner
             End Get
         End Property
+
+        Friend Overrides Sub Repaint()
+            If Owner IsNot Nothing Then Owner.Repaint()
+        End Sub
     End Class
 
     Public Class DataPointCollection
@@ -483,7 +490,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             End Get
         End Property
 
-        Friend Sub Repaint()
+        Friend Overrides Sub Repaint()
             If Owner IsNot Nothing Then Owner.Invalidate()
         End Sub
     End Class
