@@ -101,8 +101,6 @@ Partial Public Class MAD_Propz
 
                     Next
 
-                    ' The coordinate arrays are walked from 0 to point_index - 1, while sigzz
-                    ' further down is walked from 1 to point_index.
                     For sect_index = 0 To point_index - 1 Step 1 ' this sets the underlying stress and strain points
 
                         sigzz_xcoord(sect_index) /= 25.4
@@ -318,7 +316,7 @@ Partial Public Class MAD_Propz
                         scale_sig(mat_index) = scale_sig(mat_index) * 0.145037743897262
                     Next
 
-                    For sect_index = 1 To point_index Step 1 ' this sets the underlying stress and strain points
+                    For sect_index = 0 To point_index - 1 Step 1 ' this sets the underlying stress and strain points
                         sigzz(sect_index) = sigzz(sect_index) * 0.145037743897262
                     Next
                 End If
@@ -611,7 +609,7 @@ Partial Public Class MAD_Propz
                         scale_sig(mat_index) /= (0.145037743897262)
                     Next
 
-                    For sect_index = 1 To point_index Step 1
+                    For sect_index = 0 To point_index - 1 Step 1
                         sigzz(sect_index) /= (0.145037743897262)
                     Next
                 End If

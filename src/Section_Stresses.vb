@@ -369,10 +369,11 @@ Module Section_Stresses
             ' is in current section
             '
             If sigzz(CInt(i)) = sigzz_max Then
-                ' Because of ElseIf, only the max index is set when max equals min. If several
-                ' points tie, the last one found keeps the index.
+                ' If several points tie, the last one found keeps the index. When max equals min
+                ' both indexes are set, so neither is left from an earlier section.
                 sigzz_max_index = CInt(i)
-            ElseIf sigzz(CInt(i)) = sigzz_min Then
+            End If
+            If sigzz(CInt(i)) = sigzz_min Then
                 sigzz_min_index = CInt(i)
             End If
 
@@ -403,7 +404,8 @@ Module Section_Stresses
             '
             If epszz(CInt(i)) = epszz_max Then
                 epszz_max_index = CInt(i)
-            ElseIf epszz(CInt(i)) = epszz_min Then
+            End If
+            If epszz(CInt(i)) = epszz_min Then
                 epszz_min_index = CInt(i)
             End If
 
