@@ -33,6 +33,13 @@ Public Class LoadsTests
         Return Nothing
     End Function
 
+    ''' <summary>The 10 x 20 rectangle with Pz = 1000 and Mx = 10000 at its centroid: sigma from -10 to 20 MPa.</summary>
+    Private Shared Function Bent() As MAD_Propz.MAD_Propz
+        Dim f = Rect("10", "20")
+        Apply(f, "1000", "10000", "", "Section Centroid")
+        Return f
+    End Function
+
     ''' <summary>Cancels the loading window, then closes the toolbox behind it, as the user does.</summary>
     Private Shared Sub Shut(ByVal l As MAD_Propz.Loading)
         l.cancel.PerformClick()
@@ -138,8 +145,7 @@ Public Class LoadsTests
 
     <Fact>
     Public Sub A_contour_posts_marks_its_extremes_and_clears()
-        Dim f = Rect("10", "20")
-        Apply(f, "1000", "10000", "", "Section Centroid")
+        Dim f = Bent()
         Dim sz = f.Chart.Series("sigzz"), ez = f.Chart.Series("epszz")
         ' OK posts sigma zz with its extremes marked: 5 + 15 and 5 - 15.
         Assert.Equal(point_index, sz.Points.Count)
@@ -167,8 +173,7 @@ Public Class LoadsTests
 
     <Fact>
     Public Sub Range_shows_the_nine_bands_and_inverts_the_colours()
-        Dim f = Rect("10", "20")
-        Apply(f, "1000", "10000", "", "Section Centroid")
+        Dim f = Bent()
         ' Bands of (20 - -10)/9 = 3.333 MPa from -10 up to 20.
         Assert.Equal("-1.000e+1", f.Range.Controls("range10").Text)
         Assert.Equal("6.667e+0", f.Range.Controls("range5").Text)
@@ -193,8 +198,7 @@ Public Class LoadsTests
 
     <Fact>
     Public Sub Threshold_shows_only_the_band_asked_for()
-        Dim f = Rect("10", "20")
-        Apply(f, "1000", "10000", "", "Section Centroid")
+        Dim f = Bent()
         Dim kind = thresholdtype
         Try
             f.Threshold_Button.PerformClick()
@@ -234,8 +238,7 @@ Public Class LoadsTests
 
     <Fact>
     Public Sub Units_convert_the_section_loads_and_stresses_and_back()
-        Dim f = Rect("10", "20")
-        Apply(f, "1000", "10000", "", "Section Centroid")
+        Dim f = Bent()
         Try
             f.Units_.PerformClick()
             ' 200 mm^2 = 0.31 in^2; 1000 N = 224.8 lb; 10000 N-mm = 88.51 in-lb; 20 MPa = 2.901 ksi.
