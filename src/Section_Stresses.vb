@@ -1,8 +1,7 @@
 Module Section_Stresses
     ''' <summary>
     ''' Rebuilds every stress and strain array, the extremes and the point colours from sect_props
-    ''' and sect_loads. sect_stress_points is only added to here, so clear_all_loads must run first
-    ''' for the counts to start from zero.
+    ''' and sect_loads. sect_stress_points is counted afresh for each shape on every call.
     ''' </summary>
     Sub calc_stresses()
         '
@@ -100,6 +99,7 @@ Module Section_Stresses
             ' whole-section value used for the axial term. For example, a strain of 3 with
             ' shape_area 200 gives sigzz 0.6.
             shape_area = sect_props(l, 0)
+            sect_stress_points(l) = 0
 
             '
             ' Extract stress points
@@ -369,10 +369,11 @@ Module Section_Stresses
             ' is in current section
             '
             If sigzz(CInt(i)) = sigzz_max Then
-                ' Because of ElseIf, only the max index is set when max equals min. If several
-                ' points tie, the last one found keeps the index.
+                ' If several points tie, the last one found keeps the index. When max equals min
+                ' both indexes are set, so neither is left from an earlier section.
                 sigzz_max_index = CInt(i)
-            ElseIf sigzz(CInt(i)) = sigzz_min Then
+            End If
+            If sigzz(CInt(i)) = sigzz_min Then
                 sigzz_min_index = CInt(i)
             End If
 
@@ -403,7 +404,8 @@ Module Section_Stresses
             '
             If epszz(CInt(i)) = epszz_max Then
                 epszz_max_index = CInt(i)
-            ElseIf epszz(CInt(i)) = epszz_min Then
+            End If
+            If epszz(CInt(i)) = epszz_min Then
                 epszz_min_index = CInt(i)
             End If
 
@@ -865,8 +867,7 @@ Module Section_Stresses
         '
         Dim l As Integer
         For l = 1 To num_shapes
-            ' This is where the per-shape point counts go back to zero. calc_stresses only adds to
-            ' them, and the average shares divide by them.
+            ' The per-shape point counts go back to zero; the average shares divide by them.
             sect_stress_points(l) = 0
         Next
 
