@@ -11,6 +11,12 @@ Public Class ChartToolsTests
 
     Private Const Warn As String = "Please add a shape to the section first."
 
+    Private Shared Function FreshRect() As MAD_Propz.MAD_Propz
+        Dim f = Harness.Fresh()
+        Rect(f, "R1", "0", "red")
+        Return f
+    End Function
+
     Private Shared Sub Rect(ByVal f As MAD_Propz.MAD_Propz, ByVal name As String, ByVal x1 As String, ByVal colour As String)
         f.Rect_Shape.PerformClick()
         Dim r = MAD_Propz.My.MyProject.Forms.Rectangular_Section
@@ -50,9 +56,8 @@ Public Class ChartToolsTests
     ''' tool, then goes back to the small chart and puts the coord system toggle back.
     ''' </summary>
     Private Shared Sub WithTools(ByVal tool As Action(Of MAD_Propz.MAD_Propz))
-        Dim f = Harness.Fresh()
+        Dim f = FreshRect()
         Dim was = coord_sys_toggle
-        Rect(f, "R1", "0", "red")
         If Not coord_sys_toggle Then f.Coord_sys.PerformClick()
         f.zoom.PerformClick()
         Try
@@ -109,8 +114,7 @@ Public Class ChartToolsTests
 
     <Fact>
     Public Sub Shape_centroids_toggle_puts_a_circle_and_a_star_at_each_shape_centroid()
-        Dim f = Harness.Fresh()
-        Rect(f, "R1", "0", "red")
+        Dim f = FreshRect()
         Rect(f, "R2", "20", "blue")
         f.Centroid.PerformClick()
         Dim ct = MAD_Propz.My.MyProject.Forms.Centroid_Toggles
@@ -150,10 +154,9 @@ Public Class ChartToolsTests
 
     <Fact>
     Public Sub Coord_system_is_drawn_in_the_lower_left_corner_and_removed()
-        Dim f = Harness.Fresh()
+        Dim f = FreshRect()
         Dim was = coord_sys_toggle
         Try
-            Rect(f, "R1", "0", "red")
             If Not coord_sys_toggle Then f.Coord_sys.PerformClick()
             f.Coord_sys.PerformClick()
             Assert.Equal(0, Harness.SeriesOf("coord_sys").Points.Count)
@@ -174,23 +177,21 @@ Public Class ChartToolsTests
 
     <Fact>
     Public Sub Shape_names_label_each_shape_and_are_removed()
-        Dim f = Harness.Fresh()
+        Dim f = FreshRect()
         Try
-            Rect(f, "R1", "0", "red")
             f.Shape_Names_Button.PerformClick()
             Assert.Equal("R1", Harness.SeriesOf("R1").Points(1).Label)
             f.Shape_Names_Button.PerformClick()
             Assert.True(String.IsNullOrEmpty(Harness.SeriesOf("R1").Points(1).Label))
         Finally
-            If names_toggle Then MAD_Propz.Chart_Operations.toggle_names()
+            If names_toggle Then f.Shape_Names_Button.PerformClick()
         End Try
     End Sub
 
     <Fact>
     Public Sub Shape_fill_fills_inside_the_shape_and_clears()
-        Dim f = Harness.Fresh()
+        Dim f = FreshRect()
         Try
-            Rect(f, "R1", "0", "red")
             f.shape_fill_button.PerformClick()
             Dim pts = Harness.SeriesOf("R1_fill").Points
             Assert.True(pts.Count > 100)
@@ -205,8 +206,7 @@ Public Class ChartToolsTests
 
     <Fact>
     Public Sub PanZoom_shows_the_tools_over_a_big_chart_and_Cancel_puts_it_back()
-        Dim f = Harness.Fresh()
-        Rect(f, "R1", "0", "red")
+        Dim f = FreshRect()
         f.zoom.PerformClick()
         Assert.True(f.Chart_Control_Group.Visible)
         Assert.True(f.cover_panel.Visible)
@@ -309,8 +309,7 @@ Public Class ChartToolsTests
 
     <Fact>
     Public Sub Mouse_move_over_the_contours_shows_the_stress_and_coordinates()
-        Dim f = Harness.Fresh()
-        Rect(f, "R1", "0", "red")
+        Dim f = FreshRect()
         AxialLoad(f)
         Assert.True(sigzz_toggle)
         ' Off the centroid markers at (5, 10), which lie over the contour there.
@@ -326,8 +325,7 @@ Public Class ChartToolsTests
 
     <Fact>
     Public Sub Shape_fill_is_refused_while_contours_are_posted()
-        Dim f = Harness.Fresh()
-        Rect(f, "R1", "0", "red")
+        Dim f = FreshRect()
         AxialLoad(f)
         Harness.Said.Clear()
         f.shape_fill_button.PerformClick()
