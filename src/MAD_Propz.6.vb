@@ -289,11 +289,11 @@ Partial Public Class MAD_Propz
 
             Me.Enabled = False
             Me.TopMost = True
-            ' Every open form except one named "Mad_Propz" is re-enabled and raised. Only each
+            ' Every open form except this main form is re-enabled and raised. Only each
             ' form's top-level Controls are searched, so a shape_x1 or shape_y1 box inside a panel
             ' or group box is not cleared.
             For Each OpenForm As Form In My.Application.OpenForms
-                If OpenForm.Name <> "Mad_Propz" Then
+                If OpenForm.Name <> "MAD_Propz" Then
                     OpenForm.TopMost = True
                     OpenForm.Enabled = True
                     For Each ctl As Object In OpenForm.Controls

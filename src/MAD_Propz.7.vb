@@ -777,8 +777,8 @@ Partial Public Class MAD_Propz
             If test.PointIndex >= 0 And cover_panel.Visible = False Then
                 Dim series_name As String = test.Series.Name
 
-                ' Centroid, principal-axis and contour series are not shapes and get no menu.
-                If series_name <> "centroid" And series_name <> "centroids" And series_name <> "prin1" And series_name <> "prin2" And series_name <> "sigzz" And series_name <> "epszz" Then
+                ' Centroid, principal-axis, contour and coordinate-axes series are not shapes and get no menu.
+                If series_name <> "centroid" And series_name <> "centroids" And series_name <> "prin1" And series_name <> "prin2" And series_name <> "sigzz" And series_name <> "epszz" And series_name <> "coord_sys" Then
                     ' Maps a fill series to its shape, so "web_fill" becomes "web" and the outline
                     ' and the fill give the same menu.
                     If Strings.Right(series_name, 5) = "_fill" Then

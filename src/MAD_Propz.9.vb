@@ -391,6 +391,10 @@ Partial Class MAD_Propz
             ' returns the original value.
             loads(1) = loads(1) * 6.895
             loads(2) = loads(2) * 6.895
+            For i = 1 To polygonpointcounter
+                poly_points(i, 1) = poly_points(i, 1) * 25.4
+                poly_points(i, 2) = poly_points(i, 2) * 25.4
+            Next
         ElseIf units = "metric" And units_toggle = "english" Then
             For i = 1 To 17
                 If Not shapearray(i) = 0 And Not i = 13 Then
@@ -400,6 +404,10 @@ Partial Class MAD_Propz
             Next
             loads(1) = loads(1) / 6.895
             loads(2) = loads(2) / 6.895
+            For i = 1 To polygonpointcounter
+                poly_points(i, 1) = poly_points(i, 1) / 25.4
+                poly_points(i, 2) = poly_points(i, 2) / 25.4
+            Next
         End If
 
         Call import_form_load(shape, file, color, shapearray, loads, poly_points, polygonpointcounter)

@@ -540,7 +540,6 @@ Public Class Modify_Shapes
         shape_name = edit_shape_list.Text
 
         ' OPEN MAIN MENU AND DISPLAY SHAPE TO BE EDITED AS WELL AS LIST OF POINTS FOR EDITING'
-        Me.Enabled = False
         ' Hide does not raise FormClosed, so MAD_Propz.Enabled is not set back to True on this
         ' path.
         Me.Hide()

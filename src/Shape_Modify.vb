@@ -1706,6 +1706,8 @@ Module Shape_Modify
         'UPDATE THE SHAPE_FORM_DATA ARRAY'S LOCATION PARAMETERS
         shape_form_data(num_shapes, 1) = shape_form_data(j, 1) + dx
         shape_form_data(num_shapes, 2) = shape_form_data(j, 2) + dy
+        shape_form_data(num_shapes, 5) = shape_form_data(j, 5) + dx
+        shape_form_data(num_shapes, 6) = shape_form_data(j, 6) + dy
 
         For i = 1 To num_shapes
             Y_NCp = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMinByValue.YValues(0)
