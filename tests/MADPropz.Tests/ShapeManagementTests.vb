@@ -15,16 +15,28 @@ Public Class ShapeManagementTests
         Return Main.Propz_Row_2.Controls(name).Text
     End Function
 
+    ''' <summary>The section readouts named, in order.</summary>
+    Private Shared Function Props(ByVal ParamArray names() As String) As String()
+        Return names.Select(Function(n) Prop(n)).ToArray()
+    End Function
+
+    ''' <summary>Picks the first material on a shape form, clicks its OK and closes the form.</summary>
+    Private Shared Sub Submit(ByVal form As Form)
+        For Each box In {"modulus", "shear_modulus", "nu"}
+            CType(form.Controls.Find(box, True)(0), ComboBox).SelectedIndex = 0
+        Next
+        Harness.Pump()
+        CType(form.Controls.Find("ok", True)(0), Button).PerformClick()
+        Harness.CloseOthers()
+    End Sub
+
     ''' <summary>A rectangle of the first material through its form: corner (x, y), d1 along x, d2 along y.</summary>
     Private Shared Sub AddRect(ByVal name As String, ByVal x As String, ByVal y As String, ByVal d1 As String, ByVal d2 As String)
         Main.Rect_Shape.PerformClick()
         Dim r = MAD_Propz.My.MyProject.Forms.Rectangular_Section
         r.shape_name.Text = name : r.color_list.Text = "black"
         r.shape_x1.Text = x : r.shape_y1.Text = y : r.d1.Text = d1 : r.d2.Text = d2 : r.theta.Text = "0"
-        r.modulus.SelectedIndex = 0 : r.shear_modulus.SelectedIndex = 0 : r.nu.SelectedIndex = 0
-        Harness.Pump()
-        r.ok.PerformClick()
-        Harness.CloseOthers()
+        Submit(r)
     End Sub
 
     ''' <summary>The Modify dialog opened by its main-form button, on the named tab.</summary>
@@ -51,9 +63,7 @@ Public Class ShapeManagementTests
         Dim m = ModifyOn("Translate_Tab")
         m.Translate_Shape_List.Text = "R1" : m.translate_x.Text = "5" : m.translate_y.Text = "0"
         m.OK.PerformClick()
-        Assert.Equal("1.000e+1", Prop("xbar_value"))
-        Assert.Equal("1.000e+1", Prop("ybar_value"))
-        Assert.Equal("6.667e+3", Prop("Ixavg_value"))
+        Assert.Equal({"1.000e+1", "1.000e+1", "6.667e+3"}, Props("xbar_value", "ybar_value", "Ixavg_value"))
         Assert.Empty(Harness.Said)
     End Sub
 
@@ -65,11 +75,9 @@ Public Class ShapeManagementTests
         m.Rotate_Shape_List.Text = "R1" : m.rotate_x.Text = "0" : m.rotate_y.Text = "0"
         m.rotate_theta.Text = "90" : m.rotate_orient.SelectedItem = "counter clockwise"
         m.rotate_ok.PerformClick()
-        Assert.Equal("1.667e+3", Prop("Ixavg_value"))
-        Assert.Equal("6.667e+3", Prop("Iyavg_value"))
+        Assert.Equal({"1.667e+3", "6.667e+3"}, Props("Ixavg_value", "Iyavg_value"))
         ' The corner stays at the origin and the rectangle now lies over x from -20 to 0.
-        Assert.Equal("-1.000e+1", Prop("xbar_value"))
-        Assert.Equal("5.000e+0", Prop("ybar_value"))
+        Assert.Equal({"-1.000e+1", "5.000e+0"}, Props("xbar_value", "ybar_value"))
         Assert.Empty(Harness.Said)
     End Sub
 
@@ -83,10 +91,7 @@ Public Class ShapeManagementTests
         a.shape_t1.Text = "1" : a.shape_t2.Text = "1" : a.shape_L1.Text = "10" : a.shape_L2.Text = "10"
         a.shape_r1.Text = "No Radius" : a.shape_r2.SelectedItem = "No Radius"
         a.theta_global.Text = "0" : a.theta.Text = "90"
-        a.modulus.SelectedIndex = 0 : a.shear_modulus.SelectedIndex = 0 : a.nu.SelectedIndex = 0
-        Harness.Pump()
-        a.ok.PerformClick()
-        Harness.CloseOthers()
+        Submit(a)
         Dim before = CDbl(Prop("Ixyavg_value"))
         Assert.NotEqual(0.0, before)
         Dim m = ModifyOn("Flip_Tab")
@@ -103,8 +108,7 @@ Public Class ShapeManagementTests
         Dim m = ModifyOn("Copy_Tab")
         m.Copy_Shape_List.Text = "R1" : m.copy_x.Text = "20" : m.copy_y.Text = "0" : m.copy_name.Text = "R2"
         m.copy_ok.PerformClick()
-        Assert.Equal("4.000e+2", Prop("Area_value"))
-        Assert.Equal("1.500e+1", Prop("xbar_value"))
+        Assert.Equal({"4.000e+2", "1.500e+1"}, Props("Area_value", "xbar_value"))
         Assert.Equal(2, MAD_Propz.Global_Variables.num_shapes)
         Assert.Contains("R2", m.Translate_Shape_List.Items.Cast(Of Object)().Select(Function(o) CStr(o)))
         Assert.Empty(Harness.Said)
@@ -140,15 +144,13 @@ Public Class ShapeManagementTests
         Dim m = ModifyOn("Translate_Tab")
         m.Translate_Shape_List.Text = "Translate all shapes" : m.translate_x.Text = "0" : m.translate_y.Text = "5"
         m.OK.PerformClick()
-        Assert.Equal("1.000e+1", Prop("xbar_value"))
-        Assert.Equal("1.500e+1", Prop("ybar_value"))
+        Assert.Equal({"1.000e+1", "1.500e+1"}, Props("xbar_value", "ybar_value"))
         m.Modify_Tab.SelectedTab = m.Modify_Tab.TabPages("Rotate_Tab")
         m.Rotate_Shape_List.Text = "Rotate all shapes" : m.rotate_x.Text = "0" : m.rotate_y.Text = "0"
         m.rotate_theta.Text = "90" : m.rotate_orient.SelectedItem = "clockwise"
         m.rotate_ok.PerformClick()
         ' Clockwise about the origin (x, y) goes to (y, -x): the 20 x 20 square now spans x 5..25, y -20..0.
-        Assert.Equal("1.500e+1", Prop("xbar_value"))
-        Assert.Equal("-1.000e+1", Prop("ybar_value"))
+        Assert.Equal({"1.500e+1", "-1.000e+1"}, Props("xbar_value", "ybar_value"))
         m.Modify_Tab.SelectedTab = m.Modify_Tab.TabPages("Flip_Tab")
         m.Flip_Shape_List.Text = "Flip all shapes" : m.flip_x.Text = "0" : m.flip_y.Text = "0" : m.flip_plane.SelectedItem = "Horizontal"
         m.flip_ok.PerformClick()
@@ -165,10 +167,7 @@ Public Class ShapeManagementTests
         Dim fl = MAD_Propz.My.MyProject.Forms.Fillet__Shape
         fl.shape_name.Text = "F1" : fl.color_list.Text = "red"
         fl.shape_x1.Text = "0" : fl.shape_y1.Text = "0" : fl.shape_x2.Text = "10" : fl.shape_y2.Text = "0" : fl.theta.Text = "90"
-        fl.modulus.SelectedIndex = 0 : fl.shear_modulus.SelectedIndex = 0 : fl.nu.SelectedIndex = 0
-        Harness.Pump()
-        fl.ok.PerformClick()
-        Harness.CloseOthers()
+        Submit(fl)
         Assert.Equal(1, MAD_Propz.Global_Variables.num_shapes)
         Dim m = ModifyOn("Copy_Tab")
         m.Copy_Shape_List.Text = "F1" : m.copy_x.Text = "0" : m.copy_y.Text = "30" : m.copy_name.Text = "F2"
@@ -206,8 +205,7 @@ Public Class ShapeManagementTests
         Assert.Equal({"Are you sure you wish to delete shape 'R2' from the section?"}, Harness.Said)
         Assert.Equal(1, MAD_Propz.Global_Variables.num_shapes)
         Assert.Null(Main.Chart.Series.FindByName("R2"))
-        Assert.Equal("2.000e+2", Prop("Area_value"))
-        Assert.Equal("5.000e+0", Prop("xbar_value"))
+        Assert.Equal({"2.000e+2", "5.000e+0"}, Props("Area_value", "xbar_value"))
     End Sub
 
     <Fact>
@@ -306,8 +304,7 @@ Public Class ShapeManagementTests
         Harness.CloseOthers()
         Assert.Equal("R1", MAD_Propz.Global_Variables.shape_names(1))
         Assert.Equal("black", MAD_Propz.Global_Variables.shape_colors(1))
-        Assert.Equal("2.000e+2", Prop("Area_value"))
-        Assert.Equal("6.667e+3", Prop("Ixavg_value"))
+        Assert.Equal({"2.000e+2", "6.667e+3"}, Props("Area_value", "Ixavg_value"))
         Assert.Equal(e0, Prop("Eavg_value"))
         Assert.Empty(Harness.Said)
     End Sub
@@ -326,10 +323,7 @@ Public Class ShapeManagementTests
                 p.points_table.Rows(i).Cells(1).Value = CStr(pts(2 * i))
                 p.points_table.Rows(i).Cells(2).Value = CStr(pts(2 * i + 1))
             Next
-            p.modulus.SelectedIndex = 0 : p.shear_modulus.SelectedIndex = 0 : p.nu.SelectedIndex = 0
-            Harness.Pump()
-            p.ok.PerformClick()
-            Harness.CloseOthers()
+            Submit(p)
             Assert.Equal("3.000e+2", Prop("Area_value"))
             Dim dir = ExportAll()
             Harness.Fresh()
