@@ -302,6 +302,7 @@ Public Class ShapeManagementTests
         Assert.Equal("R1", r.shape_name.Text)
         r.ok.PerformClick()
         Harness.CloseOthers()
+        Directory.Delete(dir, True)
         Assert.Equal("R1", MAD_Propz.Global_Variables.shape_names(1))
         Assert.Equal("black", MAD_Propz.Global_Variables.shape_colors(1))
         Assert.Equal({"2.000e+2", "6.667e+3"}, Props("Area_value", "Ixavg_value"))
@@ -335,6 +336,7 @@ Public Class ShapeManagementTests
             Import(Path.Combine(dir, "P1.shp"))
             MAD_Propz.My.MyProject.Forms.Polygon__Shape.ok.PerformClick()
             Harness.CloseOthers()
+            Directory.Delete(dir, True)
             Assert.Equal(2, MAD_Propz.Global_Variables.num_shapes)
             ' 300 mm^2 is 300 / 25.4^2 in^2.
             Assert.Equal("4.650e-1", Prop("Area_value"))
