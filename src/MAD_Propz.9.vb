@@ -269,7 +269,8 @@ Partial Class MAD_Propz
     End Sub
 
     Private Sub Chart_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Chart.MouseWheel
-
+        If e.Delta > 0 Then chart_zoom_in_Click(sender, e)
+        If e.Delta < 0 Then chart_zoom_out_Click(sender, e)
     End Sub
 
     Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk

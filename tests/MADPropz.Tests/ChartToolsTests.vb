@@ -272,6 +272,16 @@ Public Class ChartToolsTests
     End Sub
 
     <Fact>
+    Public Sub Mouse_wheel_zooms_in_forward_and_out_back()
+        WithTools(Sub(f)
+                      Raise(f, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 100, 100, 120))
+                      AssertAxes(f, -7.32 + 0.9856, 17.32 - 0.9856, -1 + 0.88, 21 - 0.88)
+                      Raise(f, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 100, 100, -120))
+                      Assert.True(Axes(f).AxisX.Maximum > 17.32 - 0.9856)
+                  End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Reset_centres_the_chart_on_the_shapes()
         WithTools(Sub(f)
                       f.chart_pan_up.PerformClick()

@@ -46,7 +46,8 @@ Public Module Harness
     ''' <summary>Closes every open window but the main form, as a user would.</summary>
     Public Sub CloseOthers()
         For Each other As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not TypeOf other Is MAD_Propz.MAD_Propz Then other.Close()
+            ' Mono's Close does nothing on a disabled form.
+            If Not TypeOf other Is MAD_Propz.MAD_Propz Then other.Enabled = True : other.Close()
         Next
         Application.DoEvents()
     End Sub
@@ -86,7 +87,7 @@ Public Module Harness
 
     ''' <summary>The chart's series of the given name, or Nothing.</summary>
     Public Function SeriesOf(ByVal name As String) As Series
-        Return Main().Chart.Series.FindByName(name)
+        Return MAD_Propz.My.MyProject.Forms.MAD_Propz.Chart.Series.FindByName(name)
     End Function
 
 End Module
