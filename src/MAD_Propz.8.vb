@@ -103,7 +103,7 @@ Partial Public Class MAD_Propz
                         ' A hit on the series alone is not enough.
                         If Point_in_Chart_Polygon(X_point, Y_point, Chart.Series(shape_names(shape_index))) Then
 
-                            Area_Tip.Show("sig_zz=" & Format(sigzz(hit.PointIndex), "0.000e+0") & vbCrLf & "x=" & Format(sigzz_xcoord(hit.PointIndex), "0.000e+0") & ", y=" & Format(sigzz_ycoord(hit.PointIndex), "0.000e+0"), Chart, New Point(e.X + 16, e.Y + 16))
+                            Area_Tip.Show("sig_zz=" & Format(Load_X, "0.000e+0") & vbCrLf & "x=" & Format(X_point, "0.000e+0") & ", y=" & Format(Y_point, "0.000e+0"), Chart, New Point(e.X + 16, e.Y + 16))
 
                         Else
                             Area_Tip.Hide(Chart)
@@ -142,14 +142,14 @@ Partial Public Class MAD_Propz
 
                     ' Same pattern as the sig_zz branch, using this strain formula. With the
                     ' example inputs above it also gives -4000 before Stress_Adj.
-                    stress = Stress_Adj * (((-((Moment_Y * Izz - Moment_X * Iyz) / (Izz * Iyy - Iyz ^ 2)) * X_adj) - ((Moment_X * Iyy - Moment_Y * Iyz) / (Izz * Iyy - Iyz ^ 2)) * Y_adj) * 1000 + (Axial * 1000) / Area)
+                    stress = Stress_Adj * (((-((-Moment_Y * Izz - Moment_X * Iyz) / (Izz * Iyy - Iyz ^ 2)) * X_adj) - ((Moment_X * Iyy + Moment_Y * Iyz) / (Izz * Iyy - Iyz ^ 2)) * Y_adj) * 1000 + (Axial * 1000) / Area)
 
                     Load_X = stress * area_ratio / 1000
 
                     If Not shape_names(shape_index) = Nothing Then
                         If Point_in_Chart_Polygon(X_point, Y_point, Chart.Series(shape_names(shape_index))) Then
 
-                            Area_Tip.Show("eps_zz=" & Format(epszz(hit.PointIndex), "0.000e+0") & vbCrLf & "x=" & Format(epszz_xcoord(hit.PointIndex), "0.000e+0") & ", y=" & Format(epszz_ycoord(hit.PointIndex), "0.000e+0"), Chart, New Point(e.X + 16, e.Y + 16))
+                            Area_Tip.Show("eps_zz=" & Format(stress, "0.000e+0") & vbCrLf & "x=" & Format(X_point, "0.000e+0") & ", y=" & Format(Y_point, "0.000e+0"), Chart, New Point(e.X + 16, e.Y + 16))
 
                         Else
                             Area_Tip.Hide(Chart)
@@ -294,7 +294,7 @@ Partial Public Class MAD_Propz
 
                     area_ratio = sect_props(shape_index, 0)
 
-                    stress = Stress_Adj * (((-((Moment_Y * Izz - Moment_X * Iyz) / (Izz * Iyy - Iyz ^ 2)) * X_adj) - ((Moment_X * Iyy - Moment_Y * Iyz) / (Izz * Iyy - Iyz ^ 2)) * Y_adj) * 1000 + (Axial * 1000) / Area)
+                    stress = Stress_Adj * (((-((-Moment_Y * Izz - Moment_X * Iyz) / (Izz * Iyy - Iyz ^ 2)) * X_adj) - ((Moment_X * Iyy + Moment_Y * Iyz) / (Izz * Iyy - Iyz ^ 2)) * Y_adj) * 1000 + (Axial * 1000) / Area)
 
                     Load_X = stress * area_ratio / 1000
 

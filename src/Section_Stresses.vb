@@ -1,8 +1,7 @@
 Module Section_Stresses
     ''' <summary>
     ''' Rebuilds every stress and strain array, the extremes and the point colours from sect_props
-    ''' and sect_loads. sect_stress_points is only added to here, so clear_all_loads must run first
-    ''' for the counts to start from zero.
+    ''' and sect_loads. sect_stress_points is counted afresh for each shape on every call.
     ''' </summary>
     Sub calc_stresses()
         '
@@ -100,6 +99,7 @@ Module Section_Stresses
             ' whole-section value used for the axial term. For example, a strain of 3 with
             ' shape_area 200 gives sigzz 0.6.
             shape_area = sect_props(l, 0)
+            sect_stress_points(l) = 0
 
             '
             ' Extract stress points
@@ -528,7 +528,7 @@ Module Section_Stresses
                 '
                 ' Grab k'th point on section
                 '
-                sigzz_calc = 1000000 * (sigzz(k) / epszz(k))
+                sigzz_calc = 1000 * (sigzz(k) / epszz(k))
                 '
                 ' Check if calculated
                 ' sigzz is within 1%
@@ -595,7 +595,7 @@ Module Section_Stresses
         ' The load sums had Stress_Adj removed, so it is multiplied back here. That keeps the
         ' average in the same scaled units as the stored sigzz.
         sigzz_avg = (Pz / shape_area) * Stress_Adj
-        epszz_avg = (1000000 * sigzz_avg) / A_shape
+        epszz_avg = (1000 * sigzz_avg) / A_shape
 
         '
         ' Update labels on form.
@@ -865,8 +865,7 @@ Module Section_Stresses
         '
         Dim l As Integer
         For l = 1 To num_shapes
-            ' This is where the per-shape point counts go back to zero. calc_stresses only adds to
-            ' them, and the average shares divide by them.
+            ' The per-shape point counts go back to zero; the average shares divide by them.
             sect_stress_points(l) = 0
         Next
 

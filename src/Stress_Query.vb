@@ -126,7 +126,7 @@ Public Class Stress_Query
                 ' Normal strain is the axial load over A plus two bending terms weighted by dx and
                 ' dy. Both bending terms divide by e_o*k_y - k_z^2, so a zero value there gives
                 ' infinite or NaN output, not an error.
-                eps_zz = Stress_Adj * (1000 * (((-(M_z * e_o - M_y * k_z) / (e_o * k_y - k_z ^ 2)) * dx) - ((M_y * k_y - M_z * k_z) / (e_o * k_y - k_z ^ 2)) * dy) + 1000 * N_z / A)
+                eps_zz = Stress_Adj * (1000 * (((-(-M_z * e_o - M_y * k_z) / (e_o * k_y - k_z ^ 2)) * dx) - ((M_y * k_y + M_z * k_z) / (e_o * k_y - k_z ^ 2)) * dy) + 1000 * N_z / A)
 
                 ' This 1000 cancels the 1000 applied to the strain, so stress is Stress_Adj times
                 ' the bracketed strain times E_mod.

@@ -1,0 +1,176 @@
+Imports System.Reflection
+
+''' <summary>
+''' The queries of the main form: stress/strain at a point, shape and region loading, distance,
+''' angle, and the chart tooltips. Picks go through the chart's own mouse events at the pixels of
+''' chart values. Hand values: a 10 x 20 rectangle of E = 70 GPa at (0, 0) has EA = 14000 kN and
+''' EIy = 70 * 20 * 10^3 / 12 = 116667 kN-mm^2, so Pz = 1000 N and My = 7000 N-mm give
+''' sigma = 5 - 4.2 (x - 5) MPa and eps = 1000 sigma / 70 microstrain.
+''' </summary>
+Public Class QueriesTests
+
+    Private Shared Function Main() As MAD_Propz.MAD_Propz
+        Return MAD_Propz.My.MyProject.Forms.MAD_Propz
+    End Function
+
+    Private Shared Sub AddRect(ByVal name As String, ByVal x As String, ByVal e As String)
+        Main().Rect_Shape.PerformClick()
+        Dim r = MAD_Propz.My.MyProject.Forms.Rectangular_Section
+        r.shape_name.Text = name : r.color_list.Text = "Black"
+        r.shape_x1.Text = x : r.shape_y1.Text = "0" : r.d1.Text = "10" : r.d2.Text = "20" : r.theta.Text = "0"
+        r.modulus.Text = e : r.shear_modulus.Text = "26" : r.nu.Text = "0.3"
+        r.ok.PerformClick()
+        Harness.Pump()
+    End Sub
+
+    Private Shared Sub ApplyLoads(ByVal pz As String, ByVal m_y As String)
+        Main().Loads_Toolbox_Launch.PerformClick()
+        MAD_Propz.My.MyProject.Forms.Loads_Toolbox.Single_LC_Button.PerformClick()
+        Dim l = MAD_Propz.My.MyProject.Forms.Loading
+        l.Pz_.Text = pz : l.My_.Text = m_y
+        l.Load_Application_Point.SelectedIndex = 0
+        l.ok.PerformClick()
+        Harness.Pump()
+    End Sub
+
+    ''' <summary>Acts as the mouse on the chart at chart value (x, y), moved by (dx, dy) pixels.</summary>
+    Private Shared Sub Mouse(ByVal handler As String, ByVal x As Double, ByVal y As Double, Optional ByVal dx As Integer = 0, Optional ByVal dy As Integer = 0)
+        Dim c = Main().Chart
+        Dim px As Integer = CInt(c.ChartAreas("ChartArea1").AxisX.ValueToPixelPosition(x)) + dx
+        Dim py As Integer = CInt(c.ChartAreas("ChartArea1").AxisY.ValueToPixelPosition(y)) + dy
+        GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {New MouseEventArgs(MouseButtons.Left, If(handler = "OnMouseDoubleClick", 2, 1), px, py, 0)})
+        Harness.Pump()
+    End Sub
+
+    ''' <summary>The chart x value under the pixel nearest to x.</summary>
+    Private Shared Function PointerX(ByVal x As Double) As Double
+        Dim axis = Main().Chart.ChartAreas("ChartArea1").AxisX
+        Return axis.PixelPositionToValue(CInt(axis.ValueToPixelPosition(x)))
+    End Function
+
+    ''' <summary>The text of the chart tooltip as last shown at a point (Mono keeps it in its tip window).</summary>
+    Private Shared Function TipText() As String
+        Dim w = GetType(ToolTip).GetField("tooltip_window", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Main().Area_Tip)
+        Return CType(w, Control).Text
+    End Function
+
+    <Fact>
+    Public Sub Stress_query_at_a_typed_point_gives_the_axial_and_bending_stress()
+        Dim f = Harness.Fresh()
+        AddRect("R1", "0", "70")
+        ApplyLoads("1000", "7000")
+        f.Stress_Strain_Button.PerformClick()
+        Dim s = MAD_Propz.My.MyProject.Forms.Stress_Query
+        s.query_x.Text = "10" : s.query_y.Text = "10"
+        s.query_calculate.PerformClick()
+        Assert.Equal("-1.600e+1", s.query_sigzz.Text)
+        Assert.Equal("-2.286e+2", s.query_epszz.Text)
+        Harness.CloseOthers()
+    End Sub
+
+    <Fact>
+    Public Sub Stress_query_refuses_a_point_off_the_section()
+        Dim f = Harness.Fresh()
+        AddRect("R1", "0", "70")
+        ApplyLoads("1000", "0")
+        f.Stress_Strain_Button.PerformClick()
+        Dim s = MAD_Propz.My.MyProject.Forms.Stress_Query
+        s.query_x.Text = "15" : s.query_y.Text = "10"
+        s.query_calculate.PerformClick()
+        Assert.Equal({"Entered point does not fall within any shape of the section."}, Harness.Said)
+        Assert.Equal("", s.query_sigzz.Text)
+        Harness.CloseOthers()
+    End Sub
+
+    <Fact>
+    Public Sub Shape_loading_gives_each_shape_its_share_of_Pz_by_EA()
+        ' EA = 70*200 + 210*200 = 56000 kN, so R1 carries 1000/4 N at 1.25 MPa and R2 750 N at
+        ' 3.75 MPa; the strain is 1000/56000 * 1000 = 17.86 microstrain in both.
+        Dim f = Harness.Fresh()
+        AddRect("R1", "0", "70")
+        AddRect("R2", "10", "210")
+        ApplyLoads("1000", "0")
+        f.Region_Analysis_Button.PerformClick()
+        Dim q = MAD_Propz.My.MyProject.Forms.Shape_Loading_Query
+        q.Shape_List_Selection.Text = "R1"
+        Assert.Equal({"2.000e+2", "2.500e+2", "1.250e+0", "1.250e+0", "1.786e+1"}, {q.Area.Text, q.Pz.Text, q.sigzz_min.Text, q.sigzz_avg.Text, q.epszz_avg.Text})
+        q.Shape_List_Selection.Text = "Choose Shape From Chart"
+        Mouse("OnMouseUp", 20, 20)
+        Assert.Equal({"R2", "2.000e+2", "7.500e+2", "3.750e+0", "3.750e+0", "1.786e+1"}, {q.Shape_List_Selection.Text, q.Area.Text, q.Pz.Text, q.sigzz_max.Text, q.sigzz_avg.Text, q.epszz_avg.Text})
+        Harness.CloseOthers()
+    End Sub
+
+    <Fact>
+    Public Sub Region_loading_of_a_region_picked_round_the_section_carries_all_of_Pz()
+        Dim f = Harness.Fresh()
+        AddRect("R1", "0", "70")
+        AddRect("R2", "10", "210")
+        ' Loads applied twice, as a user who corrects them, must not change the shares.
+        ApplyLoads("500", "0")
+        ApplyLoads("1000", "0")
+        f.Region_Analysis_Button.PerformClick()
+        Dim q = MAD_Propz.My.MyProject.Forms.Shape_Loading_Query
+        q.Shape_List_Selection.Text = "Choose Region From Chart"
+        Mouse("OnMouseUp", -0.5, -0.5)
+        Mouse("OnMouseUp", 20.5, -0.5)
+        Mouse("OnMouseUp", 20.5, 20.5)
+        Mouse("OnMouseUp", -0.5, 20.5)
+        Mouse("OnMouseDoubleClick", -0.5, 20.5)
+        Assert.Equal({"4.000e+2", "1.000e+3", "1.250e+0", "2.500e+0", "3.750e+0", "1.786e+1"}, {q.Area.Text, q.Pz.Text, q.sigzz_min.Text, q.sigzz_avg.Text, q.sigzz_max.Text, q.epszz_avg.Text})
+        Assert.InRange(Math.Abs(Val(q.Mx.Text)) + Math.Abs(Val(q.My_.Text)), 0, 0.001)
+        Harness.CloseOthers()
+    End Sub
+
+    <Fact>
+    Public Sub Distance_between_two_picked_corners()
+        Dim f = Harness.Fresh()
+        AddRect("R1", "0", "70")
+        f.Distance_Button.PerformClick()
+        Dim d = MAD_Propz.My.MyProject.Forms.Distance_Query
+        d.New_Distance_Points.PerformClick()
+        Mouse("OnMouseUp", 0, 0)
+        Mouse("OnMouseUp", 10, 20)
+        Assert.Equal({"1.000e+1", "2.000e+1", "2.236e+1"}, {d.dist_delta_x.Text, d.dist_delta_y.Text, d.dist_distance.Text})
+        Harness.CloseOthers()
+    End Sub
+
+    <Fact>
+    Public Sub Angle_of_three_picked_corners()
+        Dim f = Harness.Fresh()
+        AddRect("R1", "0", "70")
+        f.Angle_Button.PerformClick()
+        Dim a = MAD_Propz.My.MyProject.Forms.Angle_Query
+        a.New_Angle_Points.PerformClick()
+        Mouse("OnMouseUp", 10, 0)
+        Mouse("OnMouseUp", 0, 0)
+        Mouse("OnMouseUp", 0, 20)
+        Assert.Equal("90.0", a.angle_angle.Text)
+        Harness.CloseOthers()
+    End Sub
+
+    <Fact>
+    Public Sub Chart_tooltips_over_a_shape_show_the_stress_and_strain_at_the_pointer()
+        ' The pointer sits just inside the top edge, so the hit is the outline, not a contour point.
+        Dim f = Harness.Fresh()
+        AddRect("R1", "0", "70")
+        ApplyLoads("1000", "7000")
+        Dim x As Double = PointerX(7)
+        Dim sigma As Double = 5 - 4.2 * (x - 5)
+        Mouse("OnMouseMove", 7, 20, 0, 1)
+        Dim tip As String = TipText()
+        Assert.StartsWith("sig_zz=", tip)
+        Assert.InRange(Val(tip.Substring(7)) - sigma, -0.01, 0.01)
+        Assert.Contains("x=" & Format(x, "0.000e+0"), tip)
+        f.Epsilon_zz.PerformClick()
+        x = PointerX(7)
+        sigma = 5 - 4.2 * (x - 5)
+        Mouse("OnMouseMove", 7, 20, 0, 1)
+        tip = TipText()
+        Assert.StartsWith("eps_zz=", tip)
+        Assert.InRange(Val(tip.Substring(7)) - 1000 * sigma / 70, -0.1, 0.1)
+        Mouse("OnMouseClick", 7, 20, 0, 1)
+        Assert.StartsWith("   eps_zz=", f.Area_Tip.GetToolTip(f.Chart))
+        Assert.InRange(Val(f.Area_Tip.GetToolTip(f.Chart).Substring(10)) - 1000 * sigma / 70, -0.1, 0.1)
+    End Sub
+
+End Class
