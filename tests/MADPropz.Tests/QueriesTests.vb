@@ -33,13 +33,41 @@ Public Class QueriesTests
         Harness.Pump()
     End Sub
 
-    ''' <summary>Acts as the mouse on the chart at chart value (x, y), moved by (dx, dy) pixels.</summary>
+    ''' <summary>Acts as the mouse on the chart at chart value (x, y), moved by (dx, dy) pixels. No events are
+    ''' pumped after it, so the X pointer of the display cannot move the tooltip before it is read.</summary>
     Private Shared Sub Mouse(ByVal handler As String, ByVal x As Double, ByVal y As Double, Optional ByVal dx As Integer = 0, Optional ByVal dy As Integer = 0)
         Dim c = Main().Chart
         Dim px As Integer = CInt(c.ChartAreas("ChartArea1").AxisX.ValueToPixelPosition(x)) + dx
         Dim py As Integer = CInt(c.ChartAreas("ChartArea1").AxisY.ValueToPixelPosition(y)) + dy
         GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {New MouseEventArgs(MouseButtons.Left, If(handler = "OnMouseDoubleClick", 2, 1), px, py, 0)})
-        Harness.Pump()
+    End Sub
+
+    ''' <summary>Stress/Strain query at (x, 10) on rectangle R1 under Pz = 1000 N and the given My.</summary>
+    Private Shared Function QueryAt(ByVal m_y As String, ByVal x As String) As Stress_Query
+        Harness.Fresh()
+        AddRect("R1", "0", "70")
+        ApplyLoads("1000", m_y)
+        Main().Stress_Strain_Button.PerformClick()
+        Dim s = MAD_Propz.My.MyProject.Forms.Stress_Query
+        s.query_x.Text = x : s.query_y.Text = "10"
+        s.query_calculate.PerformClick()
+        Return s
+    End Function
+
+    ''' <summary>Clicks the chart at each (x, y) pair of chart values in turn.</summary>
+    Private Shared Sub Clicks(ByVal ParamArray xy() As Double)
+        For i As Integer = 0 To xy.Length - 1 Step 2
+            Mouse("OnMouseUp", xy(i), xy(i + 1))
+        Next
+    End Sub
+
+    ''' <summary>On rectangle R1 alone, opens a dimension query from the main form, starts its pick and clicks the corners.</summary>
+    Private Shared Sub Measure(ByVal opener As Button, ByVal start As Button, ByVal ParamArray xy() As Double)
+        Harness.Fresh()
+        AddRect("R1", "0", "70")
+        opener.PerformClick()
+        start.PerformClick()
+        Clicks(xy)
     End Sub
 
     ''' <summary>The chart x value under the pixel nearest to x.</summary>
@@ -56,13 +84,7 @@ Public Class QueriesTests
 
     <Fact>
     Public Sub Stress_query_at_a_typed_point_gives_the_axial_and_bending_stress()
-        Dim f = Harness.Fresh()
-        AddRect("R1", "0", "70")
-        ApplyLoads("1000", "7000")
-        f.Stress_Strain_Button.PerformClick()
-        Dim s = MAD_Propz.My.MyProject.Forms.Stress_Query
-        s.query_x.Text = "10" : s.query_y.Text = "10"
-        s.query_calculate.PerformClick()
+        Dim s = QueryAt("7000", "10")
         Assert.Equal("-1.600e+1", s.query_sigzz.Text)
         Assert.Equal("-2.286e+2", s.query_epszz.Text)
         Harness.CloseOthers()
@@ -70,13 +92,7 @@ Public Class QueriesTests
 
     <Fact>
     Public Sub Stress_query_refuses_a_point_off_the_section()
-        Dim f = Harness.Fresh()
-        AddRect("R1", "0", "70")
-        ApplyLoads("1000", "0")
-        f.Stress_Strain_Button.PerformClick()
-        Dim s = MAD_Propz.My.MyProject.Forms.Stress_Query
-        s.query_x.Text = "15" : s.query_y.Text = "10"
-        s.query_calculate.PerformClick()
+        Dim s = QueryAt("0", "15")
         Assert.Equal({"Entered point does not fall within any shape of the section."}, Harness.Said)
         Assert.Equal("", s.query_sigzz.Text)
         Harness.CloseOthers()
@@ -111,10 +127,7 @@ Public Class QueriesTests
         f.Region_Analysis_Button.PerformClick()
         Dim q = MAD_Propz.My.MyProject.Forms.Shape_Loading_Query
         q.Shape_List_Selection.Text = "Choose Region From Chart"
-        Mouse("OnMouseUp", -0.5, -0.5)
-        Mouse("OnMouseUp", 20.5, -0.5)
-        Mouse("OnMouseUp", 20.5, 20.5)
-        Mouse("OnMouseUp", -0.5, 20.5)
+        Clicks(-0.5, -0.5, 20.5, -0.5, 20.5, 20.5, -0.5, 20.5)
         Mouse("OnMouseDoubleClick", -0.5, 20.5)
         Assert.Equal({"4.000e+2", "1.000e+3", "1.250e+0", "2.500e+0", "3.750e+0", "1.786e+1"}, {q.Area.Text, q.Pz.Text, q.sigzz_min.Text, q.sigzz_avg.Text, q.sigzz_max.Text, q.epszz_avg.Text})
         Assert.InRange(Math.Abs(Val(q.Mx.Text)) + Math.Abs(Val(q.My_.Text)), 0, 0.001)
@@ -123,27 +136,16 @@ Public Class QueriesTests
 
     <Fact>
     Public Sub Distance_between_two_picked_corners()
-        Dim f = Harness.Fresh()
-        AddRect("R1", "0", "70")
-        f.Distance_Button.PerformClick()
         Dim d = MAD_Propz.My.MyProject.Forms.Distance_Query
-        d.New_Distance_Points.PerformClick()
-        Mouse("OnMouseUp", 0, 0)
-        Mouse("OnMouseUp", 10, 20)
+        Measure(Main().Distance_Button, d.New_Distance_Points, 0, 0, 10, 20)
         Assert.Equal({"1.000e+1", "2.000e+1", "2.236e+1"}, {d.dist_delta_x.Text, d.dist_delta_y.Text, d.dist_distance.Text})
         Harness.CloseOthers()
     End Sub
 
     <Fact>
     Public Sub Angle_of_three_picked_corners()
-        Dim f = Harness.Fresh()
-        AddRect("R1", "0", "70")
-        f.Angle_Button.PerformClick()
         Dim a = MAD_Propz.My.MyProject.Forms.Angle_Query
-        a.New_Angle_Points.PerformClick()
-        Mouse("OnMouseUp", 10, 0)
-        Mouse("OnMouseUp", 0, 0)
-        Mouse("OnMouseUp", 0, 20)
+        Measure(Main().Angle_Button, a.New_Angle_Points, 10, 0, 0, 0, 0, 20)
         Assert.Equal("90.0", a.angle_angle.Text)
         Harness.CloseOthers()
     End Sub
