@@ -530,7 +530,7 @@ Module Section_Stresses
                 '
                 ' Grab k'th point on section
                 '
-                sigzz_calc = 1000000 * (sigzz(k) / epszz(k))
+                sigzz_calc = 1000 * (sigzz(k) / epszz(k))
                 '
                 ' Check if calculated
                 ' sigzz is within 1%
@@ -597,7 +597,7 @@ Module Section_Stresses
         ' The load sums had Stress_Adj removed, so it is multiplied back here. That keeps the
         ' average in the same scaled units as the stored sigzz.
         sigzz_avg = (Pz / shape_area) * Stress_Adj
-        epszz_avg = (1000000 * sigzz_avg) / A_shape
+        epszz_avg = (1000 * sigzz_avg) / A_shape
 
         '
         ' Update labels on form.
