@@ -74,7 +74,13 @@ Public Module Harness
                     CType(owner, FolderBrowserDialog).SelectedPath = Replies.Dequeue()
                 ElseIf TypeOf owner Is FileDialog Then
                     CType(owner, FileDialog).FileName = Replies.Dequeue()
-                    GetType(FileDialog).GetMethod("OnFileOk", Hidden).Invoke(owner, New Object() {New ComponentModel.CancelEventArgs})
+                    ' A timer does not tick again while its handler runs: a spare one answers the
+                    ' dialogs that the program's FileOk handler raises.
+                    Using spare As New Timer With {.Interval = 50}
+                        AddHandler spare.Tick, AddressOf Watch_Tick
+                        spare.Start()
+                        GetType(FileDialog).GetMethod("OnFileOk", Hidden).Invoke(owner, New Object() {New ComponentModel.CancelEventArgs})
+                    End Using
                 End If
                 box.DialogResult = DialogResult.OK
             ElseIf box.GetType() Is GetType(Form) AndAlso box.Controls.OfType(Of TextBox)().Any() Then
