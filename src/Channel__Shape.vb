@@ -543,7 +543,7 @@ Public Class Channel__Shape
                 sect_props(num_shapes, 15) = 0
             End If
         Else
-            sect_props(num_shapes, 15) = 28.647889789276146 * Math.Tan(2 * EIxy / (EIyy - EIxx))
+            sect_props(num_shapes, 15) = 28.647889789276146 * Math.Atan(2 * EIxy / (EIyy - EIxx))
         End If
 
         sect_props(num_shapes, 16) = CDbl(shear_modulus.Text)
@@ -718,11 +718,11 @@ Public Class Channel__Shape
         Section_Stresses.clear_batch_results()
 
         If flip_x_check.Checked Then
-            Shape_Modify.flip_shape(shape_name.Text, x0, y0, "Vertical")
+            Shape_Modify.flip_shape(shape_name.Text, Val(shape_x1.Text), Val(shape_y1.Text), "Vertical")
         End If
 
         If flip_y_check.Checked Then
-            Shape_Modify.flip_shape(shape_name.Text, x0, y0, "Horizontal")
+            Shape_Modify.flip_shape(shape_name.Text, Val(shape_x1.Text), Val(shape_y1.Text), "Horizontal")
         End If
 
         ' These checks need the series on the chart, so they run last. A failing shape is removed

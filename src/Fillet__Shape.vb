@@ -210,6 +210,7 @@ Public Class Fillet__Shape
             ' Coincident points give a zero leg length and no arc to draw.
             If centroid_x = x_fold And centroid_y = y_fold Then
                 MsgBox("Points 1 and 2 cannnot be coincident.", MsgBoxStyle.Exclamation)
+                num_shapes = num_shapes - 1
                 shape_x1.Focus()
                 Return
             End If

@@ -377,10 +377,11 @@ Public Class Hat__Shape
 
             tmp = draw_arc_3points(pi, pj, x3, y3, x4, y4, 10)
 
-            For np = 2 To UBound(tmp)
-                xvals(np, 1) = tmp(np, 1)
-                xvals(np, 2) = tmp(np, 2)
-            Next np
+            For i = 1 To UBound(tmp)
+                xvals(np + i, 1) = tmp(i, 1)
+                xvals(np + i, 2) = tmp(i, 2)
+            Next i
+            np = np + i
 
         ElseIf shape_r2.Text = "No Radius" Then
 
@@ -849,7 +850,7 @@ Public Class Hat__Shape
                 sect_props(num_shapes, 15) = 0
             End If
         Else
-            sect_props(num_shapes, 15) = 28.647889789276146 * Math.Tan((2 * Ixyt) / (Iyyt - Ixxt)) 'degrees (array j4600 in mathcad)
+            sect_props(num_shapes, 15) = 28.647889789276146 * Math.Atan((2 * Ixyt) / (Iyyt - Ixxt)) 'degrees (array j4600 in mathcad)
         End If
 
         '------set material specific properties-----

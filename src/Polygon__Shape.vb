@@ -363,7 +363,7 @@ Public Class Polygon__Shape
         shape_max_x(num_shapes) = xcoords.Max
 
         'Add shear modulus, Poisson ratio, and form factor
-        sect_props(num_shapes, 15) = 0
+        update_shape_propz(shape_name.Text) 'principal angle (column 15) as after any move
         sect_props(num_shapes, 16) = CDbl(shear_modulus.Text)
         sect_props(num_shapes, 17) = CDbl(nu.Text)
         sect_props(num_shapes, 18) = 0 'Zero form factor for polygon
@@ -606,7 +606,7 @@ Public Class Polygon__Shape
     End Sub
 
     ''' <summary>
-    ''' Loads one x,y pair per line into points_table. Every rejection except a malformed line
+    ''' Loads one x,y pair per line into points_table. Every rejection, a malformed line too,
     ''' restores the 300 blank numbered rows before exiting.
     ''' </summary>
     Private Sub OpenFileDialog1_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
@@ -644,79 +644,39 @@ Public Class Polygon__Shape
                             ' The reported line number is the count of rows imported so far plus
                             ' one.
                             MsgBox("Line " & points_table.Rows.Count + 1 & " of file contains more than 2 values. Please correct and re-import file.")
-                            points_table.Rows.Clear()
-                            Dim i As Integer
-                            For i = 0 To 299
-                                points_table.Rows.Add()
-                                points_table.Rows(i).Cells(0).Value = i + 1
-                            Next
+                            blank_points_table()
                             Exit Sub
                         ElseIf currentRow.Count < 2 Then
                             MsgBox("Line " & points_table.Rows.Count + 1 & " of file contains less than 2 values. Please correct and re-import file.")
-                            points_table.Rows.Clear()
-                            Dim i As Integer
-                            For i = 0 To 299
-                                points_table.Rows.Add()
-                                points_table.Rows(i).Cells(0).Value = i + 1
-                            Next
+                            blank_points_table()
                             Exit Sub
                         Else
                             ' An empty field fails the IsNumeric test that follows, so blank
                             ' values are still rejected.
                             If currentRow(0) Is Nothing Then
                                 MsgBox("x coordinate of point " & points_table.Rows.Count + 1 & " is blank. Please correct and re-import file.", MsgBoxStyle.Exclamation)
-                                points_table.Rows.Clear()
-                                Dim i As Integer
-                                For i = 0 To 299
-                                    points_table.Rows.Add()
-                                    points_table.Rows(i).Cells(0).Value = i + 1
-                                Next
+                                blank_points_table()
                                 Exit Sub
                             ElseIf Not IsNumeric(currentRow(0)) Then
                                 MsgBox("x coordinate of point " & points_table.Rows.Count + 1 & " is not a number. Please correct and re-import file.", MsgBoxStyle.Exclamation)
-                                points_table.Rows.Clear()
-                                Dim i As Integer
-                                For i = 0 To 299
-                                    points_table.Rows.Add()
-                                    points_table.Rows(i).Cells(0).Value = i + 1
-                                Next
+                                blank_points_table()
                                 Exit Sub
                             ElseIf currentRow(0) > 1 * 10 ^ 10 Or currentRow(0) < -1 * 10 ^ 10 Then
                                 MsgBox("Please do not enter coordinate values greater than 1e10 or less than -1e10. Please modify file and re-import.", MsgBoxStyle.Exclamation)
-                                points_table.Rows.Clear()
-                                Dim i As Integer
-                                For i = 0 To 299
-                                    points_table.Rows.Add()
-                                    points_table.Rows(i).Cells(0).Value = i + 1
-                                Next
+                                blank_points_table()
                                 Exit Sub
                             End If
                             If currentRow(1) Is Nothing Then
                                 MsgBox("y coordinate of point " & points_table.Rows.Count + 1 & " is blank. Please correct and re-import file.", MsgBoxStyle.Exclamation)
-                                points_table.Rows.Clear()
-                                Dim i As Integer
-                                For i = 0 To 299
-                                    points_table.Rows.Add()
-                                    points_table.Rows(i).Cells(0).Value = i + 1
-                                Next
+                                blank_points_table()
                                 Exit Sub
                             ElseIf Not IsNumeric(currentRow(1)) Then
                                 MsgBox("y coordinate of point " & points_table.Rows.Count + 1 & " is not a number. Please correct and re-import file.", MsgBoxStyle.Exclamation)
-                                points_table.Rows.Clear()
-                                Dim i As Integer
-                                For i = 0 To 299
-                                    points_table.Rows.Add()
-                                    points_table.Rows(i).Cells(0).Value = i + 1
-                                Next
+                                blank_points_table()
                                 Exit Sub
                             ElseIf currentRow(1) > 1 * 10 ^ 10 Or currentRow(1) < -1 * 10 ^ 10 Then
                                 MsgBox("Please do not enter coordinate values greater than 1e10 or less than -1e10. Please modify file and re-import.", MsgBoxStyle.Exclamation)
-                                points_table.Rows.Clear()
-                                Dim i As Integer
-                                For i = 0 To 299
-                                    points_table.Rows.Add()
-                                    points_table.Rows(i).Cells(0).Value = i + 1
-                                Next
+                                blank_points_table()
                                 Exit Sub
                             End If
                             num_pts = num_pts + 1
@@ -735,7 +695,7 @@ Public Class Polygon__Shape
                         End If
                     Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
                         MsgBox("File format not valid. Please correct and re-open file.")
-                        points_table.Rows.Clear()
+                        blank_points_table()
                         Exit Sub
                     Finally
                     End Try
@@ -745,6 +705,15 @@ Public Class Polygon__Shape
 
         End If
 
+    End Sub
+
+    ''' <summary>The 300 blank numbered rows the table is given for entry.</summary>
+    Private Sub blank_points_table()
+        points_table.Rows.Clear()
+        For i As Integer = 0 To 299
+            points_table.Rows.Add()
+            points_table.Rows(i).Cells(0).Value = i + 1
+        Next
     End Sub
 
     Private Sub modulus_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles modulus.SelectedIndexChanged

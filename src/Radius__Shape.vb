@@ -269,6 +269,7 @@ Public Class Radius__Shape
 
         If xback = xontop And yback = yontop Then
             MsgBox("Points 1 and 2 cannnot be coincident.", MsgBoxStyle.Exclamation)
+            num_shapes = num_shapes - 1
             shape_x1.Focus()
             Exit Sub
         End If
