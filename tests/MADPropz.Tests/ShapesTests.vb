@@ -44,6 +44,16 @@ Public Class ShapesTests
         Assert.InRange(Num(name), expected - Math.Abs(expected) * rel, expected + Math.Abs(expected) * rel)
     End Sub
 
+    ''' <summary>
+    ''' On an empty section, the template behind the main-form button, filled and OK'd in
+    ''' Aluminum, shows these Area, xbar, ybar, Ix, Iy, Ixy, theta and Sx.
+    ''' </summary>
+    Private Shared Sub Shows(ByVal button As Func(Of MAD_Propz.MAD_Propz, Button), ByVal form As Func(Of Form), ByVal fields As String, ByVal expected As String)
+        Dim m = Harness.Fresh()
+        Add(button(m), form(), "shape_name=S1;color_list=black;shape_x1=0;shape_y1=0;" & fields)
+        Assert.Equal(expected, Panel("Area", "xbar", "ybar", "Ixavg", "Iyavg", "Ixyavg", "theta", "Sx"))
+    End Sub
+
     ''' <summary>One shape's principal angle as the Shape Propz form shows it.</summary>
     Private Shared Function ShapeAngle(ByVal name As String) As String
         F.MAD_Propz.Shape_Propz_Button.PerformClick()
@@ -83,10 +93,43 @@ Public Class ShapesTests
 
     <Fact>
     Public Sub Triangle_base_12_height_9()
-        Dim m = Harness.Fresh()
-        Add(m.Tri_Shape, F.Triangular_Shape, "shape_name=T1;color_list=blue;shape_x1=0;shape_y1=0;d1=12;d2=9;theta=0")
-        ' A = bh/2, centroid (b/2, h/3), Ix = bh^3/36, Iy = hb^3/48 (isosceles)
-        Assert.Equal("5.400e+1 6.000e+0 3.000e+0 2.430e+2 3.240e+2 0.000e+0", Panel("Area", "xbar", "ybar", "Ixavg", "Iyavg", "Ixyavg"))
+        ' A = bh/2, centroid (b/2, h/3), Ix = bh^3/36, Iy = hb^3/48 (isosceles), Sx = Ix/(2h/3)
+        Shows(Function(m) m.Tri_Shape, Function() F.Triangular_Shape, "d1=12;d2=9;theta=0", "5.400e+1 6.000e+0 3.000e+0 2.430e+2 3.240e+2 0.000e+0 0.000e+0 4.050e+1")
+    End Sub
+
+    <Fact>
+    Public Sub Angle_legs_10_and_8()
+        ' Plates 1x10 and 7x2, as the polygon L below: theta = atan(2*(-93.33)/(151.33 - 181.33))/2
+        Shows(Function(m) m.Angle_Shape, Function() F.Angle__Shape, "shape_L1=10;shape_L2=8;shape_t1=1;shape_t2=2;shape_r1=No Radius;shape_r2=No Radius;theta=90;theta_global=0",
+              "2.400e+1 2.833e+0 2.667e+0 1.813e+2 1.513e+2 -9.333e+1 4.043e+1 2.473e+1")
+    End Sub
+
+    <Fact>
+    Public Sub C_section_from_its_plates()
+        ' Bottom flange 0..6 x 0..2, web 0..1 x 2..7, top flange 0..4 x 7..10
+        Shows(Function(m) m.C_Shape, Function() F.C__Shape, "shape_L1=10;shape_L2=6;shape_L3=4;shape_t1=1;shape_t2=2;shape_t3=3;shape_r1=No Radius;shape_r2=No Radius;shape_r3=No Radius;shape_r4=No Radius;theta_global=0",
+              "2.900e+1 2.155e+0 4.707e+0 3.612e+2 7.497e+1 -4.293e+1 8.350e+0 6.824e+1")
+    End Sub
+
+    <Fact>
+    Public Sub Z_section_from_its_plates()
+        ' Bottom flange 0..6 x 0..2, web 0..1 x 2..7, top flange -3..1 x 7..10
+        Shows(Function(m) m.Z_Shape, Function() F.Z__Shape, "shape_L1=10;shape_L2=6;shape_L3=4;shape_t1=1;shape_t2=2;shape_t3=3;shape_r1=No Radius;shape_r2=No Radius;shape_r3=No Radius;shape_r4=No Radius;theta_global=0",
+              "2.900e+1 9.138e-1 4.707e+0 3.612e+2 1.495e+2 -1.795e+2 2.973e+1 6.824e+1")
+    End Sub
+
+    <Fact>
+    Public Sub T_section_from_its_plates()
+        ' Flange -3..3 x 0..2, web -0.5..0.5 x 2..10
+        Shows(Function(m) m.T_Shape, Function() F.T__Shape, "shape_L1=10;shape_L2=6;shape_t1=1;shape_t2=2;shape_r1=No Radius;theta_global=0",
+              "2.000e+1 0.000e+0 3.000e+0 1.667e+2 3.667e+1 0.000e+0 0.000e+0 2.381e+1")
+    End Sub
+
+    <Fact>
+    Public Sub I_section_from_its_plates()
+        ' Flanges -3..3 x 0..2 and -2..2 x 7..10, web -0.5..0.5 x 2..7
+        Shows(Function(m) m.I_Shape, Function() F.I__Shape, "shape_L1=10;shape_L2=6;shape_L3=4;shape_t1=1;shape_t2=2;shape_t3=3;shape_r1=No Radius;shape_r2=No Radius;theta_global=0",
+              "2.900e+1 0.000e+0 4.707e+0 3.612e+2 5.242e+1 0.000e+0 0.000e+0 6.824e+1")
     End Sub
 
     <Fact>
@@ -126,46 +169,6 @@ Public Class ShapesTests
         ' = 7.022 from the centre, Ix = pi (R^4 - r^4)/16 - A d^2 = 404.0, Ixy = (R^4 - r^4)/8 - A d^2 = -362.0
         Near(34.56, "Area", 0.01) : Near(2.978, "xbar", 0.01) : Near(2.978, "ybar", 0.01)
         Near(404.0, "Ixavg", 0.01) : Near(-362.0, "Ixyavg", 0.01)
-    End Sub
-
-    <Fact>
-    Public Sub Angle_legs_10_and_8()
-        Dim m = Harness.Fresh()
-        Add(m.Angle_Shape, F.Angle__Shape, "shape_name=A1;color_list=black;shape_x1=0;shape_y1=0;shape_L1=10;shape_L2=8;shape_t1=1;shape_t2=2;shape_r1=No Radius;shape_r2=No Radius;theta=90;theta_global=0")
-        ' Plates 1x10 and 7x2, as the polygon L above
-        Assert.Equal("2.400e+1 2.833e+0 2.667e+0 1.813e+2 1.513e+2 -9.333e+1 4.043e+1", Panel("Area", "xbar", "ybar", "Ixavg", "Iyavg", "Ixyavg", "theta"))
-    End Sub
-
-    <Fact>
-    Public Sub C_section_from_its_plates()
-        Dim m = Harness.Fresh()
-        Add(m.C_Shape, F.C__Shape, "shape_name=C1;color_list=black;shape_x1=0;shape_y1=0;shape_L1=10;shape_L2=6;shape_L3=4;shape_t1=1;shape_t2=2;shape_t3=3;shape_r1=No Radius;shape_r2=No Radius;shape_r3=No Radius;shape_r4=No Radius;theta_global=0")
-        ' Flanges 6x2 and 4x3, web 1x5
-        Assert.Equal("2.900e+1 2.155e+0 4.707e+0 3.612e+2 7.497e+1 -4.293e+1 8.350e+0", Panel("Area", "xbar", "ybar", "Ixavg", "Iyavg", "Ixyavg", "theta"))
-    End Sub
-
-    <Fact>
-    Public Sub Z_section_from_its_plates()
-        Dim m = Harness.Fresh()
-        Add(m.Z_Shape, F.Z__Shape, "shape_name=Z1;color_list=black;shape_x1=0;shape_y1=0;shape_L1=10;shape_L2=6;shape_L3=4;shape_t1=1;shape_t2=2;shape_t3=3;shape_r1=No Radius;shape_r2=No Radius;shape_r3=No Radius;shape_r4=No Radius;theta_global=0")
-        ' Bottom flange 0..6 x 0..2, web 0..1 x 2..7, top flange -3..1 x 7..10
-        Assert.Equal("2.900e+1 9.138e-1 4.707e+0 3.612e+2 1.495e+2 -1.795e+2 2.973e+1", Panel("Area", "xbar", "ybar", "Ixavg", "Iyavg", "Ixyavg", "theta"))
-    End Sub
-
-    <Fact>
-    Public Sub T_section_from_its_plates()
-        Dim m = Harness.Fresh()
-        Add(m.T_Shape, F.T__Shape, "shape_name=T1;color_list=black;shape_x1=0;shape_y1=0;shape_L1=10;shape_L2=6;shape_t1=1;shape_t2=2;shape_r1=No Radius;theta_global=0")
-        ' Flange 6x2, web 1x8
-        Assert.Equal("2.000e+1 0.000e+0 3.000e+0 1.667e+2 3.667e+1 0.000e+0 2.381e+1", Panel("Area", "xbar", "ybar", "Ixavg", "Iyavg", "Ixyavg", "Sx"))
-    End Sub
-
-    <Fact>
-    Public Sub I_section_from_its_plates()
-        Dim m = Harness.Fresh()
-        Add(m.I_Shape, F.I__Shape, "shape_name=I1;color_list=black;shape_x1=0;shape_y1=0;shape_L1=10;shape_L2=6;shape_L3=4;shape_t1=1;shape_t2=2;shape_t3=3;shape_r1=No Radius;shape_r2=No Radius;theta_global=0")
-        ' Flanges 6x2 and 4x3, web 1x5
-        Assert.Equal("2.900e+1 0.000e+0 4.707e+0 3.612e+2 5.242e+1 0.000e+0 6.824e+1", Panel("Area", "xbar", "ybar", "Ixavg", "Iyavg", "Ixyavg", "Sx"))
     End Sub
 
     <Fact>
