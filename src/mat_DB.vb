@@ -374,7 +374,7 @@ Public Class mat_DB
                                 Compo_DB.Rows(r1).Cells(12).Value = "Check Data"
                                 Compo_DB.Rows(r1).Cells(13).Value = "Check Data"
                                 Compo_DB.Rows(r1).Cells(14).Value = "Check Data"
-                                Return
+                                GoTo next_compo_row
                             End If
                         End If
                     Next
@@ -421,6 +421,7 @@ Public Class mat_DB
 
                 MsgBox("Unknown error calculating composite properties.", MsgBoxStyle.Exclamation)
             End Try
+next_compo_row:
         Next
 
         Compo_DB.ClearSelection()
@@ -516,6 +517,7 @@ Public Class mat_DB
     End Sub
 
     Private Sub Compo_DB_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Compo_DB.CellEndEdit
+        update_ROW_compo_propz()
     End Sub
 
     Private Sub Compo_DB_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles Compo_DB.CellValidating
@@ -886,7 +888,7 @@ Public Class mat_DB
                 ' Append commits first and then writes from grid row num_materials (and row
                 ' num_composites for composites).
                 If check_and_commit() = False Then
-                    Return
+                    GoTo copyback_and_return
                 End If
                 m = num_materials
                 n = num_composites
