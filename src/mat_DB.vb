@@ -520,6 +520,10 @@ next_compo_row:
         update_ROW_compo_propz()
     End Sub
 
+    Private Sub Homo_DB_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Homo_DB.CellEndEdit
+        If e.ColumnIndex > 1 Then update_ALL_compo_propz()
+    End Sub
+
     Private Sub Compo_DB_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles Compo_DB.CellValidating
 
     End Sub

@@ -6,7 +6,10 @@ Imports System.Reflection
 ''' </summary>
 Public Class MaterialsTests
 
-    ''' <summary>Types a value into a grid cell (or picks it in a combo cell) and commits the edit.</summary>
+    ''' <summary>
+    ''' Types a value into a grid cell (or picks it in a combo cell) and commits the edit by moving
+    ''' to the cell below, as Enter does.
+    ''' </summary>
     Private Shared Sub Type(ByVal g As DataGridView, ByVal r As Integer, ByVal c As Integer, ByVal v As String)
         g.CurrentCell = g.Rows(r).Cells(c)
         g.BeginEdit(True)
@@ -15,7 +18,7 @@ Public Class MaterialsTests
         Else
             g.EditingControl.Text = v
         End If
-        g.EndEdit()
+        GetType(DataGridView).GetMethod("ProcessDataGridViewKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, New Object() {New KeyEventArgs(Keys.Enter)})
         Harness.Pump()
     End Sub
 
@@ -99,6 +102,21 @@ Public Class MaterialsTests
                 Harness.Pump()
                 Assert.Equal("4.000e+1", f.Propz_Row_2.Controls("Eavg_value").Text)
                 Assert.Equal("2.667e+5", f.Propz_Row_2.Controls("EIx_value").Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Editing_a_ply_material_recomputes_the_laminates_made_of_it()
+        Harness.Fresh()
+        Keeping(
+            Sub()
+                Dim d = Open()
+                ' AS4/3501-6 made isotropic (G = 130 / 2.6 = 50): every angle mix gives the ply's constants.
+                Dim mat = {"130", "130", "50", "0.3"}
+                For c = 2 To 5 : Type(d.Homo_DB, 3, c, mat(c - 2)) : Next
+                For r = 0 To 2
+                    Assert.EndsWith("1.3000e+2|1.3000e+2|5.0000e+1|3.0000e-1", Row(d.Compo_DB, r))
+                Next
             End Sub)
     End Sub
 
