@@ -889,13 +889,15 @@ next_compo_row:
                 m = 0
 
             ElseIf dialog_result = DialogResult.No Then
-                ' Append commits first and then writes from grid row num_materials (and row
-                ' num_composites for composites).
+                ' Append commits first and then writes after the last filled grid row, so rows
+                ' left blank above a filled one are not written over it.
                 If check_and_commit() = False Then
                     GoTo copyback_and_return
                 End If
-                m = num_materials
-                n = num_composites
+                m = Homo_DB.RowCount
+                Do While m > 0 AndAlso homo_row_empty(m - 1) : m -= 1 : Loop
+                n = Compo_DB.RowCount
+                Do While n > 0 AndAlso compo_row_empty(n - 1) : n -= 1 : Loop
             Else
                 Compo_DB.AllowUserToAddRows = True
                 Homo_DB.AllowUserToAddRows = True

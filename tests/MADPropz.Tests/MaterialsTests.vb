@@ -194,20 +194,28 @@ Public Class MaterialsTests
     End Sub
 
     <Fact>
-    Public Sub Import_append_refused_by_the_checks_leaves_rows_addable()
+    Public Sub Import_append_keeps_rows_addable_when_refused_and_writes_below_the_last_filled_row()
         Harness.Fresh()
         Keeping(
             Sub()
                 Dim d = Open()
-                Dim path = TempFile("*MAT,metric,X,1,1,1,0.3" & vbCrLf)
-                Type(d.Homo_DB, 5, 2, "40")
+                Dim path = TempFile("*MAT,metric,A1,2,2,2,0.3" & vbCrLf)
+                Type(d.Homo_DB, 7, 2, "1")
+                Harness.Answers.Enqueue(DialogResult.No)
+                d.import.PerformClick()
+                ChooseFile(d.OpenFileDialog2, path)
+                Assert.StartsWith("Data found in material row 8 but no name.", Harness.Said.Last())
+                Assert.True(d.Homo_DB.AllowUserToAddRows)
+                Assert.True(d.Compo_DB.AllowUserToAddRows)
+                ' With rows 6 and 7 left blank, the appended material goes below row 8, not over it.
+                Dim mat = {"Far", "1", "1", "1", "0.3"}
+                For c = 1 To 5 : Type(d.Homo_DB, 7, c, mat(c - 1)) : Next
                 Harness.Answers.Enqueue(DialogResult.No)
                 d.import.PerformClick()
                 ChooseFile(d.OpenFileDialog2, path)
                 IO.File.Delete(path)
-                Assert.StartsWith("Data found in material row 6 but no name.", Harness.Said.Last())
-                Assert.True(d.Homo_DB.AllowUserToAddRows)
-                Assert.True(d.Compo_DB.AllowUserToAddRows)
+                Assert.Equal("Far|1|1|1|0.3", Row(d.Homo_DB, 7))
+                Assert.Equal("A1|2|2|2|0.3", Row(d.Homo_DB, 8))
             End Sub)
     End Sub
 End Class
