@@ -516,6 +516,10 @@ next_compo_row:
 
     End Sub
 
+    ''' <summary>
+    ''' Committing an edit in either grid recomputes the laminate results, as the
+    ''' CurrentCellDirtyStateChanged handlers do where the grid raises that event (Mono never does).
+    ''' </summary>
     Private Sub Compo_DB_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Compo_DB.CellEndEdit
         update_ROW_compo_propz()
     End Sub
