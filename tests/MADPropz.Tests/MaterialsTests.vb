@@ -7,8 +7,8 @@ Imports System.Reflection
 Public Class MaterialsTests
 
     ''' <summary>
-    ''' Types a value into a grid cell (or picks it in a combo cell) and commits the edit by moving
-    ''' to the cell below, as Enter does.
+    ''' Types a value into a grid cell (or picks it in a combo cell) and commits the edit with the
+    ''' Enter key.
     ''' </summary>
     Private Shared Sub Type(ByVal g As DataGridView, ByVal r As Integer, ByVal c As Integer, ByVal v As String)
         g.CurrentCell = g.Rows(r).Cells(c)
