@@ -374,7 +374,7 @@ Public Class mat_DB
                                 Compo_DB.Rows(r1).Cells(12).Value = "Check Data"
                                 Compo_DB.Rows(r1).Cells(13).Value = "Check Data"
                                 Compo_DB.Rows(r1).Cells(14).Value = "Check Data"
-                                Return
+                                GoTo next_compo_row
                             End If
                         End If
                     Next
@@ -421,6 +421,7 @@ Public Class mat_DB
 
                 MsgBox("Unknown error calculating composite properties.", MsgBoxStyle.Exclamation)
             End Try
+next_compo_row:
         Next
 
         Compo_DB.ClearSelection()
@@ -515,7 +516,16 @@ Public Class mat_DB
 
     End Sub
 
+    ''' <summary>
+    ''' Committing an edit in either grid recomputes the laminate results, as the
+    ''' CurrentCellDirtyStateChanged handlers do where the grid raises that event (Mono never does).
+    ''' </summary>
     Private Sub Compo_DB_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Compo_DB.CellEndEdit
+        update_ROW_compo_propz()
+    End Sub
+
+    Private Sub Homo_DB_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Homo_DB.CellEndEdit
+        If e.ColumnIndex > 1 Then update_ALL_compo_propz()
     End Sub
 
     Private Sub Compo_DB_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles Compo_DB.CellValidating
@@ -883,13 +893,15 @@ Public Class mat_DB
                 m = 0
 
             ElseIf dialog_result = DialogResult.No Then
-                ' Append commits first and then writes from grid row num_materials (and row
-                ' num_composites for composites).
+                ' Append commits first and then writes after the last filled grid row, so rows
+                ' left blank above a filled one are not written over it.
                 If check_and_commit() = False Then
-                    Return
+                    GoTo copyback_and_return
                 End If
-                m = num_materials
-                n = num_composites
+                m = Homo_DB.RowCount
+                Do While m > 0 AndAlso homo_row_empty(m - 1) : m -= 1 : Loop
+                n = Compo_DB.RowCount
+                Do While n > 0 AndAlso compo_row_empty(n - 1) : n -= 1 : Loop
             Else
                 Compo_DB.AllowUserToAddRows = True
                 Homo_DB.AllowUserToAddRows = True
