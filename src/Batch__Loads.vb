@@ -342,9 +342,9 @@ Public Class Batch__Loads
                         p_bar.ProgressBar1.Value = line_count
                         line_count += 1
                     Catch ex As MalformedLineException
-                        ' Rows added before the malformed line are kept.
+                        ' Rows added before the malformed line are kept; the progress window is closed below.
                         MsgBox("File format not valid. Please correct and re-open file.")
-                        Exit Sub
+                        Exit While
                     Finally
                     End Try
                 End While
@@ -643,30 +643,33 @@ Public Class Batch__Loads
             batch_results(batch_results_num, 11) = xmax_pt
             batch_results(batch_results_num, 12) = ymax_pt
 
-            bb_sigzz_min = minlong
-            bb_sigzz_min_x = xminlong
-            bb_sigzz_min_y = yminlong
-            bb_sigzz_min_lc = 1
-            bb_sigzz_min_name = batch_names(1)
-            bb_sigzz_max = maxlong
-            bb_sigzz_max_x = xmaxlong
-            bb_sigzz_max_y = ymaxlong
-            bb_sigzz_max_lc = 1
-            bb_sigzz_max_name = batch_names(1)
-            bb_epszz_min = min
-            bb_epszz_min_x = xmin_pt
-            bb_epszz_min_y = ymin_pt
-            bb_epszz_min_lc = 1
-            bb_epszz_min_name = batch_names(1)
-            bb_epszz_max = max
-            bb_epszz_max_x = xmax_pt
-            bb_epszz_max_y = ymax_pt
-            bb_epszz_max_lc = 1
-            bb_epszz_max_name = batch_names(1)
+            ' A fresh batch starts the envelope at case 1; appended cases keep the earlier envelope
+            ' and are compared with it in the loop below.
+            If batch_results_num = 1 Then
+                bb_sigzz_min = minlong
+                bb_sigzz_min_x = xminlong
+                bb_sigzz_min_y = yminlong
+                bb_sigzz_min_lc = 1
+                bb_sigzz_min_name = batch_names(1)
+                bb_sigzz_max = maxlong
+                bb_sigzz_max_x = xmaxlong
+                bb_sigzz_max_y = ymaxlong
+                bb_sigzz_max_lc = 1
+                bb_sigzz_max_name = batch_names(1)
+                bb_epszz_min = min
+                bb_epszz_min_x = xmin_pt
+                bb_epszz_min_y = ymin_pt
+                bb_epszz_min_lc = 1
+                bb_epszz_min_name = batch_names(1)
+                bb_epszz_max = max
+                bb_epszz_max_x = xmax_pt
+                bb_epszz_max_y = ymax_pt
+                bb_epszz_max_lc = 1
+                bb_epszz_max_name = batch_names(1)
+            End If
 
-            ' Moves on to the next case. If the first case was the last one, the loop below does
-            ' not run.
-            batch_results_num += 1
+            ' The loop below starts again at this case, redoing it from the stored nodes so that it
+            ' is compared with the envelope too.
             ' Value may not exceed Maximum (batch_cases); ProgressBar throws
             ' ArgumentOutOfRangeException otherwise.
             If batch_results_num <= batch_cases Then
