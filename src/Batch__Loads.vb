@@ -257,7 +257,7 @@ Public Class Batch__Loads
             Dim line_count As Integer
 
             If batch_cases > 0 Then
-                how = MessageBox.Show("Do you wish to replace the current loadcase data (Yes) or append (No) it with the material data from the imported file?", _
+                how = MessageBox.Show("Do you wish to replace the current loadcase data (Yes) or append (No) it with the loadcase data from the imported file?", _
                                       "Replace or Append?", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
 
                 If how = Windows.Forms.DialogResult.Yes Then
@@ -342,7 +342,7 @@ Public Class Batch__Loads
                         p_bar.ProgressBar1.Value = line_count
                         line_count += 1
                     Catch ex As MalformedLineException
-                        ' Rows added before the malformed line are kept; the progress window is closed below.
+                        ' Rows added before the malformed line are kept; p_bar is closed below.
                         MsgBox("File format not valid. Please correct and re-open file.")
                         Exit While
                     Finally
@@ -643,29 +643,13 @@ Public Class Batch__Loads
             batch_results(batch_results_num, 11) = xmax_pt
             batch_results(batch_results_num, 12) = ymax_pt
 
-            ' A fresh batch starts the envelope at case 1; appended cases keep the earlier envelope
-            ' and are compared with it in the loop below.
+            ' A fresh batch starts the envelope empty; appended cases keep the earlier envelope. Either
+            ' way the loop below compares each new case with it.
             If batch_results_num = 1 Then
-                bb_sigzz_min = minlong
-                bb_sigzz_min_x = xminlong
-                bb_sigzz_min_y = yminlong
-                bb_sigzz_min_lc = 1
-                bb_sigzz_min_name = batch_names(1)
-                bb_sigzz_max = maxlong
-                bb_sigzz_max_x = xmaxlong
-                bb_sigzz_max_y = ymaxlong
-                bb_sigzz_max_lc = 1
-                bb_sigzz_max_name = batch_names(1)
-                bb_epszz_min = min
-                bb_epszz_min_x = xmin_pt
-                bb_epszz_min_y = ymin_pt
-                bb_epszz_min_lc = 1
-                bb_epszz_min_name = batch_names(1)
-                bb_epszz_max = max
-                bb_epszz_max_x = xmax_pt
-                bb_epszz_max_y = ymax_pt
-                bb_epszz_max_lc = 1
-                bb_epszz_max_name = batch_names(1)
+                bb_sigzz_min = 1.0E+15
+                bb_sigzz_max = -1.0E+15
+                bb_epszz_min = 1.0E+15
+                bb_epszz_max = -1.0E+15
             End If
 
             ' The loop below starts again at this case, redoing it from the stored nodes so that it
