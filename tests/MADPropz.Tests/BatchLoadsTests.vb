@@ -42,30 +42,14 @@ Public Class BatchLoadsTests
         Return b
     End Function
 
-    ''' <summary>
-    ''' Imports the lines through the Import button. FileOk runs inside the harness timer's tick,
-    ''' which Mono does not enter again while a message box from FileOk waits, so those boxes are
-    ''' answered here the same way: text to Harness.Said, answer from Harness.Answers.
-    ''' </summary>
+    ''' <summary>Imports the lines through the Import button.</summary>
     Private Shared Sub Import(b As MAD_Propz.Batch__Loads, ParamArray lines() As String)
         Dim csv = Path.Combine(Path.GetTempPath(), "issue7-batch.csv")
         File.WriteAllLines(csv, lines)
-        Dim inner As New Timer With {.Interval = 50}
-        AddHandler inner.Tick,
-            Sub(s, e)
-                Dim open = Application.OpenForms.Cast(Of Form)().ToList()
-                If Not open.Any(Function(o) o.Modal AndAlso o.GetType().Name = "DialogForm") Then Return
-                For Each box In open.Where(Function(o) o.Modal AndAlso o.GetType().Name = "MessageBoxForm")
-                    Harness.Said.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
-                    box.DialogResult = If(Harness.Answers.Count > 0, Harness.Answers.Dequeue(), DialogResult.OK)
-                Next
-            End Sub
         Harness.Replies.Enqueue(csv)
-        inner.Start()
         Try
             b.import.PerformClick()
         Finally
-            inner.Dispose()
             File.Delete(csv)
         End Try
     End Sub

@@ -22,17 +22,6 @@ Public Class MaterialsTests
         Harness.Pump()
     End Sub
 
-    ''' <summary>
-    ''' Answers the file dialog the window has just shown (and Harness cancelled) with a path, as its
-    ''' OK does; raised here rather than from the Harness timer, so the message boxes that the
-    ''' handler shows are answered.
-    ''' </summary>
-    Private Shared Sub ChooseFile(ByVal dlg As FileDialog, ByVal path As String)
-        dlg.FileName = path
-        GetType(FileDialog).GetMethod("OnFileOk", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dlg, New Object() {New ComponentModel.CancelEventArgs})
-        Harness.Pump()
-    End Sub
-
     Private Shared Function Row(ByVal g As DataGridView, ByVal r As Integer) As String
         Dim s = ""
         For c = 1 To g.ColumnCount - 1 : s &= "|" & CStr(g.Rows(r).Cells(c).Value) : Next
@@ -130,8 +119,8 @@ Public Class MaterialsTests
                 IO.File.Delete(path)
                 Dim before = Enumerable.Range(0, 5).Select(Function(i) Row(d.Homo_DB, i)).ToList()
                 Dim compo = Row(d.Compo_DB, 0)
+                Harness.Replies.Enqueue(path)
                 d.export.PerformClick()
-                ChooseFile(d.OpenFileDialog1, path)
                 Assert.Contains("successfully created", Harness.Said.Last())
                 ' Spoil a row, then replace the tables with the file plus two english lines
                 ' (1 Msi = 6.895 GPa; v12 has no unit).
@@ -139,8 +128,8 @@ Public Class MaterialsTests
                 IO.File.AppendAllText(path, "*MAT,english,Eng,10,5,2,0.3" & vbCrLf &
                                       "*COMPO,english,EL,Eng,0,45,-45,90,1,0,0,0,10,5,2,0.3" & vbCrLf)
                 Harness.Answers.Enqueue(DialogResult.Yes)
+                Harness.Replies.Enqueue(path)
                 d.import.PerformClick()
-                ChooseFile(d.OpenFileDialog2, path)
                 IO.File.Delete(path)
                 Assert.Equal(before, Enumerable.Range(0, 5).Select(Function(i) Row(d.Homo_DB, i)).ToList())
                 Assert.Equal(compo, Row(d.Compo_DB, 0))
@@ -166,8 +155,8 @@ Public Class MaterialsTests
                 Assert.Equal(5, Global_Variables.num_materials)
                 Dim path = TempFile("*COMPO,metric,C1,Nope,0,45,-45,90,1,0,0,0,1,1,1,0.3" & vbCrLf)
                 Harness.Answers.Enqueue(DialogResult.Yes)
+                Harness.Replies.Enqueue(path)
                 d.import.PerformClick()
-                ChooseFile(d.OpenFileDialog2, path)
                 IO.File.Delete(path)
                 Assert.Contains("references a ply material which does not exist", Harness.Said.Last())
                 Assert.True(Text_Functions.IsNullOrWhiteSpace(d.Compo_DB.Rows(0).Cells(1).Value))
@@ -185,8 +174,8 @@ Public Class MaterialsTests
                                     "*COMPO,metric,C1,Bad,0,45,-45,90,1,0,0,0,1,1,1,0.3" & vbCrLf &
                                     "*COMPO,metric,C2,AS4,0,45,-45,90,2,2,2,2,1,1,1,0.3" & vbCrLf)
                 Harness.Answers.Enqueue(DialogResult.Yes)
+                Harness.Replies.Enqueue(path)
                 d.import.PerformClick()
-                ChooseFile(d.OpenFileDialog2, path)
                 IO.File.Delete(path)
                 Assert.Equal("Check Data", d.Compo_DB.Rows(0).Cells(11).Value)
                 Assert.Equal("C2|AS4|0|45|-45|90|2|2|2|2|5.7413e+1|5.7413e+1|2.1952e+1|3.0769e-1", Row(d.Compo_DB, 1))
@@ -202,8 +191,8 @@ Public Class MaterialsTests
                 Dim path = TempFile("*MAT,metric,A1,2,2,2,0.3" & vbCrLf)
                 Type(d.Homo_DB, 7, 2, "1")
                 Harness.Answers.Enqueue(DialogResult.No)
+                Harness.Replies.Enqueue(path)
                 d.import.PerformClick()
-                ChooseFile(d.OpenFileDialog2, path)
                 Assert.StartsWith("Data found in material row 8 but no name.", Harness.Said.Last())
                 Assert.True(d.Homo_DB.AllowUserToAddRows)
                 Assert.True(d.Compo_DB.AllowUserToAddRows)
@@ -211,8 +200,8 @@ Public Class MaterialsTests
                 Dim mat = {"Far", "1", "1", "1", "0.3"}
                 For c = 1 To 5 : Type(d.Homo_DB, 7, c, mat(c - 1)) : Next
                 Harness.Answers.Enqueue(DialogResult.No)
+                Harness.Replies.Enqueue(path)
                 d.import.PerformClick()
-                ChooseFile(d.OpenFileDialog2, path)
                 IO.File.Delete(path)
                 Assert.Equal("Far|1|1|1|0.3", Row(d.Homo_DB, 7))
                 Assert.Equal("A1|2|2|2|0.3", Row(d.Homo_DB, 8))

@@ -251,12 +251,9 @@ Public Class ShapesTests
             IO.File.WriteAllText(file, "0,0" & vbLf & """1,2" & vbLf)
             m.Polygon_Shape.PerformClick()
             Harness.Pump()
-            ' The file is taken as the Import button's dialog hands it on (FileOk), outside the
-            ' harness's timer so that the messages the import raises get their answers.
-            Dim dialog As OpenFileDialog = F.Polygon__Shape.OpenFileDialog1
-            dialog.FileName = file
+            Harness.Replies.Enqueue(file)
             Harness.Answers.Enqueue(DialogResult.Yes)
-            GetType(FileDialog).GetMethod("OnFileOk", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dialog, {New ComponentModel.CancelEventArgs})
+            F.Polygon__Shape.Import_File_Button.PerformClick()
             F.Polygon__Shape.shape_name.Text = "P1" : F.Polygon__Shape.color_list.Text = "black"
             F.Polygon__Shape.modulus.Text = "70" : F.Polygon__Shape.shear_modulus.Text = "26" : F.Polygon__Shape.nu.Text = "0.35"
             F.Polygon__Shape.ok.PerformClick()
