@@ -21,15 +21,7 @@ Public Class BatchLoadsTests
         ' Closed first, as its Cancel does: closing the toolbox before it would bring a new toolbox up.
         If Application.OpenForms.OfType(Of MAD_Propz.Batch__Loads)().Any() Then MAD_Propz.My.MyProject.Forms.Batch__Loads.Close()
         Dim f = Harness.Fresh()
-        If withShape Then
-            f.Rect_Shape.PerformClick()
-            Dim r = MAD_Propz.My.MyProject.Forms.Rectangular_Section
-            r.shape_name.Text = "R1" : r.color_list.Text = "Black"
-            r.shape_x1.Text = "0" : r.shape_y1.Text = "0" : r.d1.Text = "10" : r.d2.Text = "20" : r.theta.Text = "0"
-            r.modulus.SelectedIndex = 0 : r.shear_modulus.SelectedIndex = 0 : r.nu.SelectedIndex = 0
-            Harness.Pump()
-            r.ok.PerformClick()
-        End If
+        If withShape Then Harness.AddRect("R1", "0", "0", "10", "20")
         f.Loads_Toolbox_Launch.PerformClick()
         MAD_Propz.My.MyProject.Forms.Loads_Toolbox.Batch_LC_Button.PerformClick()
         Dim b = MAD_Propz.My.MyProject.Forms.Batch__Loads

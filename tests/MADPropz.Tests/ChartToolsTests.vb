@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Windows.Forms.DataVisualization.Charting
 Imports MAD_Propz.Global_Variables
 
@@ -18,13 +17,7 @@ Public Class ChartToolsTests
     End Function
 
     Private Shared Sub Rect(ByVal f As MAD_Propz.MAD_Propz, ByVal name As String, ByVal x1 As String, ByVal colour As String)
-        f.Rect_Shape.PerformClick()
-        Dim r = MAD_Propz.My.MyProject.Forms.Rectangular_Section
-        r.shape_name.Text = name : r.color_list.Text = colour
-        r.shape_x1.Text = x1 : r.shape_y1.Text = "0" : r.d1.Text = "10" : r.d2.Text = "20" : r.theta.Text = "0"
-        r.modulus.SelectedIndex = 0 : r.shear_modulus.SelectedIndex = 0 : r.nu.SelectedIndex = 0
-        Harness.Pump()
-        r.ok.PerformClick()
+        Harness.AddRect(name, x1, "0", "10", "20", colour)
     End Sub
 
     ''' <summary>An angle: legs 100 (up) and 60 (along x), 10 thick, corner at (0, 0).</summary>
@@ -67,16 +60,6 @@ Public Class ChartToolsTests
             f.Point_Picking_Cancel.PerformClick()
             If coord_sys_toggle <> was Then f.Coord_sys.PerformClick()
         End Try
-    End Sub
-
-    Private Shared Function Mouse(ByVal f As MAD_Propz.MAD_Propz, ByVal x As Double, ByVal y As Double, ByVal clicks As Integer) As MouseEventArgs
-        Dim px As Integer = CInt(Axes(f).AxisX.ValueToPixelPosition(x))
-        Dim py As Integer = CInt(Axes(f).AxisY.ValueToPixelPosition(y))
-        Return New MouseEventArgs(MouseButtons.Left, clicks, px, py, 0)
-    End Function
-
-    Private Shared Sub Raise(ByVal f As MAD_Propz.MAD_Propz, ByVal name As String, ByVal e As MouseEventArgs)
-        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.Chart, New Object() {e})
     End Sub
 
     <Fact>
@@ -274,9 +257,9 @@ Public Class ChartToolsTests
     <Fact>
     Public Sub Mouse_wheel_zooms_in_forward_and_out_back()
         WithTools(Sub(f)
-                      Raise(f, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 100, 100, 120))
+                      Harness.ChartMouse("OnMouseWheel", 0, 0, MouseButtons.None, delta:=120)
                       AssertAxes(f, -7.32 + 0.9856, 17.32 - 0.9856, -1 + 0.88, 21 - 0.88)
-                      Raise(f, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 100, 100, -120))
+                      Harness.ChartMouse("OnMouseWheel", 0, 0, MouseButtons.None, delta:=-120)
                       Assert.True(Axes(f).AxisX.Maximum > 17.32 - 0.9856)
                   End Sub)
     End Sub
@@ -298,7 +281,7 @@ Public Class ChartToolsTests
                       f.chart_center.PerformClick()
                       Assert.Equal({"Double-clicking anywhere on the chart will re-center the chart about the clicked location."}, Harness.Said)
                       AssertAxes(f, -7.32, 17.32, -1, 21)
-                      Raise(f, "OnMouseDoubleClick", Mouse(f, 10, 15, 2))
+                      Harness.ChartMouse("OnMouseDoubleClick", 10, 15)
                       ' The centre (5, 10) moves to (10, 15), to within a pixel.
                       Assert.Equal(-2.32, Axes(f).AxisX.Minimum, 1)
                       Assert.Equal(22.32, Axes(f).AxisX.Maximum, 1)
@@ -323,10 +306,10 @@ Public Class ChartToolsTests
         AxialLoad(f)
         Assert.True(sigzz_toggle)
         ' Off the centroid markers at (5, 10), which lie over the contour there.
-        Raise(f, "OnMouseMove", Mouse(f, 2.5, 5, 0))
-        Dim tip = CType(GetType(ToolTip).GetField("tooltip_window", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f.Area_Tip), Control)
-        Dim m = System.Text.RegularExpressions.Regex.Match(tip.Text, "^sig_zz=(\S+)\r\nx=(\S+), y=(\S+)$")
-        Assert.True(m.Success, tip.Text)
+        Harness.ChartMouse("OnMouseMove", 2.5, 5)
+        Dim tip = Harness.TipText()
+        Dim m = System.Text.RegularExpressions.Regex.Match(tip, "^sig_zz=(\S+)\r\nx=(\S+), y=(\S+)$")
+        Assert.True(m.Success, tip)
         Assert.Equal("5.000e+0", m.Groups(1).Value)
         ' The nearest contour point, within a marker of the pointer.
         Assert.InRange(CDbl(m.Groups(2).Value), 2.0, 3.0)

@@ -91,6 +91,46 @@ Public Module Harness
         Next
     End Sub
 
+    ''' <summary>
+    ''' Adds a rectangle through its form as the user does: corner (x1, y1), d1 along x, d2 along y;
+    ''' the first material of the lists, unless a modulus (and shear modulus) is typed.
+    ''' </summary>
+    Public Sub AddRect(ByVal name As String, ByVal x1 As String, ByVal y1 As String, ByVal d1 As String, ByVal d2 As String,
+                       Optional ByVal colour As String = "Black", Optional ByVal modulus As String = Nothing, Optional ByVal shear As String = "26")
+        MAD_Propz.My.MyProject.Forms.MAD_Propz.Rect_Shape.PerformClick()
+        Dim r As MAD_Propz.Rectangular_Section = MAD_Propz.My.MyProject.Forms.Rectangular_Section
+        r.shape_name.Text = name : r.color_list.Text = colour
+        r.shape_x1.Text = x1 : r.shape_y1.Text = y1 : r.d1.Text = d1 : r.d2.Text = d2 : r.theta.Text = "0"
+        If modulus Is Nothing Then
+            r.modulus.SelectedIndex = 0 : r.shear_modulus.SelectedIndex = 0 : r.nu.SelectedIndex = 0
+        Else
+            r.modulus.Text = modulus : r.shear_modulus.Text = shear : r.nu.Text = "0.3"
+        End If
+        Pump()
+        r.ok.PerformClick()
+        Pump()
+    End Sub
+
+    ''' <summary>
+    ''' Acts as the mouse on the main form's chart: the chart's own handler named (OnMouseUp,
+    ''' OnMouseMove, OnMouseDoubleClick, OnMouseWheel ...) at the pixel of chart value (x, y), moved
+    ''' by (dx, dy) pixels. No events are pumped after it.
+    ''' </summary>
+    Public Sub ChartMouse(ByVal handler As String, ByVal x As Double, ByVal y As Double, Optional ByVal button As MouseButtons = MouseButtons.Left,
+                          Optional ByVal dx As Integer = 0, Optional ByVal dy As Integer = 0, Optional ByVal delta As Integer = 0)
+        Dim c As Chart = MAD_Propz.My.MyProject.Forms.MAD_Propz.Chart
+        Dim px As Integer = CInt(c.ChartAreas("ChartArea1").AxisX.ValueToPixelPosition(x)) + dx
+        Dim py As Integer = CInt(c.ChartAreas("ChartArea1").AxisY.ValueToPixelPosition(y)) + dy
+        Dim e As New MouseEventArgs(button, If(handler = "OnMouseDoubleClick", 2, 1), px, py, delta)
+        GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {e})
+    End Sub
+
+    ''' <summary>The text of the chart tooltip as last shown at a point (Mono keeps it in its tip window).</summary>
+    Public Function TipText() As String
+        Dim w As Object = GetType(ToolTip).GetField("tooltip_window", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(MAD_Propz.My.MyProject.Forms.MAD_Propz.Area_Tip)
+        Return CType(w, Control).Text
+    End Function
+
     ''' <summary>The chart's series of the given name, or Nothing.</summary>
     Public Function SeriesOf(ByVal name As String) As Series
         Return MAD_Propz.My.MyProject.Forms.MAD_Propz.Chart.Series.FindByName(name)

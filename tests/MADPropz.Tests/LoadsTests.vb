@@ -4,13 +4,7 @@ Public Class LoadsTests
 
     Private Shared Function Rect(ByVal b As String, ByVal h As String) As MAD_Propz.MAD_Propz
         Dim f = Harness.Fresh()
-        f.Rect_Shape.PerformClick()
-        Dim r = MAD_Propz.My.MyProject.Forms.Rectangular_Section
-        r.shape_name.Text = "R1" : r.color_list.Text = "Black"
-        r.shape_x1.Text = "0" : r.shape_y1.Text = "0" : r.d1.Text = b : r.d2.Text = h : r.theta.Text = "0"
-        r.modulus.Text = "200" : r.shear_modulus.Text = "80" : r.nu.Text = "0.3"
-        r.ok.PerformClick()
-        Harness.Pump()
+        Harness.AddRect("R1", "0", "0", b, h, modulus:="200", shear:="80")
         Return f
     End Function
 
@@ -87,9 +81,7 @@ Public Class LoadsTests
         l.Pz_.Text = "1000"
         l.Load_Application_Point.Text = "Choose Point from Plot"
         Harness.Pump()
-        Dim area = f.Chart.ChartAreas("ChartArea1")
-        Dim px = CInt(area.AxisX.ValueToPixelPosition(10)), py = CInt(area.AxisY.ValueToPixelPosition(20))
-        GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Chart, New Object() {New MouseEventArgs(MouseButtons.Left, 1, px, py, 0)})
+        Harness.ChartMouse("OnMouseUp", 10, 20)
         Assert.Equal("10", l.load_app_x.Text)
         Assert.Equal("20", l.load_app_y.Text)
         l.ok.PerformClick()

@@ -1,4 +1,3 @@
-Imports System.Reflection
 
 ''' <summary>
 ''' The queries of the main form: stress/strain at a point, shape and region loading, distance,
@@ -14,13 +13,7 @@ Public Class QueriesTests
     End Function
 
     Private Shared Sub AddRect(ByVal name As String, ByVal x As String, ByVal e As String)
-        Main().Rect_Shape.PerformClick()
-        Dim r = MAD_Propz.My.MyProject.Forms.Rectangular_Section
-        r.shape_name.Text = name : r.color_list.Text = "Black"
-        r.shape_x1.Text = x : r.shape_y1.Text = "0" : r.d1.Text = "10" : r.d2.Text = "20" : r.theta.Text = "0"
-        r.modulus.Text = e : r.shear_modulus.Text = "26" : r.nu.Text = "0.3"
-        r.ok.PerformClick()
-        Harness.Pump()
+        Harness.AddRect(name, x, "0", "10", "20", modulus:=e)
     End Sub
 
     Private Shared Sub ApplyLoads(ByVal pz As String, ByVal m_y As String)
@@ -31,15 +24,6 @@ Public Class QueriesTests
         l.Load_Application_Point.SelectedIndex = 0
         l.ok.PerformClick()
         Harness.Pump()
-    End Sub
-
-    ''' <summary>Acts as the mouse on the chart at chart value (x, y), moved by (dx, dy) pixels. No events are
-    ''' pumped after it, so the X pointer of the display cannot move the tooltip before it is read.</summary>
-    Private Shared Sub Mouse(ByVal handler As String, ByVal x As Double, ByVal y As Double, Optional ByVal dx As Integer = 0, Optional ByVal dy As Integer = 0)
-        Dim c = Main().Chart
-        Dim px As Integer = CInt(c.ChartAreas("ChartArea1").AxisX.ValueToPixelPosition(x)) + dx
-        Dim py As Integer = CInt(c.ChartAreas("ChartArea1").AxisY.ValueToPixelPosition(y)) + dy
-        GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {New MouseEventArgs(MouseButtons.Left, If(handler = "OnMouseDoubleClick", 2, 1), px, py, 0)})
     End Sub
 
     ''' <summary>Stress/Strain query at (x, 10) on rectangle R1 under Pz = 1000 N and the given My.</summary>
@@ -57,7 +41,7 @@ Public Class QueriesTests
     ''' <summary>Clicks the chart at each (x, y) pair of chart values in turn.</summary>
     Private Shared Sub Clicks(ByVal ParamArray xy() As Double)
         For i As Integer = 0 To xy.Length - 1 Step 2
-            Mouse("OnMouseUp", xy(i), xy(i + 1))
+            Harness.ChartMouse("OnMouseUp", xy(i), xy(i + 1))
         Next
     End Sub
 
@@ -74,12 +58,6 @@ Public Class QueriesTests
     Private Shared Function PointerX(ByVal x As Double) As Double
         Dim axis = Main().Chart.ChartAreas("ChartArea1").AxisX
         Return axis.PixelPositionToValue(CInt(axis.ValueToPixelPosition(x)))
-    End Function
-
-    ''' <summary>The text of the chart tooltip as last shown at a point (Mono keeps it in its tip window).</summary>
-    Private Shared Function TipText() As String
-        Dim w = GetType(ToolTip).GetField("tooltip_window", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Main().Area_Tip)
-        Return CType(w, Control).Text
     End Function
 
     <Fact>
@@ -111,7 +89,7 @@ Public Class QueriesTests
         q.Shape_List_Selection.Text = "R1"
         Assert.Equal({"2.000e+2", "2.500e+2", "1.250e+0", "1.250e+0", "1.786e+1"}, {q.Area.Text, q.Pz.Text, q.sigzz_min.Text, q.sigzz_avg.Text, q.epszz_avg.Text})
         q.Shape_List_Selection.Text = "Choose Shape From Chart"
-        Mouse("OnMouseUp", 20, 20)
+        Harness.ChartMouse("OnMouseUp", 20, 20)
         Assert.Equal({"R2", "2.000e+2", "7.500e+2", "3.750e+0", "3.750e+0", "1.786e+1"}, {q.Shape_List_Selection.Text, q.Area.Text, q.Pz.Text, q.sigzz_max.Text, q.sigzz_avg.Text, q.epszz_avg.Text})
         Harness.CloseOthers()
     End Sub
@@ -128,7 +106,7 @@ Public Class QueriesTests
         Dim q = MAD_Propz.My.MyProject.Forms.Shape_Loading_Query
         q.Shape_List_Selection.Text = "Choose Region From Chart"
         Clicks(-0.5, -0.5, 20.5, -0.5, 20.5, 20.5, -0.5, 20.5)
-        Mouse("OnMouseDoubleClick", -0.5, 20.5)
+        Harness.ChartMouse("OnMouseDoubleClick", -0.5, 20.5)
         Assert.Equal({"4.000e+2", "1.000e+3", "1.250e+0", "2.500e+0", "3.750e+0", "1.786e+1"}, {q.Area.Text, q.Pz.Text, q.sigzz_min.Text, q.sigzz_avg.Text, q.sigzz_max.Text, q.epszz_avg.Text})
         Assert.InRange(Math.Abs(Val(q.Mx.Text)) + Math.Abs(Val(q.My_.Text)), 0, 0.001)
         Harness.CloseOthers()
@@ -158,19 +136,19 @@ Public Class QueriesTests
         ApplyLoads("1000", "7000")
         Dim x As Double = PointerX(7)
         Dim sigma As Double = 5 - 4.2 * (x - 5)
-        Mouse("OnMouseMove", 7, 20, 0, 1)
-        Dim tip As String = TipText()
+        Harness.ChartMouse("OnMouseMove", 7, 20, dy:=1)
+        Dim tip As String = Harness.TipText()
         Assert.StartsWith("sig_zz=", tip)
         Assert.InRange(Val(tip.Substring(7)) - sigma, -0.01, 0.01)
         Assert.Contains("x=" & Format(x, "0.000e+0"), tip)
         f.Epsilon_zz.PerformClick()
         x = PointerX(7)
         sigma = 5 - 4.2 * (x - 5)
-        Mouse("OnMouseMove", 7, 20, 0, 1)
-        tip = TipText()
+        Harness.ChartMouse("OnMouseMove", 7, 20, dy:=1)
+        tip = Harness.TipText()
         Assert.StartsWith("eps_zz=", tip)
         Assert.InRange(Val(tip.Substring(7)) - 1000 * sigma / 70, -0.1, 0.1)
-        Mouse("OnMouseClick", 7, 20, 0, 1)
+        Harness.ChartMouse("OnMouseClick", 7, 20, dy:=1)
         Assert.StartsWith("   eps_zz=", f.Area_Tip.GetToolTip(f.Chart))
         Assert.InRange(Val(f.Area_Tip.GetToolTip(f.Chart).Substring(10)) - 1000 * sigma / 70, -0.1, 0.1)
     End Sub

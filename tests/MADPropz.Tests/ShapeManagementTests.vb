@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 
 ''' <summary>Modify, right-click menu, delete, export and import of shapes, through the program's forms.</summary>
 Public Class ShapeManagementTests
@@ -46,14 +45,6 @@ Public Class ShapeManagementTests
         m.Modify_Tab.SelectedTab = m.Modify_Tab.TabPages(tab)
         Return m
     End Function
-
-    ''' <summary>Releases a mouse button over the chart at the chart values (x, y); the program listens on MouseUp.</summary>
-    Private Shared Sub MouseUp(ByVal button As MouseButtons, ByVal x As Double, ByVal y As Double)
-        Dim area = Main.Chart.ChartAreas("ChartArea1")
-        Dim e As New MouseEventArgs(button, 1, CInt(area.AxisX.ValueToPixelPosition(x)), CInt(area.AxisY.ValueToPixelPosition(y)), 0)
-        Main.Chart.GetType().GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main.Chart, New Object() {e})
-        Harness.Pump()
-    End Sub
 
     <Fact>
     Public Sub Modify_translates_one_shape_and_its_centroid_follows()
@@ -194,9 +185,11 @@ Public Class ShapeManagementTests
         AddRect("R2", "10", "0", "10", "20")
         ' The axis arrows are not a shape: no menu on them.
         Dim axis = Main.Chart.Series("coord_sys").Points(4)
-        MouseUp(MouseButtons.Right, axis.XValue, axis.YValues(0))
+        Harness.ChartMouse("OnMouseUp", axis.XValue, axis.YValues(0), MouseButtons.Right)
+        Harness.Pump()
         Assert.False(Main.RightClickMenu.Visible)
-        MouseUp(MouseButtons.Right, 20, 20)
+        Harness.ChartMouse("OnMouseUp", 20, 20, MouseButtons.Right)
+        Harness.Pump()
         Assert.True(Main.RightClickMenu.Visible)
         Assert.Equal("Shape 'R2'", Main.RightClickMenu.Items(0).Text)
         Harness.Answers.Enqueue(DialogResult.Yes)
@@ -212,7 +205,8 @@ Public Class ShapeManagementTests
     Public Sub Right_click_menu_opens_Modify_on_the_chosen_tab_with_the_shape()
         Harness.Fresh()
         AddRect("R1", "0", "0", "10", "20")
-        MouseUp(MouseButtons.Right, 10, 20)
+        Harness.ChartMouse("OnMouseUp", 10, 20, MouseButtons.Right)
+        Harness.Pump()
         Main.RightClickMenu.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Rotate").PerformClick()
         Main.RightClickMenu.Close()
         Dim m = MAD_Propz.My.MyProject.Forms.Modify_Shapes
@@ -355,7 +349,8 @@ Public Class ShapeManagementTests
         Dim r = MAD_Propz.My.MyProject.Forms.Rectangular_Section
         r.shape_x1.SelectedIndex = 0
         Assert.True(Main.Enabled)
-        MouseUp(MouseButtons.Left, 10, 20)
+        Harness.ChartMouse("OnMouseUp", 10, 20, MouseButtons.Left)
+        Harness.Pump()
         Assert.Equal("10", r.shape_x1.Text)
         Assert.Equal("20", r.shape_y1.Text)
         Assert.True(r.Enabled)

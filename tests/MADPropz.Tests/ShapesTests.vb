@@ -1,5 +1,4 @@
 Imports System.Globalization
-Imports System.Reflection
 Imports MAD_Propz.Global_Variables
 
 ''' <summary>
@@ -275,10 +274,7 @@ Public Class ShapesTests
         c.shape_x1.SelectedIndex = 0
         Assert.Equal("Choose chart point", c.shape_y1.Text)
         Harness.Pump()
-        Dim area = m.Chart.ChartAreas("ChartArea1")
-        Dim px As Integer = CInt(area.AxisX.ValueToPixelPosition(10))
-        Dim py As Integer = CInt(area.AxisY.ValueToPixelPosition(20))
-        GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m.Chart, {New MouseEventArgs(MouseButtons.Left, 1, px, py, 0)})
+        Harness.ChartMouse("OnMouseUp", 10, 20)
         Assert.Equal("10", c.shape_x1.Text)
         Assert.Equal("20", c.shape_y1.Text)
         Assert.False(waiting_for_shape_x_y_point)
