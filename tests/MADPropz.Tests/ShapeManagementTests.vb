@@ -31,11 +31,8 @@ Public Class ShapeManagementTests
 
     ''' <summary>A rectangle of the first material through its form: corner (x, y), d1 along x, d2 along y.</summary>
     Private Shared Sub AddRect(ByVal name As String, ByVal x As String, ByVal y As String, ByVal d1 As String, ByVal d2 As String)
-        Main.Rect_Shape.PerformClick()
-        Dim r = MAD_Propz.My.MyProject.Forms.Rectangular_Section
-        r.shape_name.Text = name : r.color_list.Text = "black"
-        r.shape_x1.Text = x : r.shape_y1.Text = y : r.d1.Text = d1 : r.d2.Text = d2 : r.theta.Text = "0"
-        Submit(r)
+        Harness.AddRect(name, x, y, d1, d2, "black")
+        Harness.CloseOthers()
     End Sub
 
     ''' <summary>The Modify dialog opened by its main-form button, on the named tab.</summary>
