@@ -2,7 +2,8 @@
 ' whose Mono build is a skeleton that throws NotImplementedException. It holds only the types and
 ' members the program calls. It keeps the series and points for real, maps pixels to values through
 ' the axes, finds the point under a pixel, and paints each series plainly: markers, or joined lines,
-' in the series' colour, inside the area that the axes span. It is not the full chart library.
+' in the series' colour, inside the area that the axes span, with the point labels above all series.
+' It is not the full chart library.
 
 Imports System.ComponentModel
 Imports System.Drawing.Drawing2D
@@ -153,11 +154,35 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     Public Class Axis
         Friend Owner As ChartArea
         Friend IsX As Boolean
-        Public Property Minimum As Double = Double.NaN
-        Public Property Maximum As Double = Double.NaN
+        Private _minimum As Double = Double.NaN
+        Private _maximum As Double = Double.NaN
         Public Property Interval As Double
         Public Property IsLabelAutoFit As Boolean = True
         Public Property LabelStyle As New LabelStyle
+
+        Public Property Minimum As Double
+            Get
+                Return _minimum
+            End Get
+            Set(ByVal value As Double)
+                _minimum = value
+                Repaint()
+            End Set
+        End Property
+
+        Public Property Maximum As Double
+            Get
+                Return _maximum
+            End Get
+            Set(ByVal value As Double)
+                _maximum = value
+                Repaint()
+            End Set
+        End Property
+
+        Private Sub Repaint()
+            If Owner IsNot Nothing AndAlso Owner.Owner IsNot Nothing Then Owner.Owner.Invalidate()
+        End Sub
 
         Friend ReadOnly Property Low As Double
             Get
@@ -631,6 +656,10 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             For Each s As Series In Series
                 If s.Enabled Then PaintSeries(g, s, ax, ay)
             Next
+            ' Point labels last, above every series.
+            For Each s As Series In Series
+                If s.Enabled Then PaintLabels(g, s, ax, ay)
+            Next
             g.Clip = oldClip
         End Sub
 
@@ -679,12 +708,29 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                         End Using
                     End If
                 End If
-                If Not String.IsNullOrEmpty(p.Label) Then
-                    Using brush As New SolidBrush(p.LabelForeColor)
-                        g.DrawString(p.Label, p.Font, brush, CSng(x) + 4, CSng(y) - p.Font.Height - 2)
+                k += 1
+            Next
+        End Sub
+
+        Private Sub PaintLabels(ByVal g As Graphics, ByVal s As Series, ByVal ax As Axis, ByVal ay As Axis)
+            For Each p As DataPoint In s.Points
+                If String.IsNullOrEmpty(p.Label) Then Continue For
+                Dim x As Double = ax.ValueToPixelPosition(p.XValue), y As Double = ay.ValueToPixelPosition(p.YValues(0))
+                If Double.IsNaN(x) OrElse Double.IsNaN(y) OrElse Math.Abs(x) > 100000 OrElse Math.Abs(y) > 100000 Then Continue For
+                Dim box As New RectangleF(New PointF(CSng(x) + 4, CSng(y) - p.Font.Height - 2), g.MeasureString(p.Label, p.Font))
+                If Not p.LabelBackColor.IsEmpty Then
+                    Using back As New SolidBrush(p.LabelBackColor)
+                        g.FillRectangle(back, box)
                     End Using
                 End If
-                k += 1
+                If Not p.LabelBorderColor.IsEmpty Then
+                    Using border As New Pen(p.LabelBorderColor)
+                        g.DrawRectangle(border, box.X, box.Y, box.Width, box.Height)
+                    End Using
+                End If
+                Using brush As New SolidBrush(p.LabelForeColor)
+                    g.DrawString(p.Label, p.Font, brush, box.Location)
+                End Using
             Next
         End Sub
 
