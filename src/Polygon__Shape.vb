@@ -171,8 +171,8 @@ Public Class Polygon__Shape
         points_table.ClearSelection()
         ' Counts points until the first row where both coordinate cells are empty. A row with only
         ' one filled cell is rejected inside the loop.
-        Do While Not (points_table.Rows(num_pts).Cells(1).Value Is Nothing And points_table.Rows(num_pts).Cells(2).Value Is Nothing)
-            If points_table.Rows(num_pts).Cells(1).Value Is Nothing Then
+        Do While Not (Text_Functions.IsNullOrWhiteSpace(points_table.Rows(num_pts).Cells(1).Value) And Text_Functions.IsNullOrWhiteSpace(points_table.Rows(num_pts).Cells(2).Value))
+            If Text_Functions.IsNullOrWhiteSpace(points_table.Rows(num_pts).Cells(1).Value) Then
                 MsgBox("x coordinate of point " & num_pts + 1 & " is blank.", MsgBoxStyle.Exclamation)
                 points_table.Rows(num_pts).Cells(1).Selected = True
                 Exit Sub
@@ -185,7 +185,7 @@ Public Class Polygon__Shape
                 points_table.Rows(num_pts).Cells(1).Selected = True
                 Exit Sub
             End If
-            If points_table.Rows(num_pts).Cells(2).Value Is Nothing Then
+            If Text_Functions.IsNullOrWhiteSpace(points_table.Rows(num_pts).Cells(2).Value) Then
                 MsgBox("y coordinate of point " & num_pts + 1 & " is blank.", MsgBoxStyle.Exclamation)
                 points_table.Rows(num_pts).Cells(2).Selected = True
                 Exit Sub

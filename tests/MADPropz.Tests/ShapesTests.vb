@@ -150,6 +150,26 @@ Public Class ShapesTests
     End Sub
 
     <Fact>
+    Public Sub Polygon_typed_points_with_an_emptied_cell_below_them_are_taken()
+        Dim m = Harness.Fresh()
+        m.Polygon_Shape.PerformClick()
+        Harness.Pump()
+        Dim rows = F.Polygon__Shape.points_table.Rows
+        Dim pts() As Double = {40, 0, 40, 10, 50, 10, 50, 0, 40, 0}
+        For i As Integer = 0 To 4
+            rows(i).Cells(1).Value = pts(2 * i).ToString()
+            rows(i).Cells(2).Value = pts(2 * i + 1).ToString()
+        Next
+        ' Mono's grid leaves "" in a cell that was entered and left untouched.
+        rows(5).Cells(1).Value = "60" : rows(5).Cells(2).Value = ""
+        Add(Nothing, F.Polygon__Shape, "shape_name=P1;color_list=green")
+        Assert.Equal("y coordinate of point 6 is blank.", Harness.Said.Last())
+        rows(5).Cells(1).Value = ""
+        Add(Nothing, F.Polygon__Shape, "shape_name=P1;color_list=green")
+        Assert.Equal("1.000e+2 4.500e+1 5.000e+0", Panel("Area", "xbar", "ybar"))
+    End Sub
+
+    <Fact>
     Public Sub Fillet_of_radius_10_in_a_right_corner()
         Dim m = Harness.Fresh()
         Add(m.Fillet_Shape, F.Fillet__Shape, "shape_name=F1;color_list=green;shape_x1=0;shape_y1=0;shape_x2=10;shape_y2=0;theta=90")
