@@ -27,8 +27,10 @@ Partial Public Class MAD_Propz
             'if the units toggle == "metric" then it will be converted to english units 
             If units_toggle = "metric" Then
 
-                Chart.Series("coord_sys").Points(1).Label = "Y (in)" ' this is the lable on the chart that meansures the height of entire chart
-                Chart.Series("coord_sys").Points(5).Label = "X (in)" ' this is the lable on the chart that meassures the width of entire chart
+                If coord_sys_toggle Then
+                    Chart.Series("coord_sys").Points(1).Label = "Y (in)" ' this is the lable on the chart that meansures the height of entire chart
+                    Chart.Series("coord_sys").Points(5).Label = "X (in)" ' this is the lable on the chart that meassures the width of entire chart
+                End If
 
                 Stress_Adj = 1 / 1000
                 For mat_index = 1 To num_materials Step 1
@@ -352,10 +354,12 @@ Partial Public Class MAD_Propz
                 ' metric-english-metric round trip will not return the original values.
                 Stress_Adj = 1
 
-                ' Points 1 and 5 of "coord_sys" carry the axis captions, so those points must
-                ' exist.
-                Chart.Series("coord_sys").Points(1).Label = "Y (mm)" ' this is the lable on the chart that meassures the height of entire chart
-                Chart.Series("coord_sys").Points(5).Label = "X (mm)" ' this is the lable on the chart that meassures the width of entire chart
+                ' Points 1 and 5 of "coord_sys" carry the axis captions; they exist only while
+                ' the coord system is drawn.
+                If coord_sys_toggle Then
+                    Chart.Series("coord_sys").Points(1).Label = "Y (mm)" ' this is the lable on the chart that meassures the height of entire chart
+                    Chart.Series("coord_sys").Points(5).Label = "X (mm)" ' this is the lable on the chart that meassures the width of entire chart
+                End If
 
 
                 For mat_index = 1 To num_materials Step 1

@@ -441,11 +441,13 @@ Module Polygon_Operations
     Public Function dist_from_point_to_segment(ByVal x0 As Double, ByVal y0 As Double, _
                                 ByVal x1 As Double, ByVal y1 As Double, _
                                 ByVal x2 As Double, ByVal y2 As Double) As Double
-        ' This is the perpendicular distance to the infinite line through the two points, not
-        ' clipped to the segment. A point beyond either end of a collinear edge gives 0, and a
-        ' zero-length segment gives 0/0 = NaN.
-        Dim dist As Double = Math.Abs((x2 - x1) * (y1 - y0) - (x1 - x0) * (y2 - y1)) / _
-                             Math.Sqrt((x2 - x1) ^ 2 + (y2 - y1) ^ 2)
+        ' The distance to the nearest point of the segment: the projection onto the line through
+        ' the two points is clamped to the segment's ends. A zero-length segment gives the
+        ' distance to its point.
+        Dim len2 As Double = (x2 - x1) ^ 2 + (y2 - y1) ^ 2
+        Dim t As Double = 0
+        If len2 > 0 Then t = Math.Max(0, Math.Min(1, ((x0 - x1) * (x2 - x1) + (y0 - y1) * (y2 - y1)) / len2))
+        Dim dist As Double = Math.Sqrt((x1 + t * (x2 - x1) - x0) ^ 2 + (y1 + t * (y2 - y1) - y0) ^ 2)
         Return dist
     End Function
 
@@ -464,9 +466,7 @@ Module Polygon_Operations
             y1 = shape.Points(i - 1).YValues(0)
             y2 = shape.Points(i).YValues(0)
 
-            ' NaN from a repeated consecutive point fails this comparison, so such edges are
-            ' skipped. A series with fewer than two points leaves mindist at 10^15 and returns
-            ' False.
+            ' A series with fewer than two points leaves mindist at 10^15 and returns False.
             If dist_from_point_to_segment(x0, y0, x1, y1, x2, y2) < mindist Then
                 mindist = dist_from_point_to_segment(x0, y0, x1, y1, x2, y2)
             End If

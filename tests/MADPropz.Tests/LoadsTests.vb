@@ -251,4 +251,22 @@ Public Class LoadsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Units_with_the_coord_system_hidden_convert_and_back()
+        Dim f = Rect("10", "20")
+        Dim was = coord_sys_toggle
+        Try
+            If coord_sys_toggle Then f.Coord_sys.PerformClick()
+            f.Units_.PerformClick()
+            ' 200 mm^2 = 0.31 in^2; 200 GPa = 29.01 Msi.
+            Assert.Equal("3.100e-1", Text(f, "Area_value"))
+            Assert.Equal("2.901e+1", Text(f, "Eavg_value"))
+            f.Units_.PerformClick()
+            Assert.Equal("2.000e+2", Text(f, "Area_value"))
+        Finally
+            If units_toggle <> "metric" Then f.Units_.PerformClick()
+            If coord_sys_toggle <> was Then f.Coord_sys.PerformClick()
+        End Try
+    End Sub
+
 End Class

@@ -16,11 +16,11 @@ Public Class QueriesTests
         Harness.AddRect(name, x, "0", "10", "20", modulus:=e)
     End Sub
 
-    Private Shared Sub ApplyLoads(ByVal pz As String, ByVal m_y As String)
+    Private Shared Sub ApplyLoads(ByVal pz As String, ByVal m_y As String, Optional ByVal m_x As String = "")
         Main().Loads_Toolbox_Launch.PerformClick()
         MAD_Propz.My.MyProject.Forms.Loads_Toolbox.Single_LC_Button.PerformClick()
         Dim l = MAD_Propz.My.MyProject.Forms.Loading
-        l.Pz_.Text = pz : l.My_.Text = m_y
+        l.Pz_.Text = pz : l.My_.Text = m_y : l.Mx_.Text = m_x
         l.Load_Application_Point.SelectedIndex = 0
         l.ok.PerformClick()
         Harness.Pump()
@@ -73,6 +73,24 @@ Public Class QueriesTests
         Dim s = QueryAt("0", "15")
         Assert.Equal({"Entered point does not fall within any shape of the section."}, Harness.Said)
         Assert.Equal("", s.query_sigzz.Text)
+        Harness.CloseOthers()
+    End Sub
+
+    <Fact>
+    Public Sub Stress_query_on_the_line_of_an_edge_but_outside_every_shape_is_refused()
+        ' (0, 0) lies on the line through B's bottom edge, 20 short of its end, outside A and B.
+        Harness.Fresh()
+        Harness.AddRect("A", "-40", "-20", "20", "40", modulus:="70")
+        Harness.AddRect("B", "20", "0", "30", "20", modulus:="70")
+        ApplyLoads("14000", "-100000", "200000")
+        Main().Stress_Strain_Button.PerformClick()
+        Dim s = MAD_Propz.My.MyProject.Forms.Stress_Query
+        s.query_x.Text = "0" : s.query_y.Text = "0"
+        s.query_calculate.PerformClick()
+        Assert.Equal({"Entered point does not fall within any shape of the section."}, Harness.Said)
+        s.query_x.Text = "-30" : s.query_y.Text = "10"
+        s.query_calculate.PerformClick()
+        Assert.Equal("2.232e+1", s.query_sigzz.Text)
         Harness.CloseOthers()
     End Sub
 
