@@ -2,6 +2,9 @@ Imports System.Windows.Forms.DataVisualization.Charting
 
 Module Chart_Operations
 
+    ' Where the chart stood before make_chart_big first enlarged it; empty while it is small.
+    Private small_chart_bounds As Rectangle
+
     ''' <summary>
     ''' Returns True at the first other shape whose polygon meets shp and stores that shape's name
     ''' in intersected_shape; later shapes are not checked. When none meets it, the result is False
@@ -326,7 +329,8 @@ Module Chart_Operations
         Dim old_height As Double = Nothing
         Dim new_center_location As Point = Nothing   ' For coordinates
 
-        ' Store the old width and size
+        ' Store the old bounds, for make_chart_small, and size
+        If small_chart_bounds.IsEmpty Then small_chart_bounds = MAD_Propz.Chart.Bounds
         old_height = MAD_Propz.Chart.Height
         old_width = MAD_Propz.Chart.Width
 
@@ -415,8 +419,7 @@ Module Chart_Operations
 
     End Sub
     ''' <summary>
-    ''' The size and location here are fixed values for the small layout, unlike make_chart_big,
-    ''' which derives its size from the form.
+    ''' Puts the chart back where it stood before make_chart_big enlarged it.
     ''' </summary>
     Sub make_chart_small()
 
@@ -428,21 +431,13 @@ Module Chart_Operations
 
         Dim old_width As Double = Nothing
         Dim old_height As Double = Nothing
-        Dim new_center_location As Point = Nothing 'For Coordinates 
 
         ' Hide the cover panel
         MAD_Propz.cover_panel.Hide()
 
-        ' Center the char to it's original location
-        new_center_location.X = 205
-        new_center_location.Y = 109
-
-        ' Set the new height
-        MAD_Propz.Chart.Height = 592
-        MAD_Propz.Chart.Width = 706
-
-        'Center New Location
-        MAD_Propz.Chart.Location = new_center_location
+        ' Put the chart back to its original location and size
+        If Not small_chart_bounds.IsEmpty Then MAD_Propz.Chart.Bounds = small_chart_bounds
+        small_chart_bounds = Rectangle.Empty
 
         ' Hide stuff that was hidden
         MAD_Propz.Point_Picking_Cancel.Hide()

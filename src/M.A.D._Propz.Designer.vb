@@ -846,6 +846,7 @@ Partial Class MAD_Propz
         '
         'Point_Picking_Cancel
         '
+        Me.Point_Picking_Cancel.BackColor = System.Drawing.SystemColors.Control
         Me.Point_Picking_Cancel.Location = New System.Drawing.Point(1039, 1)
         Me.Point_Picking_Cancel.Name = "Point_Picking_Cancel"
         Me.Point_Picking_Cancel.Size = New System.Drawing.Size(75, 23)

@@ -78,6 +78,7 @@ Partial Public Class MAD_Propz
             Me.Enabled = False
             Me.TopMost = True
             Polygon__Shape.TopMost = True
+            Polygon__Shape.BringToFront()
             Polygon__Shape.Enabled = True
 
             num_region_points = 0
@@ -102,6 +103,7 @@ Partial Public Class MAD_Propz
             Stress_Query.query_x.Text = ""
             Stress_Query.query_y.Text = ""
             Stress_Query.TopMost = True
+            Stress_Query.BringToFront()
             Stress_Query.Enabled = True
 
             waiting_for_shape_x_y_point = False
@@ -110,10 +112,12 @@ Partial Public Class MAD_Propz
             Me.Enabled = False
             Me.TopMost = True
             Loads_Toolbox.TopMost = True
+            Loads_Toolbox.BringToFront()
             ' This also raises Loads_Toolbox, so it stays above this form next to the Loading
             ' dialog.
             Loading.Load_Application_Point.Text = Nothing
             Loading.TopMost = True
+            Loading.BringToFront()
             Loading.Enabled = True
 
             waiting_for_load_app_points = False
@@ -123,6 +127,7 @@ Partial Public Class MAD_Propz
             Me.TopMost = True
             Load__Shift.Load_Application_Point.Text = Nothing
             Load__Shift.TopMost = True
+            Load__Shift.BringToFront()
             Load__Shift.Enabled = True
 
             waiting_for_load_app_points = False
@@ -131,6 +136,7 @@ Partial Public Class MAD_Propz
             Me.Enabled = False
             Me.TopMost = True
             Delete_Shapes.TopMost = True
+            Delete_Shapes.BringToFront()
             Delete_Shapes.Enabled = True
             ' The dialog's shape list is cleared after it is re-enabled, and shape selection
             ' stops.
@@ -142,6 +148,7 @@ Partial Public Class MAD_Propz
             Me.Enabled = False
             Me.TopMost = True
             Export_Shapes.TopMost = True
+            Export_Shapes.BringToFront()
             Export_Shapes.Enabled = True
             Export_Shapes.Shape_List.Text = Nothing
 
@@ -151,6 +158,7 @@ Partial Public Class MAD_Propz
             Me.Enabled = False
             Me.TopMost = True
             Shape_Propz.TopMost = True
+            Shape_Propz.BringToFront()
             Shape_Propz.Enabled = True
             Shape_Propz.Shape_List.Text = Nothing
 
@@ -159,6 +167,7 @@ Partial Public Class MAD_Propz
             Me.Enabled = False
             Me.TopMost = True
             Distance_Query.TopMost = True
+            Distance_Query.BringToFront()
             Distance_Query.Enabled = True
 
             ' The first point is highlighted only once the second is awaited. Setting MarkerColor
@@ -174,6 +183,7 @@ Partial Public Class MAD_Propz
             Me.Enabled = False
             Me.TopMost = True
             Angle_Query.TopMost = True
+            Angle_Query.BringToFront()
             Angle_Query.Enabled = True
 
             ' Waiting for the third angle point means two points are highlighted. Waiting for the
@@ -196,6 +206,7 @@ Partial Public Class MAD_Propz
             Me.Enabled = False
             Me.TopMost = True
             Modify_Shapes.TopMost = True
+            Modify_Shapes.BringToFront()
             Modify_Shapes.Enabled = True
             ' All five shape lists are cleared whichever Modify_Shapes operation was picking.
             Modify_Shapes.Translate_Shape_List.Text = Nothing
@@ -239,6 +250,7 @@ Partial Public Class MAD_Propz
             Me.Enabled = False
             Me.TopMost = True
             Shape_Loading_Query.TopMost = True
+            Shape_Loading_Query.BringToFront()
             Shape_Loading_Query.Enabled = True
             Shape_Loading_Query.Shape_List_Selection.Text = Nothing
             waiting_for_shape_selection = False
@@ -250,6 +262,7 @@ Partial Public Class MAD_Propz
             Me.Enabled = False
             Me.TopMost = True
             Shape_Loading_Query.TopMost = True
+            Shape_Loading_Query.BringToFront()
             Shape_Loading_Query.Enabled = True
             Shape_Loading_Query.Shape_List_Selection.Text = Nothing
             num_region_points = 0
@@ -260,6 +273,7 @@ Partial Public Class MAD_Propz
             Me.Enabled = False
             Me.TopMost = True
             Query.TopMost = True
+            Query.BringToFront()
             Query.Enabled = True
             If waiting_for_second_distance_point Then
                 Chart.Series(picked_point_series_1).Points(picked_point_index_1).MarkerColor = Chart.Series(picked_point_series_1).Points(picked_point_index_1).MarkerBorderColor
@@ -295,6 +309,7 @@ Partial Public Class MAD_Propz
             For Each OpenForm As Form In My.Application.OpenForms
                 If OpenForm.Name <> "MAD_Propz" Then
                     OpenForm.TopMost = True
+                    OpenForm.BringToFront()
                     OpenForm.Enabled = True
                     For Each ctl As Object In OpenForm.Controls
                         ' ctl is typed Object, so .name and .text are resolved late at run time
@@ -322,6 +337,7 @@ Partial Public Class MAD_Propz
                 Me.Enabled = False
                 Me.TopMost = True
                 Rectangular_Section.TopMost = True
+                Rectangular_Section.BringToFront()
                 Rectangular_Section.Enabled = True
 
             ElseIf waiting_for_second_distance_point Then

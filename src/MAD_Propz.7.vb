@@ -73,7 +73,9 @@ Partial Public Class MAD_Propz
                             Me.Enabled = 0
                             Me.TopMost = 1
                             Loads_Toolbox.TopMost = 1
+                            Loads_Toolbox.BringToFront()
                             Loading.TopMost = 1
+                            Loading.BringToFront()
                             Loading.Enabled = 1
                         ElseIf Load__Shift.Visible = True Then
                             Load__Shift.load_shift_x.Text = clicked_x
@@ -83,6 +85,7 @@ Partial Public Class MAD_Propz
                             Me.Enabled = 0
                             Me.TopMost = 1
                             Load__Shift.TopMost = 1
+                            Load__Shift.BringToFront()
                             Load__Shift.Enabled = 1
                         End If
 
@@ -125,6 +128,7 @@ Partial Public Class MAD_Propz
                                 Me.TopMost = 1
                                 Shape_Propz.Enabled = 1
                                 Shape_Propz.TopMost = 1
+                                Shape_Propz.BringToFront()
 
                                 waiting_for_shape_selection = False
 
@@ -143,6 +147,7 @@ Partial Public Class MAD_Propz
                                 Query.TopMost = 1
                                 Shape_Loading_Query.Enabled = 1
                                 Shape_Loading_Query.TopMost = 1
+                                Shape_Loading_Query.BringToFront()
                             ElseIf Delete_Shapes.Visible Then
                                 waiting_for_shape_selection = False
 
@@ -155,6 +160,7 @@ Partial Public Class MAD_Propz
 
                                 Delete_Shapes.Enabled = 1
                                 Delete_Shapes.TopMost = 1
+                                Delete_Shapes.BringToFront()
                             ElseIf Modify_Shapes.Visible Then
                                 waiting_for_shape_selection = False
 
@@ -171,6 +177,7 @@ Partial Public Class MAD_Propz
 
                                 Modify_Shapes.Enabled = 1
                                 Modify_Shapes.TopMost = 1
+                                Modify_Shapes.BringToFront()
                             ElseIf Export_Shapes.Visible Then
                                 waiting_for_shape_selection = False
 
@@ -183,6 +190,7 @@ Partial Public Class MAD_Propz
 
                                 Export_Shapes.Enabled = 1
                                 Export_Shapes.TopMost = 1
+                                Export_Shapes.BringToFront()
                             End If
                         End If
                     Next
@@ -359,6 +367,7 @@ Partial Public Class MAD_Propz
                             Modify_Shapes.Enabled = 1
                             Modify_Shapes.Show()
                             Modify_Shapes.TopMost = 1
+                            Modify_Shapes.BringToFront()
                         ElseIf Rectangular_Section.Visible Then
 
                             ' Fills d1 first, then d2, whichever still reads "Choose 2 points". If
@@ -377,6 +386,7 @@ Partial Public Class MAD_Propz
                             Rectangular_Section.Enabled = 1
                             Rectangular_Section.Show()
                             Rectangular_Section.TopMost = 1
+                            Rectangular_Section.BringToFront()
                         Else
                             Distance_Query.dist_x2.Text = Format(clicked_x, "0.000e+0")
                             Distance_Query.dist_y2.Text = Format(clicked_y, "0.000e+0")
@@ -387,6 +397,7 @@ Partial Public Class MAD_Propz
                             Distance_Query.Enabled = 1
                             Distance_Query.Show()
                             Distance_Query.TopMost = 1
+                            Distance_Query.BringToFront()
 
                             ' The deltas and the distance are taken from the formatted text, so
                             ' they carry the rounding of "0.000e+0". Points (0, 0) and (3, 4) give
@@ -557,6 +568,7 @@ Partial Public Class MAD_Propz
                             Me.TopMost = 1
                             Modify_Shapes.Enabled = 1
                             Modify_Shapes.TopMost = 1
+                            Modify_Shapes.BringToFront()
 
                             ' The angle is computed from the three stored points in click order,
                             ' passed through degrees, made non-negative by Math.Abs and shown with
@@ -569,6 +581,7 @@ Partial Public Class MAD_Propz
                             Query.TopMost = 1
                             Angle_Query.Enabled = 1
                             Angle_Query.TopMost = 1
+                            Angle_Query.BringToFront()
 
                             Angle_Query.angle_angle.Text = Format(Math.Abs(degrees(GetAngle(CType(angle_x1, Single), CType(angle_y1, Single), CType(angle_x2, Single), CType(angle_y2, Single), CType(angle_x3, Single), CType(angle_y3, Single)))), "0.0")
                         End If
@@ -644,6 +657,7 @@ Partial Public Class MAD_Propz
                             Me.Enabled = 0
                             Me.TopMost = 1
                             Modify_Shapes.TopMost = 1
+                            Modify_Shapes.BringToFront()
                             Modify_Shapes.Enabled = 1
                         ElseIf Stress_Query.Visible Then
 
@@ -708,6 +722,7 @@ Partial Public Class MAD_Propz
                             Me.Enabled = 0
                             Me.TopMost = 1
                             Stress_Query.TopMost = 1
+                            Stress_Query.BringToFront()
                             Stress_Query.Enabled = 1
                             ' Must follow the query_x and query_y assignments so the calculation
                             ' uses the picked point.
@@ -722,6 +737,7 @@ Partial Public Class MAD_Propz
                                     Me.Enabled = 0
                                     Me.TopMost = 1
                                     q.TopMost = 1
+                                    q.BringToFront()
 
                                     q.enabled = 1
 

@@ -186,8 +186,9 @@ Partial Public Class MAD_Propz
     End Sub
 
     ''' <summary>
-    ''' The click works like the hover handler, but the tip appears at the default position and
-    ''' shows the computed value for the clicked shape.
+    ''' The click works like the hover handler, but the tip appears at the clicked point and
+    ''' shows the computed value for the clicked shape. The tip is given its point: Mono ties a
+    ''' tip shown without one to the chart, and from then on hides the hover tip after each move.
     ''' </summary>
     Private Sub Chart_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Chart.MouseClick
         Dim hit As System.Windows.Forms.DataVisualization.Charting.HitTestResult
@@ -231,7 +232,7 @@ Partial Public Class MAD_Propz
             If hit.PointIndex > 0 Then
                 If hit.Series.Name = "sigzz" Then
 
-                    Area_Tip.Show("   sig_zz=" & Format(sigzz(hit.PointIndex), "0.000e+0"), Chart)
+                    Area_Tip.Show("   sig_zz=" & Format(sigzz(hit.PointIndex), "0.000e+0"), Chart, e.Location)
 
                 ElseIf Not hit.Series.Name = "prin1" And Not hit.Series.Name = "prin2" And Not hit.Series.Name = "centroid" And Not hit.Series.Name = "local_centroids" And Not hit.Series.Name = "coord_sys" Then
                     X_point = Chart.ChartAreas("ChartArea1").AxisX.PixelPositionToValue(e.X)
@@ -258,7 +259,7 @@ Partial Public Class MAD_Propz
 
                             ' Shows Load_X, the stress scaled by the shape's area ratio, not the
                             ' raw stress.
-                            Area_Tip.Show("   sig_zz=" & Format(Load_X, "0.000e+0"), Chart)
+                            Area_Tip.Show("   sig_zz=" & Format(Load_X, "0.000e+0"), Chart, e.Location)
 
                         Else
                             Area_Tip.Hide(Chart)
@@ -276,7 +277,7 @@ Partial Public Class MAD_Propz
             If hit.PointIndex > 0 Then
                 If hit.Series.Name = "epszz" Then
 
-                    Area_Tip.Show("   eps_zz=" & Format(epszz(hit.PointIndex), "0.000e+0"), Chart)
+                    Area_Tip.Show("   eps_zz=" & Format(epszz(hit.PointIndex), "0.000e+0"), Chart, e.Location)
 
                 ElseIf Not hit.Series.Name = "prin1" And Not hit.Series.Name = "prin2" And Not hit.Series.Name = "centroid" And Not hit.Series.Name = "local_centroids" And Not hit.Series.Name = "coord_sys" Then
                     X_point = Chart.ChartAreas("ChartArea1").AxisX.PixelPositionToValue(e.X)
@@ -302,7 +303,7 @@ Partial Public Class MAD_Propz
                         If Point_in_Chart_Polygon(X_point, Y_point, Chart.Series(shape_names(shape_index))) Then
 
                             ' Shows the computed strain-branch value directly.
-                            Area_Tip.Show("   eps_zz=" & Format(stress, "0.000e+0"), Chart)
+                            Area_Tip.Show("   eps_zz=" & Format(stress, "0.000e+0"), Chart, e.Location)
 
                         Else
                             Area_Tip.Hide(Chart)
@@ -356,10 +357,12 @@ Partial Public Class MAD_Propz
                 Query.TopMost = True
                 Shape_Loading_Query.Enabled = True
                 Shape_Loading_Query.TopMost = True
+                Shape_Loading_Query.BringToFront()
             ElseIf Polygon__Shape.Visible Then
 
                 Polygon__Shape.Enabled = True
                 Polygon__Shape.TopMost = True
+                Polygon__Shape.BringToFront()
                 Polygon__Shape.points_table.Rows.Clear()
 
                 ' The second-to-last point takes the last point's coordinates, then the last point

@@ -190,13 +190,16 @@ Public Class ChartToolsTests
     <Fact>
     Public Sub PanZoom_shows_the_tools_over_a_big_chart_and_Cancel_puts_it_back()
         Dim f = FreshRect()
+        Dim before As Rectangle = f.Chart.Bounds
         f.zoom.PerformClick()
         Assert.True(f.Chart_Control_Group.Visible)
         Assert.True(f.cover_panel.Visible)
         Assert.Equal(CInt(0.98 * f.Height), f.Chart.Height)
         f.Point_Picking_Cancel.PerformClick()
         Assert.False(f.Chart_Control_Group.Visible)
-        Assert.Equal(New Size(706, 592), f.Chart.Size)
+        ' Back where it stood as Mono scaled the form at load, clear of the button column.
+        Assert.Equal(before, f.Chart.Bounds)
+        Assert.InRange(f.Chart.Left, f.Toolbox.Right, f.ClientSize.Width)
     End Sub
 
     <Fact>

@@ -167,8 +167,8 @@ Public Class QueriesTests
         Assert.StartsWith("eps_zz=", tip)
         Assert.InRange(Val(tip.Substring(7)) - 1000 * sigma / 70, -0.1, 0.1)
         Harness.ChartMouse("OnMouseClick", 7, 20, dy:=1)
-        Assert.StartsWith("   eps_zz=", f.Area_Tip.GetToolTip(f.Chart))
-        Assert.InRange(Val(f.Area_Tip.GetToolTip(f.Chart).Substring(10)) - 1000 * sigma / 70, -0.1, 0.1)
+        Assert.StartsWith("   eps_zz=", Harness.TipText())
+        Assert.InRange(Val(Harness.TipText().Substring(10)) - 1000 * sigma / 70, -0.1, 0.1)
     End Sub
 
 End Class
