@@ -10,8 +10,9 @@ Public Class Angle__Shape
 
     Private Sub Angle__Shape_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        If num_shapes > 30 Then
+        If num_shapes > 30 And Not editing_shape Then
             MsgBox("You have reached the maximum number of shapes allowed for a section.", MsgBoxStyle.Exclamation)
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 
@@ -235,6 +236,7 @@ Public Class Angle__Shape
 
         ' The shape being edited is deleted first, so its name passes the uniqueness check below.
         If editing_shape Then
+            If name_taken_by_another_shape(shape_name) Then Exit Sub
             Modify_Shapes.Close()
 
             'delete shape for editing 
@@ -754,6 +756,7 @@ Public Class Angle__Shape
         For i = 1 To num_composites
             If compo_mat_array(i, 1) = mat_switch Then GoTo composite_label
         Next
+        Exit Sub
 
 material_label:
         modulus.Text = homo_mat_array(i, 2)

@@ -1390,6 +1390,22 @@ Module Shape_Modify
 
     End Sub
 
+    ''' <summary>
+    ''' While a shape is edited, a name that another shape has is refused before the edited shape
+    ''' is deleted: the message is shown, the name box cleared and focused, and True returned.
+    ''' </summary>
+    Function name_taken_by_another_shape(ByVal name_box As Control) As Boolean
+        For i As Integer = 1 To num_shapes
+            If shape_names(i) = name_box.Text And shape_names(i) <> shape_for_editing Then
+                MsgBox("Please choose a unique name for this shape.", MsgBoxStyle.Exclamation)
+                name_box.Text = ""
+                name_box.Focus()
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
     'DELETES A SHAPE WITHIN THE CHART WINDOW. 
     Sub delete_shape(ByVal shp As String)
         ' Removes one shape from the arrays and the chart, then rebuilds bounds, totals and
