@@ -5,8 +5,9 @@ Public Class C__Shape
     End Sub
 
     Private Sub C__Shape_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        If num_shapes > 30 Then
+        If num_shapes > 30 And Not editing_shape Then
             MsgBox("You have reached the maximum number of shapes allowed for a section.", MsgBoxStyle.Exclamation)
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 
@@ -201,6 +202,10 @@ Public Class C__Shape
             MsgBox("t2 must be a number greater than 0.", MsgBoxStyle.Exclamation)
             shape_t2.Focus()
             Exit Sub
+        ElseIf Not (IsNumeric(Me.shape_t3.Text) And (Val(Me.shape_t3.Text) > 0)) Then
+            MsgBox("t3 must be a number greater than 0.", MsgBoxStyle.Exclamation)
+            shape_t3.Focus()
+            Exit Sub
         ElseIf Not (IsNumeric(Me.shape_L1.Text) And (Val(Me.shape_L1.Text) > 0)) Then
             MsgBox("L1 must be a number greater than 0.", MsgBoxStyle.Exclamation)
             shape_L1.Focus()
@@ -219,11 +224,11 @@ Public Class C__Shape
             Exit Sub
         ElseIf Not (IsNumeric(Me.shear_modulus.Text) And (Val(Me.shear_modulus.Text) > 0)) Then
             MsgBox("Shear modulus must be a number greater than zero.", MsgBoxStyle.Exclamation)
-            modulus.Focus()
+            shear_modulus.Focus()
             Exit Sub
         ElseIf Not IsNumeric(Me.nu.Text) Then
             MsgBox("Poisson's ratio must be a number.", MsgBoxStyle.Exclamation)
-            modulus.Focus()
+            nu.Focus()
             Exit Sub
         ElseIf Not (IsNumeric(Me.theta_global.Text) Or Me.theta_global.Text = "") Then
             MsgBox("Global rotation must be a angle (in degrees) or be left blank to indicate no rotation.", MsgBoxStyle.Exclamation)
@@ -267,13 +272,13 @@ Public Class C__Shape
         If IsNumeric(shape_r3.Text) Then
             If (Val(shape_t3.Text) + Val(shape_r3.Text)) >= Val(shape_L1.Text) Then
                 MsgBox("The sum of t3 and r3 must be less than L1", MsgBoxStyle.Exclamation)
-                shape_r4.Focus()
+                shape_r3.Focus()
                 Exit Sub
             End If
 
             If (Val(shape_t1.Text) + Val(shape_r3.Text)) >= Val(shape_L3.Text) Then
                 MsgBox("The sum of t1 and r3 must be less than L3", MsgBoxStyle.Exclamation)
-                shape_r4.Focus()
+                shape_r3.Focus()
                 Exit Sub
             End If
         End If
@@ -293,6 +298,7 @@ Public Class C__Shape
         ' name. Clearing editing_shape also makes FormClosed re-enable the main form instead of
         ' reopening Modify_Shapes.
         If editing_shape Then
+            If name_taken_by_another_shape(shape_name) Then Exit Sub
             Modify_Shapes.Close()
             Shape_Modify.delete_shape(shape_for_editing)
             editing_shape = False
