@@ -1093,8 +1093,8 @@ Module Chart_Operations
                 ' The point_in_chart series checks if the point in question is inside the shape
                 If Point_in_Chart_Polygon(xi, yi, MAD_Propz.Chart.Series(shp)) Then
                     ' Rewrite index of corresponding point into fill_xcood and fill_ycoord & increment point index
-                    fill_xcoord(point_index) = xi
-                    fill_ycoord(point_index) = yi
+                    fill_xcoord(fill_point_index) = xi
+                    fill_ycoord(fill_point_index) = yi
                     ' Fill the shape by including the point
                     MAD_Propz.Chart.Series(shape_fill).Points.AddXY(xi, yi)
                     ' Reset to 0 on each call, so afterwards it holds the count of fill points
