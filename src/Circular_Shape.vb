@@ -2,8 +2,9 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Public Class Circular_Shape
     Public Delegate Sub combodelegate()
     Private Sub Circular_Shape_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If num_shapes > 30 Then
+        If num_shapes > 30 And Not editing_shape Then
             MsgBox("You have reached the maximum number of shapes allowed for a section.", MsgBoxStyle.Exclamation)
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
         Else
             ' The main form stays disabled while this dialog is open. FormClosed enables it again.
             MAD_Propz.Enabled = False
@@ -180,6 +181,7 @@ Public Class Circular_Shape
 
         'close modify shapes form if user is editing a shape.
         If editing_shape Then
+            If name_taken_by_another_shape(shape_name) Then Exit Sub
             Modify_Shapes.Close()
             Shape_Modify.delete_shape(shape_for_editing)
             editing_shape = False
@@ -568,6 +570,7 @@ Public Class Circular_Shape
                 GoTo no_mercy_for_me
             End If
         Next
+        Exit Sub
 negative_proof_of_concept:
         ' Homogeneous rows keep E, G and nu in columns 2, 4 and 5; composite rows keep them in
         ' columns 11, 13 and 14.
