@@ -185,6 +185,12 @@ Public Class Export_Shapes
         Catch ex As Exception
             ' Any exception raised while writing also lands here, not only a failure to open the
             ' file.
+            If stream IsNot Nothing Then
+                Try
+                    stream.Close()
+                Catch
+                End Try
+            End If
             MsgBox("Error opening file, please check folder access privileges and try again.", MsgBoxStyle.Exclamation)
         End Try
     End Sub
