@@ -12,8 +12,9 @@ Public Class I__Shape
     '
     Private Sub I__Shape_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
-        If num_shapes > 30 Then
+        If num_shapes > 30 And Not editing_shape Then
             MsgBox("You have reached the maximum number of shapes allowed for a section.", MsgBoxStyle.Exclamation)
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 
@@ -310,14 +311,14 @@ Public Class I__Shape
         'error checking to ensure that shear modulus is a valid number
         If (IsNumeric(shear_modulus.Text) = True And Val(shear_modulus.Text) > 0) = False Then
             MsgBox("Shear modulus must be a number greater than zero.", MsgBoxStyle.Exclamation)
-            modulus.Focus()
+            shear_modulus.Focus()
             Exit Sub
         End If
 
         'error checking to ensure that nu is a valid number
         If IsNumeric(nu.Text) = False Then
             MsgBox("Poisson's ratio must be a number.", MsgBoxStyle.Exclamation)
-            modulus.Focus()
+            nu.Focus()
             Exit Sub
         End If
 
@@ -376,25 +377,26 @@ Public Class I__Shape
         If IsNumeric(shape_r2.Text) = True Then
             If (Val(shape_t3.Text) + Val(shape_r2.Text) >= Val(shape_L1.Text)) = True Then
                 MsgBox("The sum of t3 and r2 must be less than L1", MsgBoxStyle.Exclamation)
-                shape_r1.Focus()
+                shape_r2.Focus()
                 Exit Sub
             End If
             'error checking to ensure that the sum of t1 and 2 r2 are less than L2
-            If (Val(shape_t1.Text) + 2 * Val(shape_r2.Text) > Val(shape_L2.Text)) = True Then
+            If (Val(shape_t1.Text) + 2 * Val(shape_r2.Text) >= Val(shape_L2.Text)) = True Then
                 MsgBox("The sum of t1 and 2 x r2 must be less than L2", MsgBoxStyle.Exclamation)
-                shape_r1.Focus()
+                shape_r2.Focus()
                 Exit Sub
             End If
             'error checking to ensure that the sum of t1 and 2 r2 are less than L3
-            If (Val(shape_t1.Text) + 2 * Val(shape_r2.Text) > Val(shape_L3.Text)) = True Then
+            If (Val(shape_t1.Text) + 2 * Val(shape_r2.Text) >= Val(shape_L3.Text)) = True Then
                 MsgBox("The sum of t1 and 2 x r2 must be less than L3", MsgBoxStyle.Exclamation)
-                shape_r1.Focus()
+                shape_r2.Focus()
                 Exit Sub
             End If
         End If
 
         'If a shape is being edited, delete it first so it does not interfere with creation of the new shape, and reset shape editing variable
         If editing_shape = True Then
+            If name_taken_by_another_shape(shape_name) Then Exit Sub
             Modify_Shapes.Close()                       'close the modify shape dialox if needed
             Shape_Modify.delete_shape(shape_for_editing)
             editing_shape = False
@@ -1057,6 +1059,7 @@ Public Class I__Shape
                     Exit For
                 End If
             Next a
+            If Not is_composite Then Exit Sub
         End If
 
         If is_composite Then
