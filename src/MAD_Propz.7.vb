@@ -409,11 +409,11 @@ Partial Public Class MAD_Propz
 
                         make_chart_small()
 
-                        ' Each picked marker is set to its own border colour and its label is
+                        ' Each picked marker is set back to its saved colour and its label is
                         ' cleared, once the result has been written.
-                        Chart.Series(picked_point_series_1).Points(picked_point_index_1).MarkerColor = Chart.Series(picked_point_series_1).Points(picked_point_index_1).MarkerBorderColor
+                        Chart.Series(picked_point_series_1).Points(picked_point_index_1).MarkerColor = picked_point_color_1
                         Chart.Series(picked_point_series_1).Points(picked_point_index_1).Label = Nothing
-                        Chart.Series(picked_point_series_2).Points(picked_point_index_2).MarkerColor = Chart.Series(picked_point_series_2).Points(picked_point_index_2).MarkerBorderColor
+                        Chart.Series(picked_point_series_2).Points(picked_point_index_2).MarkerColor = picked_point_color_2
                         Chart.Series(picked_point_series_2).Points(picked_point_index_2).Label = Nothing
                     End If
                 End If
@@ -588,11 +588,11 @@ Partial Public Class MAD_Propz
 
                         make_chart_small()
 
-                        Chart.Series(picked_point_series_1).Points(picked_point_index_1).MarkerColor = Chart.Series(picked_point_series_1).Points(picked_point_index_1).MarkerBorderColor
+                        Chart.Series(picked_point_series_1).Points(picked_point_index_1).MarkerColor = picked_point_color_1
                         Chart.Series(picked_point_series_1).Points(picked_point_index_1).Label = Nothing
-                        Chart.Series(picked_point_series_2).Points(picked_point_index_2).MarkerColor = Chart.Series(picked_point_series_2).Points(picked_point_index_2).MarkerBorderColor
+                        Chart.Series(picked_point_series_2).Points(picked_point_index_2).MarkerColor = picked_point_color_2
                         Chart.Series(picked_point_series_2).Points(picked_point_index_2).Label = Nothing
-                        Chart.Series(picked_point_series_3).Points(picked_point_index_3).MarkerColor = Chart.Series(picked_point_series_3).Points(picked_point_index_3).MarkerBorderColor
+                        Chart.Series(picked_point_series_3).Points(picked_point_index_3).MarkerColor = picked_point_color_3
                         Chart.Series(picked_point_series_3).Points(picked_point_index_3).Label = Nothing
                     End If
                 End If
