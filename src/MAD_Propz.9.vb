@@ -335,7 +335,7 @@ Partial Class MAD_Propz
                         If linenumber = 4 Then
                             For k = 1 To 4
                                 For i = 1 To 5
-                                    If importarray.Count <> 5 OrElse Not IsNumeric(importarray(i - 1)) Then GoTo 10
+                                    If importarray Is Nothing OrElse importarray.Count <> 5 OrElse Not IsNumeric(importarray(i - 1)) Then GoTo 10
                                     ' Row k, field i fills slot i + 5*(k-1), e.g. row 2, field 3
                                     ' lands in shapearray(8). Slots 1 to 20 are filled in order.
                                     shapearray(i + 5 * (k - 1)) = importarray(i - 1)

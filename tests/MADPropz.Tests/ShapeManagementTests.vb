@@ -302,6 +302,20 @@ Public Class ShapeManagementTests
     End Sub
 
     <Fact>
+    Public Sub Import_of_a_shape_file_cut_short_reports_a_bad_format()
+        Harness.Fresh()
+        AddRect("R1", "0", "0", "10", "20")
+        Dim dir = ExportAll()
+        Dim file = Path.Combine(dir, "R1.shp")
+        IO.File.WriteAllLines(file, IO.File.ReadAllLines(file).Take(5))
+        Harness.Fresh()
+        Import(file)
+        Directory.Delete(dir, True)
+        Assert.StartsWith("Format of line number", Harness.Said.Single())
+        Assert.Equal(0, MAD_Propz.Global_Variables.num_shapes)
+    End Sub
+
+    <Fact>
     Public Sub Import_in_other_units_converts_a_rectangle_and_a_polygon()
         Harness.Fresh()
         Dim units = MAD_Propz.Global_Variables.units_toggle
