@@ -28,6 +28,7 @@ Partial Class MAD_Propz
         If (curr_PC_width <= 1130) Or (curr_PC_ht <= 852) Then
             MsgBox("The current screen resolution of " & curr_PC_width & " x " & curr_PC_ht & " is not large enough to run MADPropz." & vbNewLine _
             & vbNewLine & "Please increase resolution to at least 1200 x 900.", MsgBoxStyle.Exclamation) : Me.Close()
+            Exit Sub
         End If
 
         'Define default materials
