@@ -419,6 +419,17 @@ Module Chart_Operations
 
     End Sub
     ''' <summary>
+    ''' Gives a contour series and each of its points of marker size from_size the size to_size.
+    ''' Points hidden by a threshold (size 0) and the max / min markers keep their sizes.
+    ''' </summary>
+    Sub resize_contour_markers(ByVal series As String, ByVal from_size As Integer, ByVal to_size As Integer)
+        MAD_Propz.Chart.Series(series).MarkerSize = to_size
+        For Each pt As DataPoint In MAD_Propz.Chart.Series(series).Points
+            If pt.MarkerSize = from_size Then pt.MarkerSize = to_size
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Puts the chart back where it stood before make_chart_big enlarged it.
     ''' </summary>
     Sub make_chart_small()

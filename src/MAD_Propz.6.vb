@@ -28,9 +28,9 @@ Partial Public Class MAD_Propz
         make_chart_small()
         ' When both toggles are set, only the sigzz markers shrink.
         If sigzz_toggle Then
-            Chart.Series("sigzz").MarkerSize = small_contour_marker_size
+            resize_contour_markers("sigzz", big_contour_marker_size, small_contour_marker_size)
         ElseIf epszz_toggle Then
-            Chart.Series("epszz").MarkerSize = small_contour_marker_size
+            resize_contour_markers("epszz", big_contour_marker_size, small_contour_marker_size)
         End If
         ' The form is repainted after the chart shrinks and before the range controls move.
         Me.Refresh()

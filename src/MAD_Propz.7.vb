@@ -675,9 +675,9 @@ Partial Public Class MAD_Propz
 
                             ' sigzz takes precedence if both toggles are set.
                             If sigzz_toggle Then
-                                Chart.Series("sigzz").MarkerSize = small_contour_marker_size
+                                resize_contour_markers("sigzz", big_contour_marker_size, small_contour_marker_size)
                             ElseIf epszz_toggle Then
-                                Chart.Series("epszz").MarkerSize = small_contour_marker_size
+                                resize_contour_markers("epszz", big_contour_marker_size, small_contour_marker_size)
                             End If
 
                             Me.Refresh()

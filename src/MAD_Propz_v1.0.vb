@@ -343,9 +343,9 @@ Partial Public Class MAD_Propz
                 Plot_Label.BringToFront()
                 Plot_Label.Location = zoom_loc
                 If sigzz_toggle = True Then
-                    Chart.Series("sigzz").MarkerSize = big_contour_marker_size
+                    resize_contour_markers("sigzz", small_contour_marker_size, big_contour_marker_size)
                 ElseIf epszz_toggle = True Then
-                    Chart.Series("epszz").MarkerSize = big_contour_marker_size
+                    resize_contour_markers("epszz", small_contour_marker_size, big_contour_marker_size)
                 End If
             End If
             Refresh()
