@@ -176,9 +176,7 @@ Public Class Modify_Shapes
         Dim ctl As Object
 
         ' ENSURE THAT OBJECTS DO NOT HAVE NUMERS EXCEEDING 1e10'
-        For Each ctl In Me.Controls
-            ' Me.Controls holds only the direct children of the form, so the loop visits
-            ' Modify_Tab and cancel and not the controls inside the tab pages.
+        For Each ctl In Translate_Tab.Controls
             If (TypeName(ctl) = "TextBox" _
                             Or (TypeName(ctl) = "ComboBox" And ctl.Name <> "Translate_Shape_List" And ctl.Name <> "shape_name")) _
                             AndAlso IsNumeric(ctl.text) _
@@ -614,7 +612,7 @@ Public Class Modify_Shapes
         Dim ctl As Object
 
         ' ENSURE THAT USER INPUT IS ENTERED CORRECTLY'
-        For Each ctl In Me.Controls
+        For Each ctl In Copy_Tab.Controls
             If (TypeName(ctl) = "TextBox" _
                             Or (TypeName(ctl) = "ComboBox" And ctl.Name <> "color_list" And ctl.Name <> "copy_name")) _
                             AndAlso IsNumeric(ctl.text) _
