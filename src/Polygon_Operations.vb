@@ -325,7 +325,7 @@ Module Polygon_Operations
 
 
     Public Function draw_circle(ByVal center_x As Double, ByVal center_y As Double, _
-                              ByVal radius As Double, ByVal theta_start As Integer, _
+                              ByVal radius As Double, ByVal theta_start As Double, _
                               ByVal theta_stop As Double, ByVal theta_step As Integer) As Double(,)
 
         Dim i, total_arcs As Integer
@@ -431,8 +431,6 @@ Module Polygon_Operations
         End If
         Dim xycoordinates(,) As Double
         ReDim xycoordinates(total_arcs, total_arcs)
-        ' theta_start is passed to an Integer parameter, so under Option Strict Off it is rounded
-        ' to whole degrees, while theta_stop keeps its fraction.
         xycoordinates = draw_circle(center_x, center_y, radius, theta_start, theta_stop, theta_step)
 
         draw_arc_3points = xycoordinates
@@ -527,8 +525,8 @@ Module Polygon_Operations
         'see if any point in shp1 is inside of shp 2
         For i = 1 To total_i - 1
             ' Only points 0 to n-2 are tested, so the closing repeat of the first point is
-            ' skipped. Only shp1's vertices are tested against shp2, not the reverse. Perimeter
-            ' points are excluded because Point_in_Chart_Polygon counts them as inside.
+            ' skipped. shp1's vertices are tested against shp2 here, and the reverse follows.
+            ' Perimeter points are excluded because Point_in_Chart_Polygon counts them as inside.
             x1 = shp1.Points(i - 1).XValue
             y1 = shp1.Points(i - 1).YValues(0)
             If Point_in_Chart_Polygon(x1, y1, shp2) And Not point_on_polygon_perimeter(x1, y1, shp2) _
@@ -537,6 +535,15 @@ Module Polygon_Operations
                 Exit Function
             End If
         Next i
+        For j = 1 To total_j - 1
+            x3 = shp2.Points(j - 1).XValue
+            y3 = shp2.Points(j - 1).YValues(0)
+            If Point_in_Chart_Polygon(x3, y3, shp1) And Not point_on_polygon_perimeter(x3, y3, shp1) _
+                Then
+                polygons_intersect = True
+                Exit Function
+            End If
+        Next j
 
         'if not, then metric below checks whether one shape is fully contained in the
         'other

@@ -343,7 +343,7 @@ Public Class Radius__Shape
             arc_end = arc_xy
         End If
 
-        Dim circle_array As Double(,) = draw_circle(xc, yc, Delta + t1, CInt(arc_start), arc_end, theta_step)
+        Dim circle_array As Double(,) = draw_circle(xc, yc, Delta + t1, arc_start, arc_end, theta_step)
         Dim countbottom, counttop As Integer
         ' Only rows 1..UBound of the arc and circle arrays are copied below; row 0 is not used.
         countbottom = UBound(arc_array, 1)

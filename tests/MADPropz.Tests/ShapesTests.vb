@@ -246,6 +246,10 @@ Public Class ShapesTests
         Assert.Equal({"Please give shape a name.", "d1 must be a number greater than 0.", "Please choose a unique name for this shape."}, Harness.Said)
         Assert.Equal(1, num_shapes)
         Assert.Equal("2.000e+2", Panel("Area"))
+        ' A rectangle drawn around that one overlaps it, though no edges cross.
+        Add(m.Rect_Shape, F.Rectangular_Section, "shape_name=R2;color_list=black;shape_x1=-5;shape_y1=-5;d1=20;d2=30;theta=0")
+        Assert.Equal("Intersection detected with shape 'R1'. Please re-enter shape geometry.", Harness.Said.Last())
+        Assert.Equal(1, num_shapes)
     End Sub
 
     <Fact>
