@@ -7,8 +7,9 @@ Public Class Polygon__Shape
     ''' is disabled and both are kept on top; FormClosed re-enables it.
     ''' </summary>
     Private Sub Polygon__Shape_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If num_shapes > 30 Then
+        If num_shapes > 30 And Not editing_shape Then
             MsgBox("You have reached the maximum number of shapes allowed for a section.", MsgBoxStyle.Exclamation)
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 
@@ -236,6 +237,7 @@ Public Class Polygon__Shape
         'Close Modify_Shapes form if invoked form this form, so that newly modified shape is reflected in the Modify_Shapes listbox
         'Delete current version of shape that is going to be modified before re-populating newly modified version from this form
         If editing_shape Then
+            If name_taken_by_another_shape(shape_name) Then Exit Sub
             ' Deleting the old version before the name check lets an edited shape keep its own
             ' name.
             Modify_Shapes.Close()
@@ -684,6 +686,7 @@ Public Class Polygon__Shape
                             ' manual entry.
                             If num_pts > 300 Then
                                 MsgBox("Maximum number of polygon points (300) has been exceeded, points import cancelled.")
+                                blank_points_table()
                                 Exit Sub
                             End If
                             points_table.Rows.Add()
@@ -753,6 +756,8 @@ Public Class Polygon__Shape
                 GoTo found_it_compo
             End If
         Next
+
+        Exit Sub
 
 found_it_homo:
 
