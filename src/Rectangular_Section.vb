@@ -14,8 +14,9 @@ Public Class Rectangular_Section
     Private Sub Rect_Shape_Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Above 30 shapes none of the setup below runs, including disabling the main form and
         ' filling the material lists.
-        If num_shapes > 30 Then
+        If num_shapes > 30 And Not editing_shape Then
             MsgBox("You have reached the maximum number of shapes allowed for a section.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation)
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
         Else
             ' The main form stays disabled while this dialog is open; FormClosed enables it again.
             My.Forms.MAD_Propz.Enabled = False
@@ -146,6 +147,7 @@ Public Class Rectangular_Section
         End If
         'check if this form is used to edit a shape
         If editing_shape = True Then
+            If name_taken_by_another_shape(shape_name) Then Exit Sub
             ' The old shape is deleted before the uniqueness check, so an edited shape can keep
             ' its own name.
             Modify_Shapes.Close()
@@ -571,6 +573,7 @@ Public Class Rectangular_Section
                     Exit For
                 End If
             Next
+            If Not is_composite Then Exit Sub
         End If
         'fill the property boxes from the matching material.  
         If is_composite Then

@@ -125,6 +125,21 @@ Public Class ShapeManagementTests
     End Sub
 
     <Fact>
+    Public Sub Modify_edit_to_another_shapes_name_is_refused_and_keeps_the_shape()
+        Harness.Fresh()
+        AddRect("R1", "0", "0", "10", "20")
+        AddRect("R2", "20", "0", "10", "20")
+        Dim m = ModifyOn("Edit_Tab")
+        m.edit_shape_list.Text = "R1"
+        m.edit_ok.PerformClick()
+        Dim r = MAD_Propz.My.MyProject.Forms.Rectangular_Section
+        r.shape_name.Text = "R2"
+        r.ok.PerformClick()
+        Assert.Equal({"Please choose a unique name for this shape."}, Harness.Said)
+        Assert.Equal({"R1", "R2"}, MAD_Propz.Global_Variables.shape_names.Skip(1).Take(MAD_Propz.Global_Variables.num_shapes).OrderBy(Function(n) n))
+    End Sub
+
+    <Fact>
     Public Sub Modify_all_shapes_translate_rotate_and_flip_together()
         Harness.Fresh()
         AddRect("R1", "0", "0", "10", "20")
