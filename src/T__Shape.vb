@@ -16,8 +16,9 @@ Public Class T__Shape
     Private Sub T__Shape_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' More than 30 existing shapes stops the set-up here.
-        If num_shapes > 30 Then
+        If num_shapes > 30 And Not editing_shape Then
             MsgBox("You have reached the maximum number of shapes allowed for a section.", MsgBoxStyle.Exclamation)
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 
@@ -222,13 +223,13 @@ Public Class T__Shape
 
         If Not (IsNumeric(shear_modulus.Text) And Val(shear_modulus.Text) > 0) Then
             MsgBox("Shear modulus must be a number greater than zero.", MsgBoxStyle.Exclamation)
-            modulus.Focus()
+            shear_modulus.Focus()
             Exit Sub
         End If
 
         If IsNumeric(nu.Text) = 0 Then
             MsgBox("Poisson's ratio must be a number.", MsgBoxStyle.Exclamation)
-            modulus.Focus()
+            nu.Focus()
             Exit Sub
         End If
 
@@ -267,6 +268,7 @@ Public Class T__Shape
 
         'delete a previous shape if it is not being created for the first time.
         If editing_shape Then
+            If name_taken_by_another_shape(shape_name) Then Exit Sub
             Modify_Shapes.Close()
             delete_shape(shape_for_editing)
             editing_shape = False
@@ -885,6 +887,8 @@ Public Class T__Shape
                 GoTo jump1
             End If
         Next
+
+        Exit Sub
 
 jump:
 
