@@ -24,44 +24,44 @@ Public Class Threshold
         If thresh_min_sigzz = -1.0E+15 Then
             lwr_thresh_sigzz.Text = "None"
         Else
-            ' The three-decimal format rounds what is shown: 12345.6 appears as "1.235e+4".
-            ' Applying again without editing stores the rounded value, 12350.
-            lwr_thresh_sigzz.Text = Format(thresh_min_sigzz, "0.000e+0")
+            ' The round-trip format shows every digit, so applying again without editing
+            ' stores the same value.
+            lwr_thresh_sigzz.Text = thresh_min_sigzz.ToString("R")
         End If
         If thresh_max_sigzz = 1.0E+15 Then
             upr_thresh_sigzz.Text = "None"
         Else
-            upr_thresh_sigzz.Text = Format(thresh_max_sigzz, "0.000e+0")
+            upr_thresh_sigzz.Text = thresh_max_sigzz.ToString("R")
         End If
         If thresh_min_sigxz = -1.0E+15 Then
             lwr_thresh_sigxz.Text = "None"
         Else
-            lwr_thresh_sigxz.Text = Format(thresh_min_sigxz, "0.000e+0")
+            lwr_thresh_sigxz.Text = thresh_min_sigxz.ToString("R")
         End If
         If thresh_max_sigxz = 1.0E+15 Then
             upr_thresh_sigxz.Text = "None"
         Else
-            upr_thresh_sigxz.Text = Format(thresh_max_sigxz, "0.000e+0")
+            upr_thresh_sigxz.Text = thresh_max_sigxz.ToString("R")
         End If
         If thresh_min_sigyz = -1.0E+15 Then
             lwr_thresh_sigyz.Text = "None"
         Else
-            lwr_thresh_sigyz.Text = Format(thresh_min_sigyz, "0.000e+0")
+            lwr_thresh_sigyz.Text = thresh_min_sigyz.ToString("R")
         End If
         If thresh_max_sigyz = 1.0E+15 Then
             upr_thresh_sigyz.Text = "None"
         Else
-            upr_thresh_sigyz.Text = Format(thresh_max_sigyz, "0.000e+0")
+            upr_thresh_sigyz.Text = thresh_max_sigyz.ToString("R")
         End If
         If thresh_min_epszz = -1.0E+15 Then
             lwr_thresh_epszz.Text = "None"
         Else
-            lwr_thresh_epszz.Text = Format(thresh_min_epszz, "0.000e+0")
+            lwr_thresh_epszz.Text = thresh_min_epszz.ToString("R")
         End If
         If thresh_max_epszz = 1.0E+15 Then
             upr_thresh_epszz.Text = "None"
         Else
-            upr_thresh_epszz.Text = Format(thresh_max_epszz, "0.000e+0")
+            upr_thresh_epszz.Text = thresh_max_epszz.ToString("R")
         End If
 
         ' threshold_type is a drop-down list, so text that is not one of its items, such as an
