@@ -2,11 +2,11 @@ Public Class Triangular_Shape
 
     Private Sub Triangular_Shape_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' Shapes past 30 are refused here, and the limit check is the only thing this handler does
-        ' then.
-        If num_shapes > 30 Then
+        ' A new shape past 30 is refused here, and the dialog is closed without doing anything else.
+        If num_shapes > 30 And Not editing_shape Then
 
             MsgBox("You have reached the maximum number of shapes allowed for a section.", MsgBoxStyle.Exclamation)
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
 
         Else
@@ -195,6 +195,8 @@ Public Class Triangular_Shape
         ' The edited shape is deleted before the duplicate-name scan, so saving it under its old
         ' name does not count as a clash.
         If editing_shape Then
+
+            If name_taken_by_another_shape(shape_name) Then Exit Sub
 
             Modify_Shapes.Close()
             delete_shape(shape_for_editing)
@@ -742,6 +744,8 @@ Public Class Triangular_Shape
             End If
 
         Next
+
+        Exit Sub
 
 
 change_item_homo:
