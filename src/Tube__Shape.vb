@@ -8,9 +8,10 @@ Public Class Tube__Shape
 
     Private Sub Tube__Shape_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' This check fires only when more than 30 shapes already exist.
-        If num_shapes > 30 Then
+        ' This check fires only when more than 30 shapes already exist and none is being edited.
+        If num_shapes > 30 And Not editing_shape Then
             MsgBox("You have reached the maximum number of shapes allowed for a section.", MsgBoxStyle.Exclamation)
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 
@@ -210,6 +211,7 @@ Public Class Tube__Shape
         ' The shape being edited is deleted before the uniqueness check, so an edited shape can
         ' keep its own name.
         If editing_shape Then
+            If name_taken_by_another_shape(shape_name) Then Exit Sub
             Modify_Shapes.Close()
             delete_shape(shape_for_editing)
             editing_shape = False
@@ -663,9 +665,5 @@ Public Class Tube__Shape
                 Exit Sub
             End If
         Next i
-
-        modulus.Text = homo_mat_array(i, 2)
-        shear_modulus.Text = homo_mat_array(i, 4)
-        nu.Text = homo_mat_array(i, 5)
     End Sub
 End Class
