@@ -7,8 +7,9 @@ Public Class Z__Shape
 
     Private Sub Z__Shape_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        If num_shapes > 30 Then
+        If num_shapes > 30 And Not editing_shape Then
             MsgBox("You have reached the maximum number of shapes allowed for a section.", MsgBoxStyle.Exclamation)
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 
@@ -228,6 +229,10 @@ Public Class Z__Shape
             MsgBox("t2 must be a number greater than 0.", MsgBoxStyle.Exclamation)
             shape_t2.Focus()
             Exit Sub
+        ElseIf Not (IsNumeric(shape_t3.Text) And Val(shape_t3.Text) > 0) Then
+            MsgBox("t3 must be a number greater than 0.", MsgBoxStyle.Exclamation)
+            shape_t3.Focus()
+            Exit Sub
         ElseIf Not (IsNumeric(shape_L1.Text) And Val(shape_L1.Text) > 0) Then
             MsgBox("L1 must be a number greater than 0.", MsgBoxStyle.Exclamation)
             shape_L1.Focus()
@@ -246,11 +251,11 @@ Public Class Z__Shape
             Exit Sub
         ElseIf Not (IsNumeric(shear_modulus.Text) And Val(shear_modulus.Text) > 0) Then
             MsgBox("Shear modulus must be a number greater than zero.", MsgBoxStyle.Exclamation)
-            modulus.Focus()
+            shear_modulus.Focus()
             Exit Sub
         ElseIf Not IsNumeric(nu.Text) Then
             MsgBox("Poisson's ratio must be a number.", MsgBoxStyle.Exclamation)
-            modulus.Focus()
+            nu.Focus()
             Exit Sub
         ElseIf Not (IsNumeric(theta_global.Text) Or theta_global.Text = "") Then
             MsgBox("Global rotation must be a angle (in degrees) or be left blank to indicate no rotation.", MsgBoxStyle.Exclamation)
@@ -262,7 +267,7 @@ Public Class Z__Shape
             Exit Sub
         ElseIf Not (Val(shape_t3.Text) < Val(shape_L1.Text)) Then
             MsgBox("t3 must be less than L1.", MsgBoxStyle.Exclamation)
-            shape_t2.Focus()
+            shape_t3.Focus()
             Exit Sub
         ElseIf Not (Val(shape_t1.Text) < Val(shape_L2.Text)) Then
             MsgBox("t1 must be less than L2.", MsgBoxStyle.Exclamation)
@@ -286,11 +291,11 @@ Public Class Z__Shape
         If IsNumeric(shape_r3.Text) Then
             If Val(shape_t3.Text) + Val(shape_r3.Text) >= Val(shape_L1.Text) Then
                 MsgBox("The sum of t3 and r3 must be less than L1", MsgBoxStyle.Exclamation)
-                shape_r4.Focus()
+                shape_r3.Focus()
                 Exit Sub
             ElseIf Val(shape_t1.Text) + Val(shape_r3.Text) >= Val(shape_L3.Text) Then
                 MsgBox("The sum of t1 and r3 must be less than L3", MsgBoxStyle.Exclamation)
-                shape_r4.Focus()
+                shape_r3.Focus()
                 Exit Sub
             End If
         End If
@@ -315,6 +320,7 @@ Public Class Z__Shape
 
         'If we are editing a shape then we delete that shape first before we continue to add it back
         If editing_shape Then
+            If name_taken_by_another_shape(shape_name) Then Exit Sub
             Modify_Shapes.Close()
             delete_shape(shape_for_editing)
             editing_shape = False
