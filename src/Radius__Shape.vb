@@ -49,9 +49,10 @@ Public Class Radius__Shape
     Private Sub Radius__Shape_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Above 30 shapes a message is shown and the main form is left enabled.
-        If num_shapes > 30 Then
+        If num_shapes > 30 And Not editing_shape Then
 
             MsgBox("You have reached the maximum number of shapes allowed for a section.", MsgBoxStyle.Exclamation)
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
 
         Else
@@ -226,6 +227,7 @@ Public Class Radius__Shape
         ' When editing, the old shape is deleted before the name check, so the edited shape can
         ' keep its own name.
         If editing_shape Then
+            If name_taken_by_another_shape(shape_name) Then Exit Sub
             Modify_Shapes.Close()
             delete_shape(shape_for_editing)
             editing_shape = False
@@ -776,6 +778,7 @@ Public Class Radius__Shape
                 GoTo compo_press
             End If
         Next
+        Exit Sub
 
 homo_press:
         modulus.Text = homo_mat_array(i, 2)
