@@ -10,8 +10,9 @@ Public Class Channel__Shape
 
         ' Returning here skips the setup below, including the unit labels, the material lists and
         ' disabling the main form.
-        If num_shapes > 30 Then
+        If num_shapes > 30 And Not editing_shape Then
             MsgBox("You have reached the maximum number of shapes allowed for a section.", MsgBoxStyle.Exclamation)
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 
@@ -271,6 +272,7 @@ Public Class Channel__Shape
 
         ' The shape being edited is removed before the name check so it can keep its own name.
         If editing_shape Then
+            If name_taken_by_another_shape(shape_name) Then Exit Sub
             Modify_Shapes.Close()
             Shape_Modify.delete_shape(shape_for_editing)
             editing_shape = False
@@ -816,6 +818,7 @@ Public Class Channel__Shape
         For x = 1 To num_composites
             If compo_mat_array(x, 1) = mat_switch Then GoTo done2
         Next
+        Exit Sub
 
 done1:
 
