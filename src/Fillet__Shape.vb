@@ -4,8 +4,9 @@ Public Class Fillet__Shape
 
     Private Sub Fillet__Shape_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' This returns before the main form is disabled and before the material lists are filled.
-        If num_shapes > 30 Then
+        If num_shapes > 30 And Not editing_shape Then
             MsgBox("You have reached the maximum number of shapes allowed for a section.", MsgBoxStyle.Exclamation)
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Return
         End If
 
@@ -172,6 +173,7 @@ Public Class Fillet__Shape
             ' The shape being edited is deleted before the uniqueness check, so it can be saved
             ' again under its old name.
             If editing_shape Then
+                If name_taken_by_another_shape(shape_name) Then Return
                 Modify_Shapes.Close()
                 Shape_Modify.delete_shape(shape_for_editing)
                 editing_shape = False
@@ -627,6 +629,7 @@ Public Class Fillet__Shape
                     Return
                 End If
             Next
+            Return
         End If
 
         modulus.Text = homo_mat_array(i, 2)
