@@ -8,8 +8,9 @@ Public Class Hat__Shape
 
     Private Sub Hat__Shape_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        If num_shapes > 30 Then
+        If num_shapes > 30 And Not editing_shape Then
             MsgBox("You have reached the maximum number of shapes allowed for a section.", MsgBoxStyle.Exclamation)
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
 
@@ -267,6 +268,7 @@ Public Class Hat__Shape
 
         '-----if we are modifying the shape, delete it and start over-----
         If editing_shape = True Then
+            If name_taken_by_another_shape(shape_name) Then Exit Sub
             ' Deleting the old shape first lets the edited shape keep its old name through the
             ' uniqueness check below.
             Modify_Shapes.Close()
@@ -1218,6 +1220,7 @@ Public Class Hat__Shape
                 GoTo found_composite_material
             End If
         Next iii
+        Exit Sub
 
 found_homo_material:
 
