@@ -36,7 +36,7 @@ Public Class BatchLoadsTests
 
     ''' <summary>Imports the lines through the Import button.</summary>
     Private Shared Sub Import(b As MAD_Propz.Batch__Loads, ParamArray lines() As String)
-        Dim csv = Path.Combine(Path.GetTempPath(), "issue7-batch.csv")
+        Dim csv = Path.Combine(Path.GetTempPath(), "batch-cases.csv")
         File.WriteAllLines(csv, lines)
         Harness.Replies.Enqueue(csv)
         Try
@@ -64,7 +64,7 @@ Public Class BatchLoadsTests
     <Fact>
     Public Sub Import_computes_each_case_and_the_envelope_exports_the_report_and_a_case_row_applies_its_loads()
         Dim b = OpenBatch(True)
-        Dim dir = Path.Combine(Path.GetTempPath(), "issue7-" & Guid.NewGuid().ToString("N"))
+        Dim dir = Path.Combine(Path.GetTempPath(), "batch-report-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
         Try
             Import(b, Axial, Tilt, Down)
@@ -121,7 +121,7 @@ Public Class BatchLoadsTests
         Assert.Contains(Harness.Said, Function(t) t.StartsWith("Do you wish to replace the current loadcase data (Yes) or append (No)"))
         Assert.Equal(3, b.Loads_DB.RowCount)
         Assert.Equal(-350, CDbl(b.Loads_DB.Rows(2).Cells(8).Value), 6)
-        ' Before the mend the appended case overwrote the envelope and was labelled case 1, axial.
+        ' The appended case 3, "down", enters the envelope under its own number and name.
         Extreme(b, 0, -350, 10, 20, 3, "down")
         Extreme(b, 1, 315, 0, 20, 2, "tilt")
         Extreme(b, 2, -5000, 10, 20, 3, "down")

@@ -277,7 +277,7 @@ Public Class ShapeManagementTests
 
     ''' <summary>Exports every shape through the Export form to a new folder, and returns the folder.</summary>
     Private Shared Function ExportAll() As String
-        Dim dir = Path.Combine(Path.GetTempPath(), "issue4-" & Guid.NewGuid().ToString("N"))
+        Dim dir = Path.Combine(Path.GetTempPath(), "shape-export-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
         Main.Export.PerformClick()
         Dim x = MAD_Propz.My.MyProject.Forms.Export_Shapes
