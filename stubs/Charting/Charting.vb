@@ -61,7 +61,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Enum
 
     ''' <summary>A list of named chart elements, reached by index or by name.</summary>
-    Public Class NamedCollection(Of T As {Class, INamed})
+    Public Class ChartNamedElementCollection(Of T As ChartNamedElement)
         Inherits ObjectModel.Collection(Of T)
 
         Friend Changed As Action
@@ -104,12 +104,13 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         End Sub
     End Class
 
-    Public Interface INamed
-        Property Name As String
-    End Interface
+    ''' <summary>A chart element that its collection finds by name.</summary>
+    Public MustInherit Class ChartNamedElement
+        Public Property Name As String
+    End Class
 
     Public Class SeriesCollection
-        Inherits NamedCollection(Of Series)
+        Inherits ChartNamedElementCollection(Of Series)
 
         Public Overloads Function Add(ByVal name As String) As Series
             Dim s As New Series(name)
@@ -119,7 +120,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Class
 
     Public Class ChartAreaCollection
-        Inherits NamedCollection(Of ChartArea)
+        Inherits ChartNamedElementCollection(Of ChartArea)
 
         Public Overloads Function Add(ByVal name As String) As ChartArea
             Dim a As New ChartArea(name)
@@ -129,13 +130,12 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Class
 
     Public Class Legend
-        Implements INamed
-        Public Property Name As String Implements INamed.Name
+        Inherits ChartNamedElement
         Public Property Enabled As Boolean = True
     End Class
 
     Public Class LegendCollection
-        Inherits NamedCollection(Of Legend)
+        Inherits ChartNamedElementCollection(Of Legend)
     End Class
 
     Public Class LabelStyle
@@ -212,9 +212,8 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Class
 
     Public Class ChartArea
-        Implements INamed
+        Inherits ChartNamedElement
         Friend Owner As Chart
-        Public Property Name As String Implements INamed.Name
         Public Property AxisX As New Axis
         Public Property AxisY As New Axis
         Public Property BorderDashStyle As ChartDashStyle
@@ -250,10 +249,11 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     ''' <summary>
     ''' The look a series gives its points; a point's own setting, once made, wins over the series'.
     ''' </summary>
-    Public MustInherit Class PointLook
+    Public MustInherit Class DataPointCustomProperties
+        Inherits ChartNamedElement
         Friend ReadOnly Values As New Dictionary(Of String, Object)
 
-        Friend MustOverride ReadOnly Property Parent As PointLook
+        Friend MustOverride ReadOnly Property Parent As DataPointCustomProperties
 
         Protected Function GetValue(Of V)(ByVal key As String, ByVal fallback As V) As V
             Dim o As Object = Nothing
@@ -397,7 +397,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Class
 
     Public Class DataPoint
-        Inherits PointLook
+        Inherits DataPointCustomProperties
         Friend Owner As Series
         Public Property XValue As Double
         Public Property YValues As Double()
@@ -411,7 +411,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             YValues = New Double() {yValue}
         End Sub
 
-        Friend Overrides ReadOnly Property Parent As PointLook
+        Friend Overrides ReadOnly Property Parent As DataPointCustomProperties
             Get
                 Return Owner
             End Get
@@ -489,10 +489,8 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Class
 
     Public Class Series
-        Inherits PointLook
-        Implements INamed
+        Inherits DataPointCustomProperties
         Friend Owner As Chart
-        Public Property Name As String Implements INamed.Name
         Public Property ChartType As SeriesChartType = SeriesChartType.Column
         Public Property ChartArea As String = ""
         Public Property Enabled As Boolean = True
@@ -509,7 +507,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Points.Owner = Me
         End Sub
 
-        Friend Overrides ReadOnly Property Parent As PointLook
+        Friend Overrides ReadOnly Property Parent As DataPointCustomProperties
             Get
                 Return Nothing
             End Get
