@@ -465,11 +465,11 @@ Public Class Batch__Loads
     Public Sub calc_batch_stresses()
 
         'set up variables for stress/strain calculations
-        Dim xc, yc, Pz_ans, Mx_ans, My_ans As Double
-        Dim q, r, sigzz_temp, epszz_temp, sub_area, test_x, test_y As Double
+        Dim EIxx, EIyy, Pz_ans, Mx_ans, My_ans As Double
+        Dim q, r, epszz_temp, sigzz_temp, EA, test_x, test_y As Double
         Dim min, max, xmin_pt, xmax_pt, ymin_pt, ymax_pt As Double
         Dim minlong, maxlong, xminlong, xmaxlong, yminlong, ymaxlong As Double
-        Dim temp1, temp2, x_start, y_start, xloc, yloc As Double
+        Dim EIxy, shape_modulus, x_bar, y_bar, xloc, yloc As Double
         Dim shape_xmin, shape_xmax, shape_ymin, shape_ymax As Double
         Dim i, j, h, m As Integer
         ' Nodes from all shapes share one list with indices 0 to 40005. More sampled points than
@@ -509,12 +509,12 @@ Public Class Batch__Loads
             test_y = (ymax - ymin) / res_y
 
             'define section constants
-            xc = sect_props(0, 8)
-            yc = sect_props(0, 9)
-            temp1 = sect_props(0, 10)
-            sub_area = sect_props(0, 7)
-            x_start = sect_props(0, 2)
-            y_start = sect_props(0, 3)
+            EIxx = sect_props(0, 8)
+            EIyy = sect_props(0, 9)
+            EIxy = sect_props(0, 10)
+            EA = sect_props(0, 7)
+            x_bar = sect_props(0, 2)
+            y_bar = sect_props(0, 3)
 
             ' The first case computed is the one after the last completed; earlier results in
             ' batch_results are kept.
@@ -532,51 +532,51 @@ Public Class Batch__Loads
                 shape_ymin = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMinByValue.YValues(0)
                 shape_ymax = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMaxByValue.YValues(0)
 
-                temp2 = sect_props(i, 0)
+                shape_modulus = sect_props(i, 0)
 
                 ''''''''''''''''''''''''''check if node is in section and save coordinates/check max/min for actual nodes''''''''''''''''''''''''''
                 For Each section_point In MAD_Propz.Chart.Series(shape_names(i)).Points
 
                     xloc = section_point.XValue
                     yloc = section_point.YValues(0)
-                    ' Offsets are measured from the section reference point sect_props(0, 2..3) as
-                    ' start minus point, so their sign matters in the formula.
-                    q = x_start - xloc
-                    r = y_start - yloc
-                    ' With temp1 = 0 this reduces to 1000 * (My/yc * q - Mx/xc * r) + 1000 *
-                    ' Pz/sub_area. For example, Pz = 2, sub_area = 4 and no moments give 500
-                    ' before Stress_Adj. The values are Doubles, so a zero denominator xc*yc -
-                    ' temp1^2 gives Infinity or NaN rather than an exception.
-                    sigzz_temp = 1000 * (-((-My_ans * xc - Mx_ans * temp1) / (xc * yc - temp1 ^ 2)) * q - (Mx_ans * yc + My_ans * temp1) / (xc * yc - temp1 ^ 2) * r) + 1000 * Pz_ans / sub_area
-                    sigzz_temp = Stress_Adj * sigzz_temp         ' *** insert stress adjust if applicable ***
+                    ' Offsets are measured from the section centroid sect_props(0, 2..3) as
+                    ' centroid minus point, so their sign matters in the formula.
+                    q = x_bar - xloc
+                    r = y_bar - yloc
+                    ' With EIxy = 0 this reduces to 1000 * (My/EIyy * q - Mx/EIxx * r) + 1000 *
+                    ' Pz/EA. For example, Pz = 2, EA = 4 and no moments give 500 before
+                    ' Stress_Adj. The values are Doubles, so a zero denominator EIxx*EIyy - EIxy^2
+                    ' gives Infinity or NaN rather than an exception.
+                    epszz_temp = 1000 * (-((-My_ans * EIxx - Mx_ans * EIxy) / (EIxx * EIyy - EIxy ^ 2)) * q - (Mx_ans * EIyy + My_ans * EIxy) / (EIxx * EIyy - EIxy ^ 2) * r) + 1000 * Pz_ans / EA
+                    epszz_temp = Stress_Adj * epszz_temp         ' *** insert stress adjust if applicable ***
                     ' This is scaled by the shape's own factor sect_props(i, 0). For example,
-                    ' sigzz_temp = 500 and temp2 = 2 give 1.
-                    epszz_temp = sigzz_temp * temp2 / 1000
+                    ' epszz_temp = 500 and shape_modulus = 2 give 1.
+                    sigzz_temp = epszz_temp * shape_modulus / 1000
                     x_array(h) = xloc
                     y_array(h) = yloc
                     ' The shape factor is stored per node because later cases no longer loop over
                     ' shapes.
-                    area(h) = temp2
+                    area(h) = shape_modulus
                     h += 1
 
                     ''''''''sigzz section'''''''
-                    If epszz_temp < minlong Then
-                        minlong = epszz_temp
+                    If sigzz_temp < minlong Then
+                        minlong = sigzz_temp
                         xminlong = xloc
                         yminlong = yloc
-                    ElseIf epszz_temp > maxlong Then
-                        maxlong = epszz_temp
+                    ElseIf sigzz_temp > maxlong Then
+                        maxlong = sigzz_temp
                         xmaxlong = xloc
                         ymaxlong = yloc
                     End If
 
                     ''''''''epszz section'''''''
-                    If sigzz_temp < min Then
-                        min = sigzz_temp
+                    If epszz_temp < min Then
+                        min = epszz_temp
                         xmin_pt = xloc
                         ymin_pt = yloc
-                    ElseIf sigzz_temp > max Then
-                        max = sigzz_temp
+                    ElseIf epszz_temp > max Then
+                        max = epszz_temp
                         xmax_pt = xloc
                         ymax_pt = yloc
                     End If
@@ -588,34 +588,34 @@ Public Class Batch__Loads
                         ' Grid points count only when Point_in_Chart_Polygon accepts them for this
                         ' shape's series.
                         If Point_in_Chart_Polygon(xloc, yloc, MAD_Propz.Chart.Series(shape_names(i))) Then
-                            q = x_start - xloc
-                            r = y_start - yloc
-                            sigzz_temp = 1000 * (-((-My_ans * xc - Mx_ans * temp1) / (xc * yc - temp1 ^ 2)) * q - (Mx_ans * yc + My_ans * temp1) / (xc * yc - temp1 ^ 2) * r) + 1000 * Pz_ans / sub_area
-                            sigzz_temp = Stress_Adj * sigzz_temp         ' *** insert stress adjust if applicable ***
-                            epszz_temp = sigzz_temp * temp2 / 1000
+                            q = x_bar - xloc
+                            r = y_bar - yloc
+                            epszz_temp = 1000 * (-((-My_ans * EIxx - Mx_ans * EIxy) / (EIxx * EIyy - EIxy ^ 2)) * q - (Mx_ans * EIyy + My_ans * EIxy) / (EIxx * EIyy - EIxy ^ 2) * r) + 1000 * Pz_ans / EA
+                            epszz_temp = Stress_Adj * epszz_temp         ' *** insert stress adjust if applicable ***
+                            sigzz_temp = epszz_temp * shape_modulus / 1000
                             x_array(h) = xloc
                             y_array(h) = yloc
-                            area(h) = temp2
+                            area(h) = shape_modulus
                             h += 1
 
                             ''''''''sigzz section'''''''
-                            If epszz_temp < minlong Then
-                                minlong = epszz_temp
+                            If sigzz_temp < minlong Then
+                                minlong = sigzz_temp
                                 xminlong = xloc
                                 yminlong = yloc
-                            ElseIf epszz_temp > maxlong Then
-                                maxlong = epszz_temp
+                            ElseIf sigzz_temp > maxlong Then
+                                maxlong = sigzz_temp
                                 xmaxlong = xloc
                                 ymaxlong = yloc
                             End If
 
                             ''''''''epszz section'''''''
-                            If sigzz_temp < min Then
-                                min = sigzz_temp
+                            If epszz_temp < min Then
+                                min = epszz_temp
                                 xmin_pt = xloc
                                 ymin_pt = yloc
-                            ElseIf sigzz_temp > max Then
-                                max = sigzz_temp
+                            ElseIf epszz_temp > max Then
+                                max = epszz_temp
                                 xmax_pt = xloc
                                 ymax_pt = yloc
                             End If
@@ -675,33 +675,33 @@ Public Class Batch__Loads
                 For j = 0 To h
                     xloc = x_array(j)
                     yloc = y_array(j)
-                    temp2 = area(j)
+                    shape_modulus = area(j)
 
-                    q = x_start - xloc
-                    r = y_start - yloc
+                    q = x_bar - xloc
+                    r = y_bar - yloc
 
-                    sigzz_temp = 1000 * (-((-My_ans * xc - Mx_ans * temp1) / (xc * yc - temp1 ^ 2)) * q - (Mx_ans * yc + My_ans * temp1) / (xc * yc - temp1 ^ 2) * r) + 1000 * Pz_ans / sub_area
-                    sigzz_temp = Stress_Adj * sigzz_temp         ' *** insert stress adjust if applicable ***
-                    epszz_temp = sigzz_temp * temp2 / 1000
+                    epszz_temp = 1000 * (-((-My_ans * EIxx - Mx_ans * EIxy) / (EIxx * EIyy - EIxy ^ 2)) * q - (Mx_ans * EIyy + My_ans * EIxy) / (EIxx * EIyy - EIxy ^ 2) * r) + 1000 * Pz_ans / EA
+                    epszz_temp = Stress_Adj * epszz_temp         ' *** insert stress adjust if applicable ***
+                    sigzz_temp = epszz_temp * shape_modulus / 1000
 
                     ''''''''sigzz section'''''''
-                    If epszz_temp < minlong Then
-                        minlong = epszz_temp
+                    If sigzz_temp < minlong Then
+                        minlong = sigzz_temp
                         xminlong = xloc
                         yminlong = yloc
-                    ElseIf epszz_temp > maxlong Then
-                        maxlong = epszz_temp
+                    ElseIf sigzz_temp > maxlong Then
+                        maxlong = sigzz_temp
                         xmaxlong = xloc
                         ymaxlong = yloc
                     End If
 
                     ''''''''epszz section'''''''
-                    If sigzz_temp < min Then
-                        min = sigzz_temp
+                    If epszz_temp < min Then
+                        min = epszz_temp
                         xmin_pt = xloc
                         ymin_pt = yloc
-                    ElseIf sigzz_temp > max Then
-                        max = sigzz_temp
+                    ElseIf epszz_temp > max Then
+                        max = epszz_temp
                         xmax_pt = xloc
                         ymax_pt = yloc
                     End If
@@ -887,7 +887,7 @@ Public Class Batch__Loads
         Else
             Path = FolderBrowserDialog1.SelectedPath
             ' TopMost is cleared on all three windows while the input box and prompts are up.
-            ' Every path past here ends at Ouch, which sets it back.
+            ' Every path past here ends at restore_topmost, which sets it back.
             MAD_Propz.TopMost = False
             Loads_Toolbox.TopMost = False
             Me.TopMost = False
@@ -899,7 +899,7 @@ Public Class Batch__Loads
                 filename = Path & "\" & fname & ".res"
             Else
                 MsgBox("Export cancelled.", MsgBoxStyle.Exclamation)
-                GoTo Ouch
+                GoTo restore_topmost
             End If
 
             Dim respon As DialogResult
@@ -912,7 +912,7 @@ Public Class Batch__Loads
                         fs = New FileStream(filename, FileMode.Create, IO.FileAccess.ReadWrite)
                     ElseIf respon = Windows.Forms.DialogResult.No Then
                         MsgBox("Export cancelled.", MsgBoxStyle.Exclamation)
-                        GoTo Ouch
+                        GoTo restore_topmost
                     End If
                 Else
                     fs = New FileStream(filename, FileMode.Create, IO.FileAccess.ReadWrite)
@@ -974,14 +974,14 @@ Public Class Batch__Loads
                 MsgBox("The file '" & fname & ".res' was successfully created here:" & vbCrLf & vbCrLf & Path & "\", MsgBoxStyle.Information)
             Catch ex As Exception
                 ' Any failure while creating or writing the file ends here, then falls through to
-                ' Ouch.
+                ' restore_topmost.
                 MsgBox("Error creating file. Please check file name, folder access privileges and try again.", MsgBoxStyle.Exclamation)
 
             End Try
         End If
 
 ' Shared exit for cancel, success and error paths; it restores the TopMost state cleared above.
-Ouch:
+restore_topmost:
 99:     MAD_Propz.TopMost = True
         Loads_Toolbox.TopMost = True
         Me.TopMost = True
