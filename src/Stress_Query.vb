@@ -32,9 +32,8 @@ Public Class Stress_Query
         '   on what unit system is toggled on the form.
 
         Me.TopMost = True
-        Dim stress_query_location As New Point ' declares a point for form loc
-
-        stress_query_location = MAD_Propz.Toolbox.PointToScreen(New Point(0, 0))
+        ' declares a point for form loc
+        Dim stress_query_location As Point = MAD_Propz.Toolbox.PointToScreen(New Point(0, 0))
         ' The Double result is rounded to whole pixels on assignment.
         stress_query_location.X -= 0.12 * Me.Width ' shifts the location to the left
         stress_query_location.Y += 0.0 * Me.Height
@@ -71,24 +70,24 @@ Public Class Stress_Query
         Dim dx, dy As Double
         Dim i As Integer = 0
 
-        Dim g, E_mod, z, A, e_o, k_y, k_z As Double
-        Dim N_z, M_y, M_z As Double
+        Dim y_bar, E_mod, x_bar, EA, EIx, EIy, EIxy As Double
+        Dim N_z, M_x, M_y As Double
         Dim x_input, y_input As Double
         Dim sig_zz As Double
         Dim eps_zz As Double
 
-        e_o = sect_props(0, 8)
-        k_y = sect_props(0, 9)
-        k_z = sect_props(0, 10)
-        A = sect_props(0, 7)
-        z = sect_props(0, 2)
-        g = sect_props(0, 3)
+        EIx = sect_props(0, 8)
+        EIy = sect_props(0, 9)
+        EIxy = sect_props(0, 10)
+        EA = sect_props(0, 7)
+        x_bar = sect_props(0, 2)
+        y_bar = sect_props(0, 3)
 
         ' Extract the loads that give the normal stress and strain:
 
         N_z = sect_loads(3)
-        M_y = sect_loads(4)
-        M_z = sect_loads(5)
+        M_x = sect_loads(4)
+        M_y = sect_loads(5)
 
         ' Collect user input and ensure that it is a number
         x_input = Val(query_x.Text)
@@ -117,16 +116,16 @@ Public Class Stress_Query
                     MAD_Propz.Chart.Series(shape_names(i))) Then
                 ' the point lies inside the polygon then:
 
-                dx = z - x_input
+                dx = x_bar - x_input
                 ' Offsets are the stored value minus the entered one, so dx and dy are negative
-                ' right of and above (z, g).
-                dy = g - y_input
+                ' right of and above (x_bar, y_bar).
+                dy = y_bar - y_input
 
                 E_mod = sect_props(i, 0)
-                ' Normal strain is the axial load over A plus two bending terms weighted by dx and
-                ' dy. Both bending terms divide by e_o*k_y - k_z^2, so a zero value there gives
-                ' infinite or NaN output, not an error.
-                eps_zz = Stress_Adj * (1000 * (((-(-M_z * e_o - M_y * k_z) / (e_o * k_y - k_z ^ 2)) * dx) - ((M_y * k_y + M_z * k_z) / (e_o * k_y - k_z ^ 2)) * dy) + 1000 * N_z / A)
+                ' Normal strain is the axial load over EA plus two bending terms weighted by dx
+                ' and dy. Both bending terms divide by EIx*EIy - EIxy^2, so a zero value there
+                ' gives infinite or NaN output, not an error.
+                eps_zz = Stress_Adj * (1000 * (((-(-M_y * EIx - M_x * EIxy) / (EIx * EIy - EIxy ^ 2)) * dx) - ((M_x * EIy + M_y * EIxy) / (EIx * EIy - EIxy ^ 2)) * dy) + 1000 * N_z / EA)
 
                 ' This 1000 cancels the 1000 applied to the strain, so stress is Stress_Adj times
                 ' the bracketed strain times E_mod.
