@@ -21,8 +21,8 @@ Module Section_Stresses
         Dim xmin As Double, xmax As Double
         Dim xint As Double, yint As Double
         Dim ixx As Double, iyy As Double, ixy As Double
-        Dim A_shape As Double, i As Double
-        Dim shape_area As Double
+        Dim section_EA As Double, i As Integer
+        Dim shape_E As Double
         Dim x_bar As Double, y_bar As Double
         Dim Pz As Double, Mx As Double, M_y As Double
         Dim sigzz_val As Double, epszz_val As Double
@@ -68,7 +68,7 @@ Module Section_Stresses
         ixx = sect_props(0, 8)
         iyy = sect_props(0, 9)
         ixy = sect_props(0, 10)
-        A_shape = sect_props(0, 7)
+        section_EA = sect_props(0, 7)
         x_bar = sect_props(0, 2)
         y_bar = sect_props(0, 3)
 
@@ -95,10 +95,10 @@ Module Section_Stresses
             ' come from shape_min_x and shape_max_x.
             ymin = MAD_Propz.Chart.Series(shape_names(l)).Points.FindMinByValue().YValues(0)
             ymax = MAD_Propz.Chart.Series(shape_names(l)).Points.FindMaxByValue().YValues(0)
-            ' shape_area is this shape's own value and scales each stress. A_shape is the
+            ' shape_E is this shape's own value and scales each stress. section_EA is the
             ' whole-section value used for the axial term. For example, a strain of 3 with
-            ' shape_area 200 gives sigzz 0.6.
-            shape_area = sect_props(l, 0)
+            ' shape_E 200 gives sigzz 0.6.
+            shape_E = sect_props(l, 0)
             sect_stress_points(l) = 0
 
             '
@@ -118,14 +118,14 @@ Module Section_Stresses
                 '
                 ' Calculate strains/stresses
                 '
-                epszz_val = Stress_Adj * (1000 * (-((-M_y * ixx - Mx * ixy) / (ixx * iyy - ixy ^ 2)) * a - ((Mx * iyy + M_y * ixy) / (ixx * iyy - ixy ^ 2)) * b) + 1000 * Pz / A_shape)
+                epszz_val = Stress_Adj * (1000 * (-((-M_y * ixx - Mx * ixy) / (ixx * iyy - ixy ^ 2)) * a - ((Mx * iyy + M_y * ixy) / (ixx * iyy - ixy ^ 2)) * b) + 1000 * Pz / section_EA)
 
                 '
                 ' Calculate sigma zz
                 ' Based on localized
                 ' area.
                 '
-                sigzz_val = epszz_val * shape_area / 1000
+                sigzz_val = epszz_val * shape_E / 1000
 
                 '
                 ' Save stresses and strains
@@ -219,14 +219,14 @@ Module Section_Stresses
                         b = y_bar - ycoord
                         ' This must stay identical to the boundary-point expression above.
                         ' Otherwise the extremes and colour bands mix two formulas.
-                        epszz_val = Stress_Adj * (1000 * (-((-M_y * ixx - Mx * ixy) / (ixx * iyy - ixy ^ 2)) * a - ((Mx * iyy + M_y * ixy) / (ixx * iyy - ixy ^ 2)) * b) + 1000 * Pz / A_shape)
+                        epszz_val = Stress_Adj * (1000 * (-((-M_y * ixx - Mx * ixy) / (ixx * iyy - ixy ^ 2)) * a - ((Mx * iyy + M_y * ixy) / (ixx * iyy - ixy ^ 2)) * b) + 1000 * Pz / section_EA)
 
                         '
                         ' Calculate sigma zz
                         ' Based on localized
                         ' area.
                         '
-                        sigzz_val = (epszz_val * shape_area) / 1000
+                        sigzz_val = (epszz_val * shape_E) / 1000
                         sigzz(point_index) = sigzz_val
                         sigzz_xcoord(point_index) = xcoord
                         sigzz_ycoord(point_index) = ycoord
@@ -368,13 +368,13 @@ Module Section_Stresses
             ' Check if either extreme
             ' is in current section
             '
-            If sigzz(CInt(i)) = sigzz_max Then
+            If sigzz(i) = sigzz_max Then
                 ' If several points tie, the last one found keeps the index. When max equals min
                 ' both indexes are set, so neither is left from an earlier section.
-                sigzz_max_index = CInt(i)
+                sigzz_max_index = i
             End If
-            If sigzz(CInt(i)) = sigzz_min Then
-                sigzz_min_index = CInt(i)
+            If sigzz(i) = sigzz_min Then
+                sigzz_min_index = i
             End If
 
             '
@@ -383,9 +383,9 @@ Module Section_Stresses
             ' and color scale
             '
             For k = 2 To 9
-                If sigzz(CInt(i)) <= scale_sig(k) Then
-                    sigzz_colors(CInt(i)) = color(k - 1)
-                    sigzz_colors_alt(CInt(i)) = color(10 - (k - 1))
+                If sigzz(i) <= scale_sig(k) Then
+                    sigzz_colors(i) = color(k - 1)
+                    sigzz_colors_alt(i) = color(10 - (k - 1))
                     Exit For
                 End If
             Next
@@ -393,8 +393,8 @@ Module Section_Stresses
             ' means the stress lies above scale_sig(9) and gets the top band colour, color(9),
             ' with color(1) as its alternate.
             If k = 10 Then
-                sigzz_colors(CInt(i)) = color(9)
-                sigzz_colors_alt(CInt(i)) = color(1)
+                sigzz_colors(i) = color(9)
+                sigzz_colors_alt(i) = color(1)
             End If
 
 
@@ -402,11 +402,11 @@ Module Section_Stresses
             ' Check if either extreme
             ' is in current section
             '
-            If epszz(CInt(i)) = epszz_max Then
-                epszz_max_index = CInt(i)
+            If epszz(i) = epszz_max Then
+                epszz_max_index = i
             End If
-            If epszz(CInt(i)) = epszz_min Then
-                epszz_min_index = CInt(i)
+            If epszz(i) = epszz_min Then
+                epszz_min_index = i
             End If
 
             '
@@ -415,15 +415,15 @@ Module Section_Stresses
             ' and color scale
             '
             For k = 2 To 9
-                If epszz(CInt(i)) <= scale_eps(k) Then
-                    epszz_colors(CInt(i)) = color(k - 1)
-                    epszz_colors_alt(CInt(i)) = color(10 - (k - 1))
+                If epszz(i) <= scale_eps(k) Then
+                    epszz_colors(i) = color(k - 1)
+                    epszz_colors_alt(i) = color(10 - (k - 1))
                     Exit For
                 End If
             Next
             If k = 10 Then
-                epszz_colors(CInt(i)) = color(9)
-                epszz_colors_alt(CInt(i)) = color(1)
+                epszz_colors(i) = color(9)
+                epszz_colors_alt(i) = color(1)
             End If
         Next
 
@@ -448,7 +448,7 @@ Module Section_Stresses
         Dim epszz_min As Double, epszz_avg As Double, epszz_max As Double
         Dim sigzz_calc As Double
         Dim shape_name As String
-        Dim avg_sect_stress As Double, A_shape As Double
+        Dim area_per_point As Double, shape_E As Double
         Dim x_bar As Double, y_bar As Double
         Dim index As Integer, k As Integer
         Dim xint As Double, yint As Double
@@ -497,18 +497,18 @@ Module Section_Stresses
             End If
         Next
         '
-        ' Save current shape's area
+        ' Save current shape's E
         ' Coordinates of centroid
-        '  and section average stress
+        '  and area per point
         '
-        A_shape = sect_props(index, 0)
+        shape_E = sect_props(index, 0)
         x_bar = sect_props(index, 2)
         y_bar = sect_props(index, 3)
 
         ' This is the share of the shape's sect_props(index, 1) carried by one stress point. For
         ' example, 12 over 48 points gives 0.25 per point. A count of zero gives Infinity, because
         ' the division is done in Double.
-        avg_sect_stress = sect_props(index, 1) / sect_stress_points(index)
+        area_per_point = sect_props(index, 1) / sect_stress_points(index)
 
         ' A stored point counts only if it lies in the selected shape's polygon and passes the 1%
         ' ratio test below. calc_stresses makes sigzz/epszz equal to the producing shape's
@@ -536,7 +536,7 @@ Module Section_Stresses
                 ' sigzz is within 1%
                 ' of reference sigzz.
                 '
-                If Math.Abs((sigzz_calc - A_shape) / A_shape) < 0.01 Then
+                If Math.Abs((sigzz_calc - shape_E) / shape_E) < 0.01 Then
                     '
                     '
                     ' Sum section loadings
@@ -545,13 +545,13 @@ Module Section_Stresses
                     ' adjust for distance between the k'th 
                     ' point on the section and the sect centroid
                     '
-                    Pz += avg_sect_stress * sigzz(k) / Stress_Adj
+                    Pz += area_per_point * sigzz(k) / Stress_Adj
                     ' Moments are taken about this shape's own centroid, (x_bar, y_bar). Dividing
                     ' by Stress_Adj removes the scaling that calc_stresses applied, so the loads
                     ' come out unscaled. My is subtracted to keep its sign convention.
-                    Mx += avg_sect_stress * (sigzz(k) / Stress_Adj) * (ycoord - y_bar)
-                    M_y -= avg_sect_stress * (sigzz(k) / Stress_Adj) * (xcoord - x_bar)
-                    shape_area += avg_sect_stress
+                    Mx += area_per_point * (sigzz(k) / Stress_Adj) * (ycoord - y_bar)
+                    M_y -= area_per_point * (sigzz(k) / Stress_Adj) * (xcoord - x_bar)
+                    shape_area += area_per_point
                     '
                     ' Update extreme stress values
                     '
@@ -597,7 +597,7 @@ Module Section_Stresses
         ' The load sums had Stress_Adj removed, so it is multiplied back here. That keeps the
         ' average in the same scaled units as the stored sigzz.
         sigzz_avg = (Pz / shape_area) * Stress_Adj
-        epszz_avg = (1000 * sigzz_avg) / A_shape
+        epszz_avg = (1000 * sigzz_avg) / shape_E
 
         '
         ' Update labels on form.
@@ -639,7 +639,7 @@ Module Section_Stresses
         ' selected region determined by
         ' it's boundary.
         '
-        Dim shape_area As Double, avg_sect_stress As Double
+        Dim shape_E As Double, area_per_point As Double
         Dim x_bar As Double, y_bar As Double, Pz As Double, Mx As Double, M_y As Double
         Dim weight_sum As Double, weight_x_sum As Double, weight_y_sum As Double
         Dim sigzz_min As Double, sigzz_avg As Double, sigzz_max As Double
@@ -692,32 +692,32 @@ Module Section_Stresses
                 '
                 index = stress_point_shape(k)
                 '
-                ' Get shape area in current region
+                ' Get shape E in current region
                 ' from global shape index.
                 ' 
-                shape_area = sect_props(index, 0)
+                shape_E = sect_props(index, 0)
                 '
                 ' Add points to respective series.
                 '
                 MAD_Propz.Chart.Series("sigzz").Points.AddXY(sigzz_xcoord(k), sigzz_ycoord(k))
                 MAD_Propz.Chart.Series("sigzz").MarkerColor = Color.Gray
                 '
-                ' Grab average stress of
-                ' section from shape index
+                ' Grab area per point of
+                ' shape from shape index
                 '
-                avg_sect_stress = sect_props(index, 1) / sect_stress_points(index)
+                area_per_point = sect_props(index, 1) / sect_stress_points(index)
                 '
                 ' Sum loadings for section
                 '
-                Pz += avg_sect_stress * sigzz(k) / Stress_Adj
-                Mx += avg_sect_stress * (sigzz(k) / Stress_Adj) * ycoord
-                M_y -= avg_sect_stress * (sigzz(k) / Stress_Adj) * xcoord
+                Pz += area_per_point * sigzz(k) / Stress_Adj
+                Mx += area_per_point * (sigzz(k) / Stress_Adj) * ycoord
+                M_y -= area_per_point * (sigzz(k) / Stress_Adj) * xcoord
                 ' The same weights feed the centroid used to shift the moments below. total_area
-                ' sums the shares only, without the shape area.
-                weight_sum += shape_area * avg_sect_stress
-                weight_x_sum += shape_area * avg_sect_stress * xcoord
-                weight_y_sum += shape_area * avg_sect_stress * ycoord
-                total_area += avg_sect_stress
+                ' sums the shares only, without the shape E.
+                weight_sum += shape_E * area_per_point
+                weight_x_sum += shape_E * area_per_point * xcoord
+                weight_y_sum += shape_E * area_per_point * ycoord
+                total_area += area_per_point
                 '
                 ' Keep track of the number of points
                 '
@@ -750,7 +750,7 @@ Module Section_Stresses
         ' centroid of the region.
         '
         x_bar = weight_x_sum / weight_sum
-        ' Each point is weighted by shape area times its per-point share. For example, a weight of
+        ' Each point is weighted by shape E times its per-point share. For example, a weight of
         ' 1 at x = 0 and a weight of 3 at x = 4 give x_bar = 3. With no points in the region, this
         ' is 0/0 and gives NaN.
         y_bar = weight_y_sum / weight_sum
