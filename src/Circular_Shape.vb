@@ -534,23 +534,17 @@ Public Class Circular_Shape
     ''' </summary>
     Private Sub modulus_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles modulus.SelectedIndexChanged
         mat_switch = modulus.Text
-        Dim invoker As combodelegate
-        invoker = AddressOf Update_Material_Properties
-        Me.BeginInvoke(invoker)
+        Me.BeginInvoke(New combodelegate(AddressOf Update_Material_Properties))
     End Sub
 
     Private Sub shear_modulus_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shear_modulus.SelectedIndexChanged
         mat_switch = shear_modulus.Text
-        Dim invoker As combodelegate
-        invoker = AddressOf Update_Material_Properties
-        Me.BeginInvoke(invoker)
+        Me.BeginInvoke(New combodelegate(AddressOf Update_Material_Properties))
     End Sub
 
     Private Sub nu_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nu.SelectedIndexChanged
         mat_switch = nu.Text
-        Dim invoker As combodelegate
-        invoker = AddressOf Update_Material_Properties
-        Me.BeginInvoke(invoker)
+        Me.BeginInvoke(New combodelegate(AddressOf Update_Material_Properties))
     End Sub
 
     ''' <summary>
@@ -562,23 +556,23 @@ Public Class Circular_Shape
         Dim counter As Integer
         For counter = 1 To num_materials
             If homo_mat_array(counter, 1) = mat_switch Then
-                GoTo negative_proof_of_concept
+                GoTo found_homo_material
             End If
         Next
         For counter = 1 To num_composites
             If compo_mat_array(counter, 1) = mat_switch Then
-                GoTo no_mercy_for_me
+                GoTo found_composite_material
             End If
         Next
         Exit Sub
-negative_proof_of_concept:
+found_homo_material:
         ' Homogeneous rows keep E, G and nu in columns 2, 4 and 5; composite rows keep them in
         ' columns 11, 13 and 14.
         modulus.Text = homo_mat_array(counter, 2)
         shear_modulus.Text = homo_mat_array(counter, 4)
         nu.Text = homo_mat_array(counter, 5)
         Exit Sub
-no_mercy_for_me:
+found_composite_material:
 
         modulus.Text = compo_mat_array(counter, 11)
         shear_modulus.Text = compo_mat_array(counter, 13)
