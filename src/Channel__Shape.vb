@@ -812,22 +812,22 @@ Public Class Channel__Shape
         Dim x As Integer
 
         For x = 1 To num_materials
-            If homo_mat_array(x, 1) = mat_switch Then GoTo done1
+            If homo_mat_array(x, 1) = mat_switch Then GoTo found_homo_material
         Next
 
         For x = 1 To num_composites
-            If compo_mat_array(x, 1) = mat_switch Then GoTo done2
+            If compo_mat_array(x, 1) = mat_switch Then GoTo found_composite_material
         Next
         Exit Sub
 
-done1:
+found_homo_material:
 
         modulus.Text = homo_mat_array(x, 2)
         shear_modulus.Text = homo_mat_array(x, 4)
         nu.Text = homo_mat_array(x, 5)
         Exit Sub
 
-done2:
+found_composite_material:
 
         modulus.Text = compo_mat_array(x, 11)
         shear_modulus.Text = compo_mat_array(x, 13)
