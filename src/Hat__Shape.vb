@@ -310,7 +310,7 @@ Public Class Hat__Shape
 
         Dim r, c As Double
         Dim cen_max As Double
-        Dim H_new, W_new, tehta_rad As Double
+        Dim H_new, W_new, theta_rad As Double
 
         '-----moduli-----
         E_mod = Microsoft.VisualBasic.Val(modulus.Text)
@@ -356,7 +356,7 @@ Public Class Hat__Shape
             ' This is the tangent length of a fillet of radius r in a corner whose interior angle
             ' is theta + 90 degrees: T = r / tan((theta + 90°) / 2). With theta = 0, T = r, so the
             ' arc meets each leg r away from the sharp corner.
-            Rad = CDbl(r_val_1) / Math.Tan(((theta2 + 1.570796325) / 2))
+            Rad = r_val_1 / Math.Tan(((theta2 + 1.570796325) / 2))
 
             cen_max = ybar + H
 
@@ -404,7 +404,7 @@ Public Class Hat__Shape
 
             r_val_1 = Val(shape_r1.Text)
 
-            Rad = CDbl(r_val_1) / Math.Tan(((theta2 + 1.570796325) / 2))
+            Rad = r_val_1 / Math.Tan(((theta2 + 1.570796325) / 2))
 
             ' x of the outer wall face at y = ybar + t1. The wall leaves the crown corner at xbar
             ' + L/2 and leans out by tan(theta) per unit of drop, over a drop of H - t1.
@@ -464,7 +464,7 @@ Public Class Hat__Shape
 
             r_val_1 = Val(shape_r1.Text) + t1
 
-            Rad = CDbl(r_val_1) / Math.Tan(((theta2 + 1.570796325) / 2))
+            Rad = r_val_1 / Math.Tan(((theta2 + 1.570796325) / 2))
 
             ' This is the inner wall's foot at y = ybar. The + L and - L cancel, leaving the outer
             ' wall face shifted by t1·tan(theta) and back by the wall width t3 / cos(theta). This
@@ -510,7 +510,7 @@ Public Class Hat__Shape
             r_val_1 = Val(shape_r2.Text)
 
 
-            Rad = CDbl(r_val_1) / Math.Tan(((theta2 + 1.570796325) / 2))
+            Rad = r_val_1 / Math.Tan(((theta2 + 1.570796325) / 2))
 
             ' Inner crown corner at y = ybar + H - t2. Climbing the inner wall from its foot moves
             ' x back by (H - t2)·tan(theta). In the example above it sits at (48, 48) with t2 = 2.
@@ -554,7 +554,7 @@ Public Class Hat__Shape
 
             r_val_1 = Val(shape_r2.Text)
 
-            Rad = CDbl(r_val_1) / Math.Tan(((theta2 + 1.570796325) / 2))
+            Rad = r_val_1 / Math.Tan(((theta2 + 1.570796325) / 2))
 
             ' The left half mirrors the right about xbar, with the signs of the x offsets swapped.
             c = xbar - L / 2 - (H - t1) * Math.Tan(theta2) - (L - (t3 / Math.Sin((theta2 + 1.570796325))) - (t1 / Math.Tan((theta2 + 1.570796325)))) + L + (H - t2) * Math.Tan(theta2)
@@ -596,7 +596,7 @@ Public Class Hat__Shape
 
             r_val_1 = Val(shape_r1.Text) + t1
 
-            Rad = CDbl(r_val_1) / Math.Tan(((theta2 + 1.570796325) / 2))
+            Rad = r_val_1 / Math.Tan(((theta2 + 1.570796325) / 2))
 
             c = xbar - L / 2 - (H - t1) * Math.Tan(theta2) - (L - (t3 / Math.Sin((theta2 + 1.570796325))) - (t1 / Math.Tan((theta2 + 1.570796325)))) + L
             r = ybar
@@ -644,7 +644,7 @@ Public Class Hat__Shape
 
             r_val_1 = Val(shape_r1.Text)
 
-            Rad = CDbl(r_val_1) / Math.Tan(((theta2 + 1.570796325) / 2))
+            Rad = r_val_1 / Math.Tan(((theta2 + 1.570796325) / 2))
 
             c = xbar - L / 2 - (H - t1) * Math.Tan(theta2)
             r = ybar + t1
@@ -686,7 +686,7 @@ Public Class Hat__Shape
 
             r_val_1 = Val(Val(shape_r2.Text) + t2)
 
-            Rad = CDbl(r_val_1) / Math.Tan(((theta2 + 1.570796325) / 2))
+            Rad = r_val_1 / Math.Tan(((theta2 + 1.570796325) / 2))
 
             cen_max = ybar + H
 
@@ -732,7 +732,7 @@ Public Class Hat__Shape
 
             r_val_1 = Val(Val(shape_r2.Text) + t2)
 
-            Rad = CDbl(r_val_1) / Math.Tan(((theta2 + 1.570796325) / 2))
+            Rad = r_val_1 / Math.Tan(((theta2 + 1.570796325) / 2))
 
             cen_max = ybar + H
 
@@ -984,7 +984,7 @@ Public Class Hat__Shape
             area = 2 * Math.Max(W_new, H_new)
 
             '---use property for principal stress direction----
-            tehta_rad = sect_props(0, 13) * 0.017453292500000002 'stored and array in degrees, users want radians
+            theta_rad = sect_props(0, 13) * 0.017453292500000002 'stored and array in degrees, users want radians
 
             '------set principal stress axes------
             MAD_Propz.Chart.Series("prin1").Points.Clear()
@@ -992,16 +992,16 @@ Public Class Hat__Shape
             ' after update_propz_tot has run. area now holds the axis half-length 2·max(W_new,
             ' H_new): with W_new = 176 and H_new = 66, each axis reaches 352 either side of the
             ' centroid.
-            MAD_Propz.Chart.Series("prin1").Points.AddXY(sect_props(0, 2) + area * Math.Cos(tehta_rad), sect_props(0, 3) + area * Math.Sin(tehta_rad))
+            MAD_Propz.Chart.Series("prin1").Points.AddXY(sect_props(0, 2) + area * Math.Cos(theta_rad), sect_props(0, 3) + area * Math.Sin(theta_rad))
             MAD_Propz.Chart.Series("prin1").Points.AddXY(sect_props(0, 2), sect_props(0, 3))
-            MAD_Propz.Chart.Series("prin1").Points.AddXY(sect_props(0, 2) - area * Math.Cos(tehta_rad), sect_props(0, 3) - area * Math.Sin(tehta_rad))
+            MAD_Propz.Chart.Series("prin1").Points.AddXY(sect_props(0, 2) - area * Math.Cos(theta_rad), sect_props(0, 3) - area * Math.Sin(theta_rad))
 
             MAD_Propz.Chart.Series("prin2").Points.Clear()
             ' (sin, -cos) is the first axis direction turned by -90 degrees, so prin2 is
             ' perpendicular to prin1.
-            MAD_Propz.Chart.Series("prin2").Points.AddXY(sect_props(0, 2) + area * Math.Sin(tehta_rad), sect_props(0, 3) - area * Math.Cos(tehta_rad))
+            MAD_Propz.Chart.Series("prin2").Points.AddXY(sect_props(0, 2) + area * Math.Sin(theta_rad), sect_props(0, 3) - area * Math.Cos(theta_rad))
             MAD_Propz.Chart.Series("prin2").Points.AddXY(sect_props(0, 2), sect_props(0, 3))
-            MAD_Propz.Chart.Series("prin2").Points.AddXY(sect_props(0, 2) - area * Math.Sin(tehta_rad), sect_props(0, 3) + area * Math.Cos(tehta_rad))
+            MAD_Propz.Chart.Series("prin2").Points.AddXY(sect_props(0, 2) - area * Math.Sin(theta_rad), sect_props(0, 3) + area * Math.Cos(theta_rad))
 
             ' The first shape switches the axes on. After that they are redrawn only while the
             ' toggle stays on.
