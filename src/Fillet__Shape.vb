@@ -96,16 +96,16 @@ Public Class Fillet__Shape
         Dim c As Object
         Dim cx, cy, area As Double
         Dim c_array(2) As Double
-        Dim axl_axl, shr_shr, tor_tor As Double
+        Dim EIxx, EIyy, EIxy As Double
         Dim inertia_array(3) As Double
         Dim n As Integer
         Dim ixx, ixy, iyy As Double
         Dim x_chart() As Double
         Dim y_chart() As Double
-        Dim density As Double
+        Dim E_mod As Double
         Dim prin_angle As Double
         Dim x_pts(,) As Double
-        Dim max_range, max_range_x, delta_x, delta_y, x_fold, y_fold, centroid_x, centroid_y, fold_dist, dist_center_x, dist_center_y, alpha, rad, c_x, c_y As Double
+        Dim max_range, max_range_x, delta_x, axis_len, x_fold, y_fold, corner_x, corner_y, fold_dist, dist_center_x, dist_center_y, alpha, rad, c_x, c_y As Double
         Dim arc2 As Double
         Dim i As Integer
 
@@ -198,19 +198,19 @@ Public Class Fillet__Shape
             End If
 
             shape_colors(num_shapes) = color_list.Text
-            ' density holds the axial modulus as entered, so every stiffness value below is
+            ' E_mod holds the axial modulus as entered, so every stiffness value below is
             ' modulus-weighted.
-            density = Val(modulus.Text)
+            E_mod = Val(modulus.Text)
             shape_types(num_shapes) = "Fillet"
             ' Theta is limited to 5..175 degrees, so cos(alpha/2) stays positive and tan(alpha/2)
             ' stays finite. Example: 90 degrees gives alpha = 1.5708.
             alpha = (3.14159265 / 180) * Val(theta.Text)
             x_fold = Val(shape_x2.Text)
             y_fold = Val(shape_y2.Text)
-            centroid_x = Val(shape_x1.Text)
-            centroid_y = Val(shape_y1.Text)
+            corner_x = Val(shape_x1.Text)
+            corner_y = Val(shape_y1.Text)
             ' Coincident points give a zero leg length and no arc to draw.
-            If centroid_x = x_fold And centroid_y = y_fold Then
+            If corner_x = x_fold And corner_y = y_fold Then
                 MsgBox("Points 1 and 2 cannnot be coincident.", MsgBoxStyle.Exclamation)
                 num_shapes = num_shapes - 1
                 shape_x1.Focus()
@@ -221,25 +221,25 @@ Public Class Fillet__Shape
             ' touches the first leg. fold_dist is the leg length L; the arc centre lies L /
             ' cos(alpha/2) from the corner along the bisector. Example: L = 10, theta = 90 gives
             ' rad = 14.14 and an arc of radius 10.
-            fold_dist = distance_2points(centroid_x, centroid_y, x_fold, y_fold)
+            fold_dist = distance_2points(corner_x, corner_y, x_fold, y_fold)
             rad = fold_dist / Math.Cos(alpha / 2)
             delta_x = fold_dist * Math.Tan(alpha / 2)
             ' The unsigned angle from point 1 to point 2 is taken against +x. When point 2 lies
             ' below point 1 it is mirrored to 2*pi minus that angle, so arc2 covers a full turn.
             ' Example: point 2 straight below point 1 gives pi/2, which becomes 3*pi/2.
-            arc2 = Math.Abs(GetAngle(x_fold, y_fold, centroid_x, centroid_y, centroid_x + 1, centroid_y))
-            If y_fold < centroid_y Then
+            arc2 = Math.Abs(GetAngle(x_fold, y_fold, corner_x, corner_y, corner_x + 1, corner_y))
+            If y_fold < corner_y Then
                 arc2 = 3.14159265 + (3.14159265 - arc2)
             End If
 
             ' The centre sits on the bisector at arc2 + alpha/2, and the second tangent point on
             ' the leg at arc2 + alpha. The fillet is therefore built counter-clockwise from the
             ' leg through point 2.
-            dist_center_x = centroid_x + rad * Math.Cos(arc2 + alpha / 2)
-            dist_center_y = centroid_y + rad * Math.Sin(arc2 + alpha / 2)
+            dist_center_x = corner_x + rad * Math.Cos(arc2 + alpha / 2)
+            dist_center_y = corner_y + rad * Math.Sin(arc2 + alpha / 2)
 
-            c_x = centroid_x + fold_dist * Math.Cos(arc2 + alpha)
-            c_y = centroid_y + fold_dist * Math.Sin(arc2 + alpha)
+            c_x = corner_x + fold_dist * Math.Cos(arc2 + alpha)
+            c_y = corner_y + fold_dist * Math.Sin(arc2 + alpha)
 
             x_pts = draw_arc_3points(dist_center_x, dist_center_y, x_fold, y_fold, c_x, c_y, theta_step)
             n = UBound(x_pts)
@@ -252,8 +252,8 @@ Public Class Fillet__Shape
                 y_chart(i - 1) = x_pts(i, 2)
             Next
 
-            x_chart(n) = centroid_x
-            y_chart(n) = centroid_y
+            x_chart(n) = corner_x
+            y_chart(n) = corner_y
             x_chart(n + 1) = x_chart(0)
             y_chart(n + 1) = y_chart(0)
 
@@ -274,31 +274,31 @@ Public Class Fillet__Shape
             cy = c_array(2)
             inertia_array = polygon_inertia_chart(MAD_Propz.Chart.Series(shape_name.Text))
             ixx = inertia_array(1)
-            axl_axl = ixx * density
+            EIxx = ixx * E_mod
             iyy = inertia_array(2)
-            shr_shr = iyy * density
+            EIyy = iyy * E_mod
             ixy = inertia_array(3)
-            tor_tor = ixy * density
+            EIxy = ixy * E_mod
 
             sect_props(num_shapes, 0) = Val(modulus.Text)
             sect_props(num_shapes, 1) = area
             sect_props(num_shapes, 2) = cx
             sect_props(num_shapes, 3) = cy
 
-            sect_props(num_shapes, 4) = area * density
-            sect_props(num_shapes, 5) = area * density * cx
-            sect_props(num_shapes, 6) = area * density * cx ^ 2
-            sect_props(num_shapes, 7) = area * density * cy
-            sect_props(num_shapes, 8) = area * density * cy ^ 2
-            sect_props(num_shapes, 9) = area * density * cx * cy
-            sect_props(num_shapes, 10) = axl_axl
-            sect_props(num_shapes, 11) = shr_shr
-            sect_props(num_shapes, 12) = tor_tor
+            sect_props(num_shapes, 4) = area * E_mod
+            sect_props(num_shapes, 5) = area * E_mod * cx
+            sect_props(num_shapes, 6) = area * E_mod * cx ^ 2
+            sect_props(num_shapes, 7) = area * E_mod * cy
+            sect_props(num_shapes, 8) = area * E_mod * cy ^ 2
+            sect_props(num_shapes, 9) = area * E_mod * cx * cy
+            sect_props(num_shapes, 10) = EIxx
+            sect_props(num_shapes, 11) = EIyy
+            sect_props(num_shapes, 12) = EIxy
 
-            ' These are the principal values (a+s)/2 +/- sqrt(t^2 + ((a-s)/2)^2). Example: a = 4,
-            ' s = 4, t = 1 gives 5 and 3.
-            sect_props(num_shapes, 13) = (1 / 2) * (axl_axl + shr_shr) + ((tor_tor ^ 2 + ((1 / 2) * (axl_axl - shr_shr)) ^ 2) ^ 0.5)
-            sect_props(num_shapes, 14) = (1 / 2) * (axl_axl + shr_shr) - ((tor_tor ^ 2 + ((1 / 2) * (axl_axl - shr_shr)) ^ 2) ^ 0.5)
+            ' These are the principal values (EIxx+EIyy)/2 +/- sqrt(EIxy^2 + ((EIxx-EIyy)/2)^2).
+            ' Example: EIxx = 4, EIyy = 4, EIxy = 1 gives 5 and 3.
+            sect_props(num_shapes, 13) = (1 / 2) * (EIxx + EIyy) + ((EIxy ^ 2 + ((1 / 2) * (EIxx - EIyy)) ^ 2) ^ 0.5)
+            sect_props(num_shapes, 14) = (1 / 2) * (EIxx + EIyy) - ((EIxy ^ 2 + ((1 / 2) * (EIxx - EIyy)) ^ 2) ^ 0.5)
 
             shape_min_x(num_shapes) = x_chart.Min
             shape_max_x(num_shapes) = x_chart.Max
@@ -306,14 +306,14 @@ Public Class Fillet__Shape
             ' When the two values are equal the Atan formula divides by zero. The angle is then 45
             ' degrees if the product term is non-zero, otherwise 0. Atan keeps the angle between
             ' -45 and 45 degrees.
-            If Math.Abs(1 - axl_axl / shr_shr) < 0.0001 Then
-                If Not (tor_tor < 1E-08 And tor_tor > -1E-08) Then
+            If Math.Abs(1 - EIxx / EIyy) < 0.0001 Then
+                If Not (EIxy < 1E-08 And EIxy > -1E-08) Then
                     sect_props(num_shapes, 15) = 45
                 Else
                     sect_props(num_shapes, 15) = 0
                 End If
             Else
-                sect_props(num_shapes, 15) = (1 / 2) * (180 / 3.14159265) * Math.Atan(2 * tor_tor / (shr_shr - axl_axl))
+                sect_props(num_shapes, 15) = (1 / 2) * (180 / 3.14159265) * Math.Atan(2 * EIxy / (EIyy - EIxx))
             End If
 
             sect_props(num_shapes, 16) = shear_modulus.Text
@@ -396,18 +396,18 @@ Public Class Fillet__Shape
 
                 ' Each line reaches twice the larger padded extent on both sides of the section
                 ' centroid. prin2 is prin1 turned by -90 degrees.
-                delta_y = 2 * Math.Max(max_range_x, max_range)
+                axis_len = 2 * Math.Max(max_range_x, max_range)
                 prin_angle = (3.14159265 / 180) * sect_props(0, 13)
 
                 MAD_Propz.Chart.Series("prin1").Points.Clear()
-                MAD_Propz.Chart.Series("prin1").Points.AddXY(sect_props(0, 2) + delta_y * Math.Cos(prin_angle), sect_props(0, 3) + delta_y * Math.Sin(prin_angle))
+                MAD_Propz.Chart.Series("prin1").Points.AddXY(sect_props(0, 2) + axis_len * Math.Cos(prin_angle), sect_props(0, 3) + axis_len * Math.Sin(prin_angle))
                 MAD_Propz.Chart.Series("prin1").Points.AddXY(sect_props(0, 2), sect_props(0, 3))
-                MAD_Propz.Chart.Series("prin1").Points.AddXY(sect_props(0, 2) - delta_y * Math.Cos(prin_angle), sect_props(0, 3) - delta_y * Math.Sin(prin_angle))
+                MAD_Propz.Chart.Series("prin1").Points.AddXY(sect_props(0, 2) - axis_len * Math.Cos(prin_angle), sect_props(0, 3) - axis_len * Math.Sin(prin_angle))
 
                 MAD_Propz.Chart.Series("prin2").Points.Clear()
-                MAD_Propz.Chart.Series("prin2").Points.AddXY(sect_props(0, 2) + delta_y * Math.Sin(prin_angle), sect_props(0, 3) - delta_y * Math.Cos(prin_angle))
+                MAD_Propz.Chart.Series("prin2").Points.AddXY(sect_props(0, 2) + axis_len * Math.Sin(prin_angle), sect_props(0, 3) - axis_len * Math.Cos(prin_angle))
                 MAD_Propz.Chart.Series("prin2").Points.AddXY(sect_props(0, 2), sect_props(0, 3))
-                MAD_Propz.Chart.Series("prin2").Points.AddXY(sect_props(0, 2) - delta_y * Math.Sin(prin_angle), sect_props(0, 3) + delta_y * Math.Cos(prin_angle))
+                MAD_Propz.Chart.Series("prin2").Points.AddXY(sect_props(0, 2) - axis_len * Math.Sin(prin_angle), sect_props(0, 3) + axis_len * Math.Cos(prin_angle))
 
                 principal_toggle = True
 
@@ -486,11 +486,11 @@ Public Class Fillet__Shape
 
             ' Both flips mirror about point 1, after the properties above have been stored.
             If flip_x_check.Checked Then
-                flip_shape(shape_name.Text, centroid_x, centroid_y, "Vertical")
+                flip_shape(shape_name.Text, corner_x, corner_y, "Vertical")
             End If
 
             If flip_y_check.Checked Then
-                flip_shape(shape_name.Text, centroid_x, centroid_y, "Horizontal")
+                flip_shape(shape_name.Text, corner_x, corner_y, "Horizontal")
             End If
 
             ' On a failed intersection check the shape is removed and the dialog stays open for
