@@ -127,18 +127,17 @@ Public Class Z__Shape
     ''' </summary>
     Private Sub ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ok.Click
 
-        Dim shape_area, shape_con_x, shape_con_y, shape_hd_x, shape_hd_y, shape_hd_xy As Double
-        Dim mat_E, mat_nu As Double
+        Dim shape_area, shape_xbar, shape_ybar, shape_EIx, shape_EIy, shape_EIxy As Double
+        Dim mat_E, corner_angle As Double
         Dim shape_coord(100, 2), shape_centroid(2) As Double
         Dim ctrl As System.Object
         Dim t1, t2, t3, r1, r2, r3, r4, x1, y1, L1, L2, L3 As Double
-        Dim shape_inertia(3), radius_pnt_x, radius_pnt_y, rot_deg As Double
+        Dim shape_inertia(3), radius_pnt_x, radius_pnt_y, rot_rad As Double
         Dim arc_1_x, arc_1_y, arc_2_x, arc_2_y, arc_pt1_x, arc_pt1_y As Double
         Dim entered_r1, entered_r3 As Double
         Dim coord As Double(,)
         Dim chart_height, chart_width, prin_length, prin_ang As Double
         Dim chart_Ix, chart_Iy, chart_Ixy As Double
-        Dim curr_x, curr_y As Double
         Dim end_r2_fillet As String
         Dim end_r4_fillet As String
         Dim x_rotate, y_rotate As Double
@@ -354,10 +353,10 @@ Public Class Z__Shape
         shape_types(num_shapes) = "Z"
 
         'Initialize important variables
-        mat_nu = Math.PI / 2
-        ' Despite the name, rot_deg holds radians: degrees × π/180. Example: 90 becomes 1.5708. A
-        ' blank entry gives Val("") = 0, meaning no rotation.
-        rot_deg = 0.017453292500000002 * Val(theta_global.Text)
+        corner_angle = Math.PI / 2
+        ' rot_rad holds radians: degrees × π/180. Example: 90 becomes 1.5708. A blank entry
+        ' gives Val("") = 0, meaning no rotation.
+        rot_rad = 0.017453292500000002 * Val(theta_global.Text)
         L1 = Val(shape_L1.Text)
         L2 = Val(shape_L2.Text)
         L3 = Val(shape_L3.Text)
@@ -377,16 +376,16 @@ Public Class Z__Shape
             ' t1". The check above the closing point tests it against "No Radius", and the closing
             ' point adds it to x1 as a number. Example: r1 = 5, t1 = 3 gives 8, so r1 here is 8
             ' and r2 = 8 * 2 ^ 0.5 ≈ 11.31.
-            r1 = end_r2_fillet / Math.Tan(mat_nu / 2)
+            r1 = end_r2_fillet / Math.Tan(corner_angle / 2)
             arc_1_x = x1 + r1
             arc_1_y = y1
-            arc_2_x = x1 + r1 * Math.Cos(mat_nu)
-            arc_2_y = y1 + r1 * Math.Sin(mat_nu)
+            arc_2_x = x1 + r1 * Math.Cos(corner_angle)
+            arc_2_y = y1 + r1 * Math.Sin(corner_angle)
 
             r2 = (r1 ^ 2 + end_r2_fillet ^ 2) ^ 0.5
 
-            radius_pnt_x = x1 + r2 * Math.Cos(mat_nu / 2)
-            radius_pnt_y = y1 + r2 * Math.Sin(mat_nu / 2)
+            radius_pnt_x = x1 + r2 * Math.Cos(corner_angle / 2)
+            radius_pnt_y = y1 + r2 * Math.Sin(corner_angle / 2)
 
             coord = Polygon_Operations.draw_arc_3points(radius_pnt_x, radius_pnt_y, arc_1_x, arc_1_y, arc_2_x, arc_2_y, 10)
             For m = 1 To UBound(coord, 1)
@@ -406,7 +405,7 @@ Public Class Z__Shape
 
         If shape_r3.Text <> "No Radius" Then
             entered_r3 = Val(shape_r3.Text)
-            r3 = entered_r3 / Math.Tan(mat_nu / 2)
+            r3 = entered_r3 / Math.Tan(corner_angle / 2)
             arc_1_x = x1
             arc_1_y = y1 + L1 - t3
             arc_2_x = arc_1_x - r3
@@ -415,8 +414,8 @@ Public Class Z__Shape
             arc_pt1_y = arc_1_y - r3
 
             r4 = (r3 ^ 2 + entered_r3 ^ 2) ^ 0.5
-            radius_pnt_x = arc_1_x - r4 * Math.Cos(mat_nu / 2)
-            radius_pnt_y = arc_1_y - r4 * Math.Sin(mat_nu / 2)
+            radius_pnt_x = arc_1_x - r4 * Math.Cos(corner_angle / 2)
+            radius_pnt_y = arc_1_y - r4 * Math.Sin(corner_angle / 2)
             coord = Array_Manip.reverse_rows(Polygon_Operations.draw_arc_3points(radius_pnt_x, radius_pnt_y, arc_2_x, arc_2_y, _
                                                                                                        arc_pt1_x, arc_pt1_y, 10))
             For n = 1 To UBound(coord, 1)
@@ -440,7 +439,7 @@ Public Class Z__Shape
 
         If end_r4_fillet = "r3 + t1" Then
             end_r4_fillet = Val(Val(shape_r3.Text) + t1)
-            r3 = end_r4_fillet / Math.Tan(mat_nu / 2)
+            r3 = end_r4_fillet / Math.Tan(corner_angle / 2)
             arc_1_x = x1 + t1
             arc_1_y = y1 + L1
             arc_2_x = arc_1_x - r3
@@ -449,8 +448,8 @@ Public Class Z__Shape
             arc_pt1_y = arc_1_y - r3
 
             r4 = (r3 ^ 2 + end_r4_fillet ^ 2) ^ 0.5
-            radius_pnt_x = arc_1_x - r4 * Math.Cos(mat_nu / 2)
-            radius_pnt_y = arc_1_y - r4 * Math.Sin(mat_nu / 2)
+            radius_pnt_x = arc_1_x - r4 * Math.Cos(corner_angle / 2)
+            radius_pnt_y = arc_1_y - r4 * Math.Sin(corner_angle / 2)
             coord = Polygon_Operations.draw_arc_3points(radius_pnt_x, radius_pnt_y, arc_2_x, arc_2_y, arc_pt1_x, arc_pt1_y, 10)
             For n = 1 To UBound(coord, 1)
                 shape_coord(m + n, 1) = coord(n, 1)
@@ -467,20 +466,20 @@ Public Class Z__Shape
 
         If shape_r1.Text <> "No Radius" Then
             entered_r1 = Val(shape_r1.Text)
-            r1 = entered_r1 / Math.Tan(mat_nu / 2)
-            ' With mat_nu = π/2, Sin gives 1 and Tan gives a very large number, so this reduces to
-            ' x1 + t1 and the t2 term is negligible. The fillet starts on the inner face of the
-            ' web at the top of the bottom flange.
-            arc_1_x = x1 + t1 / Math.Sin(mat_nu) + t2 / Math.Tan(mat_nu)
+            r1 = entered_r1 / Math.Tan(corner_angle / 2)
+            ' With corner_angle = π/2, Sin gives 1 and Tan gives a very large number, so this
+            ' reduces to x1 + t1 and the t2 term is negligible. The fillet starts on the inner
+            ' face of the web at the top of the bottom flange.
+            arc_1_x = x1 + t1 / Math.Sin(corner_angle) + t2 / Math.Tan(corner_angle)
             arc_1_y = y1 + t2
             arc_2_x = arc_1_x + r1
             arc_2_y = arc_1_y
-            arc_pt1_x = arc_1_x + r1 * Math.Cos(mat_nu)
-            arc_pt1_y = arc_1_y + r1 * Math.Sin(mat_nu)
+            arc_pt1_x = arc_1_x + r1 * Math.Cos(corner_angle)
+            arc_pt1_y = arc_1_y + r1 * Math.Sin(corner_angle)
 
             r2 = (r1 ^ 2 + entered_r1 ^ 2) ^ 0.5
-            radius_pnt_x = arc_1_x + r2 * Math.Cos(mat_nu / 2)
-            radius_pnt_y = arc_1_y + r2 * Math.Sin(mat_nu / 2)
+            radius_pnt_x = arc_1_x + r2 * Math.Cos(corner_angle / 2)
+            radius_pnt_y = arc_1_y + r2 * Math.Sin(corner_angle / 2)
             coord = Array_Manip.reverse_rows(Polygon_Operations.draw_arc_3points(radius_pnt_x, radius_pnt_y, arc_2_x, arc_2_y, _
                                                                                                        arc_pt1_x, arc_pt1_y, 10))
             For n = 1 To UBound(coord, 1)
@@ -541,14 +540,12 @@ Public Class Z__Shape
         '******************  Generate the coordinates of the shape     *********************
         '***********************************************************************************
         For m = 1 To z
-            curr_x = shape_coord(m, 1)
-            curr_y = shape_coord(m, 2)
-            x_rotate = curr_x - x1
-            y_rotate = curr_y - y1
+            x_rotate = shape_coord(m, 1) - x1
+            y_rotate = shape_coord(m, 2) - y1
             ' Rotates each point about the anchor (x1, y1), anticlockwise for a positive angle.
             ' Example: at 90°, (x1 + 10, y1) moves to (x1, y1 + 10).
-            x_corners(m - 1) = (x_rotate) * Math.Cos(rot_deg) - (y_rotate) * Math.Sin(rot_deg) + x1
-            y_corners(m - 1) = (x_rotate) * Math.Sin(rot_deg) + (y_rotate) * Math.Cos(rot_deg) + y1
+            x_corners(m - 1) = (x_rotate) * Math.Cos(rot_rad) - (y_rotate) * Math.Sin(rot_rad) + x1
+            y_corners(m - 1) = (x_rotate) * Math.Sin(rot_rad) + (y_rotate) * Math.Cos(rot_rad) + y1
         Next
         '***********************************************************************************
         '******************  Now plot the shape on the chart           *********************
@@ -565,15 +562,15 @@ Public Class Z__Shape
         ' include the global rotation. The check above used the unrotated outline only for its
         ' sign.
         shape_centroid = Polygon_Operations.polygon_centroid_chart(MAD_Propz.Chart.Series(shape_name.Text))
-        shape_con_x = shape_centroid(1)
-        shape_con_y = shape_centroid(2)
+        shape_xbar = shape_centroid(1)
+        shape_ybar = shape_centroid(2)
         shape_inertia = Polygon_Operations.polygon_inertia_chart(MAD_Propz.Chart.Series(shape_name.Text))
         chart_Ix = shape_inertia(1)
-        shape_hd_x = chart_Ix * mat_E
+        shape_EIx = chart_Ix * mat_E
         chart_Iy = shape_inertia(2)
-        shape_hd_y = chart_Iy * mat_E
+        shape_EIy = chart_Iy * mat_E
         chart_Ixy = shape_inertia(3)
-        shape_hd_xy = chart_Ixy * mat_E
+        shape_EIxy = chart_Ixy * mat_E
 
         '***********************************************************************************
         '********************  Add all the shape props to the sect_props array  ************
@@ -581,31 +578,31 @@ Public Class Z__Shape
 
         sect_props(num_shapes, 0) = Val(modulus.Text)
         sect_props(num_shapes, 1) = shape_area
-        sect_props(num_shapes, 2) = shape_con_x
-        sect_props(num_shapes, 3) = shape_con_y
+        sect_props(num_shapes, 2) = shape_xbar
+        sect_props(num_shapes, 3) = shape_ybar
         sect_props(num_shapes, 4) = shape_area * mat_E
         ' Columns 5–9 are first and second moments of EA about the origin. Column 4 is EA, and
         ' columns 10–12 are the bending stiffnesses E·Ix, E·Iy, E·Ixy about the shape centroid.
-        sect_props(num_shapes, 5) = sect_props(num_shapes, 4) * shape_con_x
-        sect_props(num_shapes, 6) = sect_props(num_shapes, 4) * shape_con_x ^ 2
-        sect_props(num_shapes, 7) = sect_props(num_shapes, 4) * shape_con_y
-        sect_props(num_shapes, 8) = sect_props(num_shapes, 4) * shape_con_y ^ 2
-        sect_props(num_shapes, 9) = sect_props(num_shapes, 4) * shape_con_x * shape_con_y
-        sect_props(num_shapes, 10) = shape_hd_x
-        sect_props(num_shapes, 11) = shape_hd_y
-        sect_props(num_shapes, 12) = shape_hd_xy
+        sect_props(num_shapes, 5) = sect_props(num_shapes, 4) * shape_xbar
+        sect_props(num_shapes, 6) = sect_props(num_shapes, 4) * shape_xbar ^ 2
+        sect_props(num_shapes, 7) = sect_props(num_shapes, 4) * shape_ybar
+        sect_props(num_shapes, 8) = sect_props(num_shapes, 4) * shape_ybar ^ 2
+        sect_props(num_shapes, 9) = sect_props(num_shapes, 4) * shape_xbar * shape_ybar
+        sect_props(num_shapes, 10) = shape_EIx
+        sect_props(num_shapes, 11) = shape_EIy
+        sect_props(num_shapes, 12) = shape_EIxy
         ' Principal stiffnesses: mean ± sqrt(EIxy² + ((EIx − EIy)/2)²). Example: EIx = 10, EIy =
         ' 4, EIxy = 4 gives mean 7 and radius 5, so 12 and 2.
-        sect_props(num_shapes, 13) = 0.5 * (shape_hd_x + shape_hd_y) + ((shape_hd_xy ^ 2 + (0.5 * (shape_hd_x - shape_hd_y)) ^ 2) ^ 0.5)
-        sect_props(num_shapes, 14) = 0.5 * (shape_hd_x + shape_hd_y) - ((shape_hd_xy ^ 2 + (0.5 * (shape_hd_x - shape_hd_y)) ^ 2) ^ 0.5)
+        sect_props(num_shapes, 13) = 0.5 * (shape_EIx + shape_EIy) + ((shape_EIxy ^ 2 + (0.5 * (shape_EIx - shape_EIy)) ^ 2) ^ 0.5)
+        sect_props(num_shapes, 14) = 0.5 * (shape_EIx + shape_EIy) - ((shape_EIxy ^ 2 + (0.5 * (shape_EIx - shape_EIy)) ^ 2) ^ 0.5)
         ' Taken from the rotated corners, before any flip is applied further down.
         shape_min_x(num_shapes) = x_corners.Min()
         shape_max_x(num_shapes) = x_corners.Max()
 
         ' When EIx and EIy agree within 0.01%, the atan denominator below is near zero. The angle
         ' is set to 0 if EIxy is negligible and to 45 otherwise.
-        If Math.Abs(1 - (shape_hd_x / shape_hd_y)) < 0.0001 Then
-            If shape_hd_xy < 0.00000001 And shape_hd_xy > -0.00000001 Then
+        If Math.Abs(1 - (shape_EIx / shape_EIy)) < 0.0001 Then
+            If shape_EIxy < 0.00000001 And shape_EIxy > -0.00000001 Then
                 sect_props(num_shapes, 15) = 0
             Else
                 sect_props(num_shapes, 15) = 45
@@ -613,7 +610,7 @@ Public Class Z__Shape
         Else
             ' 28.6478… equals 90/π, so this is half of atan(2·EIxy / (EIy − EIx)) converted to
             ' degrees. That gives the principal axis angle.
-            sect_props(num_shapes, 15) = 28.647889789276146 * Math.Atan(2 * shape_hd_xy / (shape_hd_y - shape_hd_x))
+            sect_props(num_shapes, 15) = 28.647889789276146 * Math.Atan(2 * shape_EIxy / (shape_EIy - shape_EIx))
         End If
 
         sect_props(num_shapes, 16) = CDbl(shear_modulus.Text)
