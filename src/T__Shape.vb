@@ -120,16 +120,16 @@ Public Class T__Shape
         Dim centroid(2) As Double
         Dim xcentroid As Double
         Dim ycentroid As Double
-        Dim temp As Double
-        Dim temp2 As Double
+        Dim E_mod As Double
+        Dim theta_global_rad As Double
         Dim Ixx_c As Double
         Dim Iyy_c As Double
         Dim Ixy_c As Double
         Dim Ixx_c_mat As Double
         Dim Iyy_c_mat As Double
         Dim Ixy_c_mat As Double
-        Dim cent_temp(3) As Double
-        Dim shape_x As Integer
+        Dim inertias(3) As Double
+        Dim pt_index As Integer
         Dim num_shape_corner_pts As Integer
         Dim Corner_Pts_Array(100, 2) As Double
 
@@ -300,14 +300,14 @@ Public Class T__Shape
         shape_colors(num_shapes) = color_list.Text
 
         'save the axial modulus:
-        temp = Val(modulus.Text)
+        E_mod = Val(modulus.Text)
 
         'Collect all the data from the form
         shape_types(num_shapes) = "T"      'mark shape as being a "T" type in the array.
 
         ' 0.0174532925 is π/180, e.g. 90 → 1.5708 rad. A blank entry gives Val("") = 0, so there
         ' is no rotation.
-        temp2 = 0.0174532925 * Val(theta_global.Text)
+        theta_global_rad = 0.0174532925 * Val(theta_global.Text)
         Dim L1 = Val(shape_L1.Text)
         Dim L2 = Val(shape_L2.Text)
         Dim x1 = Val(shape_x1.Text)
@@ -316,7 +316,7 @@ Public Class T__Shape
         Dim t2 = Val(shape_t2.Text)
 
         'Run the shape geometry and section properties.
-        shape_x = 1
+        pt_index = 1
 
         ' Left fillet: a concave arc centred at (x1 − t1/2 − r1, y1 + t2 + r1). It runs between
         ' the stem face point (x1 − t1/2, y1 + t2 + r1) and the flange-top point (x1 − t1/2 − r1,
@@ -351,26 +351,26 @@ Public Class T__Shape
             num_arc_pts = UBound(arc_pts, 1)
 
             For q = 1 To num_arc_pts
-                Corner_Pts_Array(shape_x, 1) = arc_pts(q, 1)
-                Corner_Pts_Array(shape_x, 2) = arc_pts(q, 2)
-                shape_x = shape_x + 1
+                Corner_Pts_Array(pt_index, 1) = arc_pts(q, 1)
+                Corner_Pts_Array(pt_index, 2) = arc_pts(q, 2)
+                pt_index = pt_index + 1
             Next
         Else
             'no radius
-            Corner_Pts_Array(shape_x, 1) = x1 - t1 / 2
-            Corner_Pts_Array(shape_x, 2) = y1 + t2
-            shape_x = shape_x + 1
+            Corner_Pts_Array(pt_index, 1) = x1 - t1 / 2
+            Corner_Pts_Array(pt_index, 2) = y1 + t2
+            pt_index = pt_index + 1
         End If
 
-        Corner_Pts_Array(shape_x, 1) = x1 - t1 / 2 'bottom left outer corner
-        Corner_Pts_Array(shape_x, 2) = y1 + L1
+        Corner_Pts_Array(pt_index, 1) = x1 - t1 / 2 'bottom left outer corner
+        Corner_Pts_Array(pt_index, 2) = y1 + L1
 
-        Corner_Pts_Array(shape_x + 1, 1) = x1 + t1 / 2 'bottom right outer corner
-        Corner_Pts_Array(shape_x + 1, 2) = y1 + L1
+        Corner_Pts_Array(pt_index + 1, 1) = x1 + t1 / 2 'bottom right outer corner
+        Corner_Pts_Array(pt_index + 1, 2) = y1 + L1
 
-        ' shape_x now points at the right stem-end corner, which is already filled. The right-hand
-        ' block therefore writes from shape_x + 1 onward.
-        shape_x = shape_x + 1
+        ' pt_index now points at the right stem-end corner, which is already filled. The
+        ' right-hand block therefore writes from pt_index + 1 onward.
+        pt_index = pt_index + 1
 
         ' Right fillet, the mirror image: centre (x1 + t1/2 + r1, y1 + t2 + r1), from the
         ' flange-top point (x1 + t1/2 + r1, y1 + t2) to the stem face point (x1 + t1/2, y1 + t2 +
@@ -405,54 +405,54 @@ Public Class T__Shape
             num_arc_pts = UBound(arc_pts, 1)
 
             For q = 1 To num_arc_pts
-                Corner_Pts_Array(shape_x + q, 1) = arc_pts(q, 1)
-                Corner_Pts_Array(shape_x + q, 2) = arc_pts(q, 2)
+                Corner_Pts_Array(pt_index + q, 1) = arc_pts(q, 1)
+                Corner_Pts_Array(pt_index + q, 2) = arc_pts(q, 2)
             Next
-            shape_x = shape_x + q
+            pt_index = pt_index + q
 
         Else
             'no radius
-            Corner_Pts_Array(shape_x + 1, 1) = x1 + t1 / 2
-            Corner_Pts_Array(shape_x + 1, 2) = y1 + t2
-            shape_x = shape_x + 2
+            Corner_Pts_Array(pt_index + 1, 1) = x1 + t1 / 2
+            Corner_Pts_Array(pt_index + 1, 2) = y1 + t2
+            pt_index = pt_index + 2
         End If
 
-        shape_x = shape_x - 1
+        pt_index = pt_index - 1
 
-        Corner_Pts_Array(shape_x + 1, 1) = x1 + L2 / 2 'upper right inner top corner
-        Corner_Pts_Array(shape_x + 1, 2) = y1 + t2
+        Corner_Pts_Array(pt_index + 1, 1) = x1 + L2 / 2 'upper right inner top corner
+        Corner_Pts_Array(pt_index + 1, 2) = y1 + t2
 
-        Corner_Pts_Array(shape_x + 2, 1) = x1 + L2 / 2 'lower right inner top corner
-        Corner_Pts_Array(shape_x + 2, 2) = y1
+        Corner_Pts_Array(pt_index + 2, 1) = x1 + L2 / 2 'lower right inner top corner
+        Corner_Pts_Array(pt_index + 2, 2) = y1
 
         ' This point lies on the straight flange edge between its neighbours, so it adds no area
         ' or inertia.
-        Corner_Pts_Array(shape_x + 3, 1) = x1 'centerline of stem top
-        Corner_Pts_Array(shape_x + 3, 2) = y1
+        Corner_Pts_Array(pt_index + 3, 1) = x1 'centerline of stem top
+        Corner_Pts_Array(pt_index + 3, 2) = y1
 
-        Corner_Pts_Array(shape_x + 4, 1) = x1 - L2 / 2 'lower left inner top corner
-        Corner_Pts_Array(shape_x + 4, 2) = y1
+        Corner_Pts_Array(pt_index + 4, 1) = x1 - L2 / 2 'lower left inner top corner
+        Corner_Pts_Array(pt_index + 4, 2) = y1
 
-        Corner_Pts_Array(shape_x + 5, 1) = x1 - L2 / 2 'upper left inner top corner        
-        Corner_Pts_Array(shape_x + 5, 2) = y1 + t2
+        Corner_Pts_Array(pt_index + 5, 1) = x1 - L2 / 2 'upper left inner top corner        
+        Corner_Pts_Array(pt_index + 5, 2) = y1 + t2
 
-        shape_x = shape_x + 5
+        pt_index = pt_index + 5
 
         ' The closing row repeats the starting corner, or the flange-side end of the left fillet.
         ' This makes the Line series draw a closed outline.
         If shape_r1.Text = "No Radius" Then
             'close the shape
-            Corner_Pts_Array(shape_x + 1, 1) = x1 - t1 / 2
-            Corner_Pts_Array(shape_x + 1, 2) = y1 + t2
+            Corner_Pts_Array(pt_index + 1, 1) = x1 - t1 / 2
+            Corner_Pts_Array(pt_index + 1, 2) = y1 + t2
             ' Row count: 10 with no radius (1 start, 2 stem ends, 1 right corner, 5 flange points,
             ' 1 closing). With fillets of n rows each it is 2n + 8. It must stay within the 100
             ' rows of Corner_Pts_Array.
-            num_shape_corner_pts = shape_x + 1
+            num_shape_corner_pts = pt_index + 1
         Else
             'close the shape
-            Corner_Pts_Array(shape_x + 1, 1) = x1 - t1 / 2 - Val(shape_r1.Text)
-            Corner_Pts_Array(shape_x + 1, 2) = y1 + t2
-            num_shape_corner_pts = shape_x + 1
+            Corner_Pts_Array(pt_index + 1, 1) = x1 - t1 / 2 - Val(shape_r1.Text)
+            Corner_Pts_Array(pt_index + 1, 2) = y1 + t2
+            num_shape_corner_pts = pt_index + 1
         End If
 
         'Enter dimensions so that the shapes contour and coordinates may be written as arrays.
@@ -461,9 +461,9 @@ Public Class T__Shape
         Dim contour_y(num_shape_corner_pts - 1) As Double
 
         shape_area = Polygon_Operations.Polygon_Area(Corner_Pts_Array)
-        cent_temp = Polygon_Operations.polygon_inertia(Corner_Pts_Array)
-        Ixx_c = cent_temp(1)
-        Iyy_c = cent_temp(2)
+        inertias = Polygon_Operations.polygon_inertia(Corner_Pts_Array)
+        Ixx_c = inertias(1)
+        Iyy_c = inertias(2)
 
         'check if polygon area or inertia is negative. If so, print an error message.
         If shape_area < 0 Or Ixx_c < 0 Or Iyy_c < 0 Then
@@ -474,20 +474,16 @@ Public Class T__Shape
         End If
 
         'Rotate and translate shape coordinates globally if necessary.
-        Dim x_big As Double
-        Dim y_big As Double
         Dim dx As Double
         Dim dy As Double
 
-        ' Rotation about (x1, y1) by temp2 radians. For example, at 90° the point (x1 + 10, y1)
-        ' maps to (x1, y1 + 10).
-        For shape_x = 1 To num_shape_corner_pts
-            x_big = Corner_Pts_Array(shape_x, 1)
-            y_big = Corner_Pts_Array(shape_x, 2)
-            dx = x_big - x1
-            dy = y_big - y1
-            contour_x(shape_x - 1) = dx * Math.Cos(temp2) - dy * Math.Sin(temp2) + x1
-            contour_y(shape_x - 1) = dx * Math.Sin(temp2) + dy * Math.Cos(temp2) + y1
+        ' Rotation about (x1, y1) by theta_global_rad radians. For example, at 90° the point
+        ' (x1 + 10, y1) maps to (x1, y1 + 10).
+        For pt_index = 1 To num_shape_corner_pts
+            dx = Corner_Pts_Array(pt_index, 1) - x1
+            dy = Corner_Pts_Array(pt_index, 2) - y1
+            contour_x(pt_index - 1) = dx * Math.Cos(theta_global_rad) - dy * Math.Sin(theta_global_rad) + x1
+            contour_y(pt_index - 1) = dx * Math.Sin(theta_global_rad) + dy * Math.Cos(theta_global_rad) + y1
         Next
 
         'save the shapes coordinates to the MAD_Propz chart.
@@ -508,27 +504,27 @@ Public Class T__Shape
         centroid = Polygon_Operations.polygon_centroid_chart(MAD_Propz.Chart.Series.Item(shape_name.Text))
         xcentroid = centroid(1)
         ycentroid = centroid(2)
-        cent_temp = Polygon_Operations.polygon_inertia_chart(MAD_Propz.Chart.Series.Item(shape_name.Text))
-        Ixx_c = cent_temp(1)
-        ' temp holds the axial modulus, so each _mat value is modulus-weighted (E·A, E·I). Summed
+        inertias = Polygon_Operations.polygon_inertia_chart(MAD_Propz.Chart.Series.Item(shape_name.Text))
+        Ixx_c = inertias(1)
+        ' E_mod holds the axial modulus, so each _mat value is modulus-weighted (E·A, E·I). Summed
         ' over shapes, they give the properties of a mixed-material section.
-        Ixx_c_mat = Ixx_c * temp
-        Iyy_c = cent_temp(2)
-        Iyy_c_mat = Iyy_c * temp
-        Ixy_c = cent_temp(3)
-        Ixy_c_mat = Ixy_c * temp
+        Ixx_c_mat = Ixx_c * E_mod
+        Iyy_c = inertias(2)
+        Iyy_c_mat = Iyy_c * E_mod
+        Ixy_c = inertias(3)
+        Ixy_c_mat = Ixy_c * E_mod
 
         'Update the central section properties matrix and syncronize the units.
         sect_props(num_shapes, 0) = Val(modulus.Text)                                                      'Axial modulus
         sect_props(num_shapes, 1) = shape_area                                                       'Area
         sect_props(num_shapes, 2) = xcentroid                                                        'xcentroid
         sect_props(num_shapes, 3) = ycentroid                                                        'ycentroid
-        sect_props(num_shapes, 4) = shape_area * temp                                                'Area_mat
-        sect_props(num_shapes, 5) = shape_area * temp * xcentroid                                    'Area_x_mat
-        sect_props(num_shapes, 6) = shape_area * temp * xcentroid ^ 2                                'Area_x2_mat
-        sect_props(num_shapes, 7) = shape_area * temp * ycentroid                                    'Area_y_mat
-        sect_props(num_shapes, 8) = shape_area * temp * ycentroid ^ 2                                'Area_y2_mat
-        sect_props(num_shapes, 9) = shape_area * temp * xcentroid * ycentroid                        'Area_xy_mat
+        sect_props(num_shapes, 4) = shape_area * E_mod                                               'Area_mat
+        sect_props(num_shapes, 5) = shape_area * E_mod * xcentroid                                   'Area_x_mat
+        sect_props(num_shapes, 6) = shape_area * E_mod * xcentroid ^ 2                               'Area_x2_mat
+        sect_props(num_shapes, 7) = shape_area * E_mod * ycentroid                                   'Area_y_mat
+        sect_props(num_shapes, 8) = shape_area * E_mod * ycentroid ^ 2                               'Area_y2_mat
+        sect_props(num_shapes, 9) = shape_area * E_mod * xcentroid * ycentroid                       'Area_xy_mat
         sect_props(num_shapes, 10) = Ixx_c_mat                                                  'Ixx_c_mat
         sect_props(num_shapes, 11) = Iyy_c_mat                                                  'Iyy_c_mat
         sect_props(num_shapes, 12) = Ixy_c_mat                                                  'Ixy_c_mat
@@ -878,19 +874,19 @@ Public Class T__Shape
         'search for the material in the homogeneous and then the composite list
         For i = 1 To num_materials
             If homo_mat_array(i, 1) = mat_switch Then
-                GoTo jump
+                GoTo found_homo_material
             End If
         Next
 
         For i = 1 To num_composites
             If compo_mat_array(i, 1) = mat_switch Then
-                GoTo jump1
+                GoTo found_composite_material
             End If
         Next
 
         Exit Sub
 
-jump:
+found_homo_material:
 
         'update material properties
         modulus.Text = homo_mat_array(i, 2)
@@ -899,7 +895,7 @@ jump:
 
         Exit Sub
 
-jump1:
+found_composite_material:
 
         'update material properties
         modulus.Text = compo_mat_array(i, 11)
