@@ -281,7 +281,7 @@ Public Class Radius__Shape
         ' deg, cos(45 deg) = 0.7071, so Radius = 141.4.
         Radius = L / Math.Cos(theta_rad / 2)
 
-        Dim Delta, angle_from_center_to_back_point As Double
+        Dim Delta, angle_from_point_1_to_point_2 As Double
         ' Tangent length from point 1 to the tangent points. With L = 100 and theta = 90 deg,
         ' Delta = 100. Delta + t1 is the radius used below for the outer edge.
         Delta = L * Math.Tan(theta_rad / 2)
@@ -289,47 +289,47 @@ Public Class Radius__Shape
         ' Angle of the direction from point 1 to point 2, measured from +x. The angle comes back
         ' unsigned, so when point 2 lies below point 1 it is mapped to 2*pi - angle, giving a full
         ' 0..2*pi direction.
-        angle_from_center_to_back_point = Math.Abs(GetAngle(xontop, yontop, xback, yback, xback + 1, yback))
+        angle_from_point_1_to_point_2 = Math.Abs(GetAngle(xontop, yontop, xback, yback, xback + 1, yback))
         If yontop < yback Then
-            angle_from_center_to_back_point = 3.14159265 + (3.14159265 - angle_from_center_to_back_point)
+            angle_from_point_1_to_point_2 = 3.14159265 + (3.14159265 - angle_from_point_1_to_point_2)
         End If
 
         ' The arc center lies at distance Radius from point 1, turned half the arc angle past the
         ' direction to point 2. xc and yc are reused further down for the shape centroid.
-        xc = xback + Radius * Math.Cos(angle_from_center_to_back_point + theta_rad / 2)
-        yc = yback + Radius * Math.Sin(angle_from_center_to_back_point + theta_rad / 2)
+        xc = xback + Radius * Math.Cos(angle_from_point_1_to_point_2 + theta_rad / 2)
+        yc = yback + Radius * Math.Sin(angle_from_point_1_to_point_2 + theta_rad / 2)
 
         Dim xontop_radius, yontop_radius As Double
         ' Second end point of the arc: the same distance L from point 1 as point 2, turned by the
         ' full arc angle. Both ends are therefore symmetric about the line from point 1 to the
         ' center.
-        xontop_radius = xback + L * Math.Cos(angle_from_center_to_back_point + theta_rad)
-        yontop_radius = yback + L * Math.Sin(angle_from_center_to_back_point + theta_rad)
+        xontop_radius = xback + L * Math.Cos(angle_from_point_1_to_point_2 + theta_rad)
+        yontop_radius = yback + L * Math.Sin(angle_from_point_1_to_point_2 + theta_rad)
 
         Dim arc_array As Double(,) = draw_arc_3points(xc, yc, xontop, yontop, xontop_radius, yontop_radius, theta_step)
 
-        Dim arc_xy As Double
+        Dim end_angle_1 As Double
         ' End angles around the center, unfolded to 0..360 by the sign of y. Both ends use the
         ' same reference, so only their difference sets the span.
-        arc_xy = Math.Abs(degrees(GetAngle(xc - 1, yc, xc, yc, xontop, yontop)))
+        end_angle_1 = Math.Abs(degrees(GetAngle(xc - 1, yc, xc, yc, xontop, yontop)))
         If yontop < yc Then
-            arc_xy = 360 - arc_xy
+            end_angle_1 = 360 - end_angle_1
         End If
 
-        Dim arc_xyr As Double
-        arc_xyr = Math.Abs(degrees(GetAngle(xc - 1, yc, xc, yc, xontop_radius, yontop_radius)))
+        Dim end_angle_2 As Double
+        end_angle_2 = Math.Abs(degrees(GetAngle(xc - 1, yc, xc, yc, xontop_radius, yontop_radius)))
         If yontop_radius < yc Then
-            arc_xyr = 360 - arc_xyr
+            end_angle_2 = 360 - end_angle_2
         End If
 
         ' A difference over 180 means the ends straddle the 0/360 seam. Adding 360 to the smaller
         ' one keeps the span the short way, which always holds since theta is at most 175.
         ' Example: 350 and 10 become 350 and 370, a 20 degree span.
-        If Math.Abs(arc_xy - arc_xyr) > 180 Then
-            If arc_xy < arc_xyr Then
-                arc_xy = arc_xy + 360
+        If Math.Abs(end_angle_1 - end_angle_2) > 180 Then
+            If end_angle_1 < end_angle_2 Then
+                end_angle_1 = end_angle_1 + 360
             Else
-                arc_xyr = arc_xyr + 360
+                end_angle_2 = end_angle_2 + 360
             End If
         End If
 
@@ -337,12 +337,12 @@ Public Class Radius__Shape
         Dim arc_end As Double
 
         ' draw_circle is given the smaller angle first.
-        If arc_xy < arc_xyr Then
-            arc_start = arc_xy
-            arc_end = arc_xyr
+        If end_angle_1 < end_angle_2 Then
+            arc_start = end_angle_1
+            arc_end = end_angle_2
         Else
-            arc_start = arc_xyr
-            arc_end = arc_xy
+            arc_start = end_angle_2
+            arc_end = end_angle_1
         End If
 
         Dim circle_array As Double(,) = draw_circle(xc, yc, Delta + t1, arc_start, arc_end, theta_step)
@@ -769,24 +769,24 @@ Public Class Radius__Shape
 
         For i = 1 To num_materials
             If homo_mat_array(i, 1) = mat_switch Then
-                GoTo homo_press
+                GoTo found_homo_material
             End If
         Next
 
         For i = 1 To num_composites
             If compo_mat_array(i, 1) = mat_switch Then
-                GoTo compo_press
+                GoTo found_composite_material
             End If
         Next
         Exit Sub
 
-homo_press:
+found_homo_material:
         modulus.Text = homo_mat_array(i, 2)
         shear_modulus.Text = homo_mat_array(i, 4)
         nu.Text = homo_mat_array(i, 5)
         Exit Sub
 
-compo_press:
+found_composite_material:
         modulus.Text = compo_mat_array(i, 11)
         shear_modulus.Text = compo_mat_array(i, 13)
         nu.Text = compo_mat_array(i, 14)
