@@ -111,14 +111,14 @@ Public Class C__Shape
         Dim j_max As Integer
         Dim arc_coord(,) As Double
         Dim arc_coord_reverse(,) As Double
-        Dim internal_bounds() As Double
-        Dim arc_seg_bounds() As Double
+        Dim x_vals() As Double
+        Dim y_vals() As Double
         Dim r1 As Double
         Dim r2_str As String
         Dim r3 As Double
         Dim r4_str As String
-        Dim t1, t2, t3, angle_rot, ang_rad, principal_axis_max, xmaxx, x, x50 As Double
-        Dim corner_x, arc_x1, in_arc_x1, arc_x2, in_arc_x2, x_local, y, x51 As Double
+        Dim t1, t2, t3, angle_rot, ang_rad, principal_axis_max, xmaxx, x, x0 As Double
+        Dim corner_x, arc_x1, in_arc_x1, arc_x2, in_arc_x2, x_local, y, y0 As Double
         Dim corner_y, arc_y1, in_arc_y1, arc_y2, in_arc_y2, y_local As Double
 
 
@@ -339,10 +339,10 @@ Public Class C__Shape
         L2 = Val(Me.shape_L2.Text)
         L3 = Val(Me.shape_L3.Text)
 
-        ' (x50, x51) is the outer bottom corner of the web. The outline is built from it, and
+        ' (x0, y0) is the outer bottom corner of the web. The outline is built from it, and
         ' rotation and flips are taken about it.
-        x50 = Val(Me.shape_x1.Text)
-        x51 = Val(Me.shape_y1.Text)
+        x0 = Val(Me.shape_x1.Text)
+        y0 = Val(Me.shape_y1.Text)
 
         r2_str = Me.shape_r2.Text
         r4_str = Me.shape_r4.Text
@@ -363,20 +363,20 @@ Public Class C__Shape
             r = r2_str / Math.Tan(ang_rad / 2)
 
             'The two corners of the arc
-            arc_x1 = x50 + r
-            arc_y1 = x51
+            arc_x1 = x0 + r
+            arc_y1 = y0
 
-            arc_x2 = x50 + r * Math.Cos(ang_rad)
-            arc_y2 = x51 + r * Math.Sin(ang_rad)
+            arc_x2 = x0 + r * Math.Cos(ang_rad)
+            arc_y2 = y0 + r * Math.Sin(ang_rad)
 
             ' c = r·√2 is the distance from the square corner to the circle centre along the 45°
-            ' bisector. Worked: r = 8 gives c ≈ 11.31, a centre at (x50 + 8, x51 + 8), and an arc
-            ' from (x50 + 8, x51) to (x50, x51 + 8).
+            ' bisector. Worked: r = 8 gives c ≈ 11.31, a centre at (x0 + 8, y0 + 8), and an arc
+            ' from (x0 + 8, y0) to (x0, y0 + 8).
             c = (r ^ 2 + r2_str ^ 2) ^ 0.5
 
             'The arc centroid for reference
-            cen_x = x50 + c * Math.Cos(ang_rad / 2)
-            cen_y = x51 + c * Math.Sin(ang_rad / 2)
+            cen_x = x0 + c * Math.Cos(ang_rad / 2)
+            cen_y = y0 + c * Math.Sin(ang_rad / 2)
 
             arc_coord = draw_arc_3points(cen_x, cen_y, arc_x1, arc_y1, arc_x2, arc_y2, 10)
 
@@ -385,8 +385,8 @@ Public Class C__Shape
                 bounds(i, 2) = arc_coord(i, 2)
             Next
         ElseIf (r2_str = "No Radius") Then
-            bounds(1, 1) = x50
-            bounds(1, 2) = x51
+            bounds(1, 1) = x0
+            bounds(1, 2) = y0
             i = 2
         End If
 
@@ -400,17 +400,17 @@ Public Class C__Shape
             r4_str = Val(Val(Me.shape_r3.Text) + t1)
             r = r4_str / Math.Tan(ang_rad / 2)
 
-            arc_x1 = x50
-            arc_y1 = x51 + L1 - r
+            arc_x1 = x0
+            arc_y1 = y0 + L1 - r
 
-            arc_x2 = x50 + r
-            arc_y2 = x51 + L1
+            arc_x2 = x0 + r
+            arc_y2 = y0 + L1
 
             c = (r ^ 2 + r4_str ^ 2) ^ 0.5
 
             'NOTICE, COORDS ARE FLIPPED, THUS SIGN OF Z-COORD FLIPPED
-            cen_x = x50 + c * Math.Cos(ang_rad / 2)
-            cen_y = x51 + L1 - c * Math.Sin(ang_rad / 2)
+            cen_x = x0 + c * Math.Cos(ang_rad / 2)
+            cen_y = y0 + L1 - c * Math.Sin(ang_rad / 2)
 
             arc_coord = draw_arc_3points(cen_x, cen_y, arc_x1, arc_y1, arc_x2, arc_y2, 10)
 
@@ -420,16 +420,16 @@ Public Class C__Shape
             Next
             i = i + j
         ElseIf (r4_str = "No Radius") Then
-            bounds(i + 1, 1) = x50
-            bounds(i + 1, 2) = x51 + L1
+            bounds(i + 1, 1) = x0
+            bounds(i + 1, 2) = y0 + L1
             i = i + 2
         End If
 
         i = i - 1
-        bounds(i + 1, 1) = x50 + L3
-        bounds(i + 1, 2) = x51 + L1
-        bounds(i + 2, 1) = x50 + L3
-        bounds(i + 2, 2) = x51 + L1 - t3
+        bounds(i + 1, 1) = x0 + L3
+        bounds(i + 1, 2) = y0 + L1
+        bounds(i + 2, 1) = x0 + L3
+        bounds(i + 2, 2) = y0 + L1 - t3
 
         i = i + 2
 
@@ -437,8 +437,8 @@ Public Class C__Shape
             r3 = Val(Me.shape_r3.Text)
             r = r3 / Math.Tan(ang_rad / 2)
             'The two corners of the arc
-            corner_x = x50 + t1
-            corner_y = x51 + L1 - t3
+            corner_x = x0 + t1
+            corner_y = y0 + L1 - t3
 
             in_arc_x1 = corner_x
             in_arc_y1 = corner_y - r
@@ -459,8 +459,8 @@ Public Class C__Shape
             Next
             i = i + j
         ElseIf (Me.shape_r3.Text = "No Radius") Then
-            bounds(i + 1, 1) = x50 + t1
-            bounds(i + 1, 2) = x51 + L1 - t3
+            bounds(i + 1, 1) = x0 + t1
+            bounds(i + 1, 2) = y0 + L1 - t3
             i = i + 2
         End If
 
@@ -470,8 +470,8 @@ Public Class C__Shape
             r1 = Val(Me.shape_r1.Text)
             r = r1 / Math.Tan(ang_rad / 2)
             'The two corners of the arc
-            corner_x = x50 + t1 / Math.Sin(ang_rad) + t2 / Math.Tan(ang_rad)
-            corner_y = x51 + t2
+            corner_x = x0 + t1 / Math.Sin(ang_rad) + t2 / Math.Tan(ang_rad)
+            corner_y = y0 + t2
 
             in_arc_x1 = corner_x + r
             in_arc_y1 = corner_y
@@ -493,34 +493,34 @@ Public Class C__Shape
             i = i + j
 
         ElseIf (Me.shape_r1.Text = "No Radius") Then
-            bounds(i + 1, 1) = x50 + t1
-            bounds(i + 1, 2) = x51 + t2
+            bounds(i + 1, 1) = x0 + t1
+            bounds(i + 1, 2) = y0 + t2
             i = i + 2
         End If
         i = i - 1
 
-        bounds(i + 1, 1) = x50 + L2
-        bounds(i + 1, 2) = x51 + t2
-        bounds(i + 2, 1) = x50 + L2
-        bounds(i + 2, 2) = x51
+        bounds(i + 1, 1) = x0 + L2
+        bounds(i + 1, 2) = y0 + t2
+        bounds(i + 2, 1) = x0 + L2
+        bounds(i + 2, 2) = y0
         i = i + 2
 
         ' r2_str is compared as text here, so it still reads "No Radius" only when no radius was
-        ' chosen. Otherwise it holds r1 + t1, and the closing point (x50 + r2, x51) is arc_x1,
+        ' chosen. Otherwise it holds r1 + t1, and the closing point (x0 + r2, y0) is arc_x1,
         ' arc_y1, the first end given for that arc.
         If r2_str = "No Radius" Then
-            bounds(i + 1, 1) = x50
-            bounds(i + 1, 2) = x51
+            bounds(i + 1, 1) = x0
+            bounds(i + 1, 2) = y0
             j_max = i + 1
         Else
-            bounds(i + 1, 1) = x50 + r2_str
-            bounds(i + 1, 2) = x51
+            bounds(i + 1, 1) = x0 + r2_str
+            bounds(i + 1, 2) = y0
             j_max = i + 1
         End If
 
         'Define points for a channel section by specifying internal points
-        ReDim internal_bounds(j_max - 1)
-        ReDim arc_seg_bounds(j_max - 1)
+        ReDim x_vals(j_max - 1)
+        ReDim y_vals(j_max - 1)
         Area = Polygon_Area(bounds)
 
         'Compute the polygon inertia properties using the boundary function
@@ -541,19 +541,18 @@ Public Class C__Shape
         For i = 1 To j_max
             x = bounds(i, 1)
             y = bounds(i, 2)
-            x_local = x - x50
-            y_local = y - x51
-            ' The rotation is counter-clockwise by angle_rot about (x50, x51). internal_bounds
-            ' gets the x values and arc_seg_bounds the y values. Worked: at 90°, the point (x50 +
-            ' L2, x51) moves to (x50, x51 + L2).
-            internal_bounds(i - 1) = x_local * Math.Cos(angle_rot) - y_local * Math.Sin(angle_rot) + x50
-            arc_seg_bounds(i - 1) = x_local * Math.Sin(angle_rot) + y_local * Math.Cos(angle_rot) + x51
+            x_local = x - x0
+            y_local = y - y0
+            ' The rotation is counter-clockwise by angle_rot about (x0, y0). Worked: at 90°, the
+            ' point (x0 + L2, y0) moves to (x0, y0 + L2).
+            x_vals(i - 1) = x_local * Math.Cos(angle_rot) - y_local * Math.Sin(angle_rot) + x0
+            y_vals(i - 1) = x_local * Math.Sin(angle_rot) + y_local * Math.Cos(angle_rot) + y0
         Next
 
         'Add a series to the chart
         MAD_Propz.Chart.Series.Add(Me.shape_name.Text)
         MAD_Propz.Chart.Series(Me.shape_name.Text).ChartType = DataVisualization.Charting.SeriesChartType.Line
-        MAD_Propz.Chart.Series(Me.shape_name.Text).Points.DataBindXY(internal_bounds, arc_seg_bounds)
+        MAD_Propz.Chart.Series(Me.shape_name.Text).Points.DataBindXY(x_vals, y_vals)
         MAD_Propz.Chart.Series(Me.shape_name.Text).BorderWidth = 3
 
         ' Area, centroid and inertia are recomputed from the chart series because those points
@@ -595,8 +594,8 @@ Public Class C__Shape
         sect_props(num_shapes, 13) = 0.5 * (Iuu + Ivv) + ((Iuv ^ 2 + (0.5 * (Iuu - Ivv)) ^ 2) ^ 0.5)
         sect_props(num_shapes, 14) = 0.5 * (Iuu + Ivv) - ((Iuv ^ 2 + (0.5 * (Iuu - Ivv)) ^ 2) ^ 0.5)
 
-        shape_min_x(num_shapes) = internal_bounds.Min
-        shape_max_x(num_shapes) = internal_bounds.Max
+        shape_min_x(num_shapes) = x_vals.Min
+        shape_max_x(num_shapes) = x_vals.Max
 
 
         ' When Iuu and Ivv agree within 0.01 %, Ivv - Iuu is near zero and the atan argument blows
@@ -685,15 +684,15 @@ Public Class C__Shape
 
         ' The first shape sets the chart extents; later shapes can only widen them.
         If num_shapes = 1 Then
-            xmin = internal_bounds.Min
-            xmax = internal_bounds.Max
-            ymin = arc_seg_bounds.Min
-            ymax = arc_seg_bounds.Max
+            xmin = x_vals.Min
+            xmax = x_vals.Max
+            ymin = y_vals.Min
+            ymax = y_vals.Max
         Else
-            If internal_bounds.Min < xmin Then xmin = internal_bounds.Min
-            If internal_bounds.Max > xmax Then xmax = internal_bounds.Max
-            If arc_seg_bounds.Min < ymin Then ymin = arc_seg_bounds.Min
-            If arc_seg_bounds.Max > ymax Then ymax = arc_seg_bounds.Max
+            If x_vals.Min < xmin Then xmin = x_vals.Min
+            If x_vals.Max > xmax Then xmax = x_vals.Max
+            If y_vals.Min < ymin Then ymin = y_vals.Min
+            If y_vals.Max > ymax Then ymax = y_vals.Max
         End If
 
         ' These are the extents plus a 10 % margin. The principal axes are drawn at twice the
@@ -827,11 +826,11 @@ Public Class C__Shape
         ' tests below see the flipped outline. On failure the shape is deleted and the dialog
         ' stays open for new geometry.
         If Me.flip_x_check.Checked = True Then
-            flip_shape(Me.shape_name.Text, x50, x51, "Vertical")
+            flip_shape(Me.shape_name.Text, x0, y0, "Vertical")
         End If
 
         If Me.flip_y_check.Checked = True Then
-            flip_shape(Me.shape_name.Text, x50, x51, "Horizontal")
+            flip_shape(Me.shape_name.Text, x0, y0, "Horizontal")
         End If
 
         If shape_intersects_another(Me.shape_name.Text) Then
