@@ -278,7 +278,7 @@ Public Class Angle__Shape
         Dim out_array(,) As Double
         Dim Area As Double
         Dim arc_err_val As String
-        Dim i_start, A_lip, i_end, theta_rad_lip As Double
+        Dim arc_x1, arc_y1, arc_x2, arc_y2 As Double
         Dim inertia_x, Ix, Iy, Ixy As Double
 
         E_mod = Val(modulus.Text)
@@ -304,16 +304,16 @@ Public Class Angle__Shape
             arc_err_val = Val(Val(shape_r1.Text) + t1)
             'If the bottom leg is bending
             r = arc_err_val / Tan(theta_rad / 2)
-            i_start = x1 + r
-            A_lip = y1
-            i_end = x1 + r * Cos(theta_rad)
-            theta_rad_lip = y1 + r * Sin(theta_rad)
+            arc_x1 = x1 + r
+            arc_y1 = y1
+            arc_x2 = x1 + r * Cos(theta_rad)
+            arc_y2 = y1 + r * Sin(theta_rad)
             ' Distance from the corner to the arc centre, which lies on the angle bisector. For
             ' the 5 / 90 degree case b = 7.07, so the centre is at (x1 + 5, y1 + 5).
             b = (r ^ 2 + (arc_err_val) ^ 2) ^ 0.5
             Xc = x1 + b * Cos(theta_rad / 2)
             Yc = y1 + b * Sin(theta_rad / 2)
-            out_array_orig = draw_arc_3points(Xc, Yc, i_start, A_lip, i_end, theta_rad_lip, 10)
+            out_array_orig = draw_arc_3points(Xc, Yc, arc_x1, arc_y1, arc_x2, arc_y2, 10)
             For i = 1 To UBound(out_array_orig, 1)
                 arc_vals(i, 1) = out_array_orig(i, 1)
                 arc_vals(i, 2) = out_array_orig(i, 2)
@@ -344,14 +344,14 @@ Public Class Angle__Shape
             ' bottom leg. At theta = 90 it is (x1 + t1, y1 + t2).
             x = x1 + t1 / Math.Sin(theta_rad) + t2 / Math.Tan(theta_rad)
             y = y1 + t2
-            theta_rad_lip = y + delta_x * Sin(theta_rad)
+            arc_y2 = y + delta_x * Sin(theta_rad)
             b = (delta_x ^ 2 + r ^ 2) ^ 0.5
             Xc = x + b * Cos(theta_rad / 2)
             Yc = y + b * Sin(theta_rad / 2)
             ' The inner arc is built from the bottom-leg side and then reversed. This keeps the
             ' outline walking in one direction: outer arc, tips, then inner arc back towards the
             ' bottom leg.
-            out_array = reverse_rows(draw_arc_3points(Xc, Yc, x + delta_x, y, x + delta_x * Cos(theta_rad), theta_rad_lip, 10))
+            out_array = reverse_rows(draw_arc_3points(Xc, Yc, x + delta_x, y, x + delta_x * Cos(theta_rad), arc_y2, 10))
             For j = 1 To UBound(out_array, 1)
                 arc_vals(i + 2 + j, 1) = out_array(j, 1)
                 arc_vals(i + 2 + j, 2) = out_array(j, 2)
@@ -381,8 +381,8 @@ Public Class Angle__Shape
 
             r1_loc = i + j + 5
         Else
-            arc_vals(i + j + 5, 1) = i_start
-            arc_vals(i + j + 5, 2) = A_lip
+            arc_vals(i + j + 5, 1) = arc_x1
+            arc_vals(i + j + 5, 2) = arc_y1
             r1_loc = i + j + 5
         End If
 
