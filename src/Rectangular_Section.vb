@@ -65,7 +65,7 @@ Public Class Rectangular_Section
     Public Sub ok_Click(ByVal sender As System.Object, ByVal ev As System.EventArgs) Handles ok.Click
         'check to make sure everything it filled in correctly
         Dim Area As Double, centroid(2) As Double, pts(9, 2), pts_x(8), pts_y(8), centroid_x As Double
-        Dim centroid_y As Double, rect_points(3) As Double, ixx As Double, iyy As Double, ixy As Double, pt_x As Double, pt_y As Double
+        Dim centroid_y As Double, rect_inertias(3) As Double, ixx As Double, iyy As Double, ixy As Double, pt_x As Double, pt_y As Double
         Dim pt_theta As Double, d_x1 As Double, d_x2 As Double, E As Double, i As Integer, sxx As Double, syy As Double, sxy As Double
         ' Only numeric text is range-checked here. Non-numeric entries are rejected by the field
         ' checks below.
@@ -221,11 +221,11 @@ Public Class Rectangular_Section
         centroid = polygon_centroid_chart(My.Forms.MAD_Propz.Chart.Series(shape_name.Text))
         centroid_x = centroid(1)
         centroid_y = centroid(2)
-        rect_points = polygon_inertia_chart(My.Forms.MAD_Propz.Chart.Series(shape_name.Text))
+        rect_inertias = polygon_inertia_chart(My.Forms.MAD_Propz.Chart.Series(shape_name.Text))
         ' The s terms are stiffness-weighted (E times inertia), not pure geometry.
-        ixx = rect_points(1) : sxx = ixx * E
-        iyy = rect_points(2) : syy = iyy * E
-        ixy = rect_points(3) : sxy = ixy * E
+        ixx = rect_inertias(1) : sxx = ixx * E
+        iyy = rect_inertias(2) : syy = iyy * E
+        ixy = rect_inertias(3) : sxy = ixy * E
         'Fill out the sect_props array with the form data.  Each row in the array corresponds to
         'one shape.
 
