@@ -12,10 +12,9 @@ Partial Public Class MAD_Propz
         Dim dpoint As DataVisualization.Charting.DataPoint
         Dim mat_index As Integer = 0
         Dim sect_index As Integer = 0
-        Dim junct_ksums_index As Integer = 0
         Dim series As DataVisualization.Charting.Series
-        Dim boundary_index As Integer = 0
-        Dim miscell_index As Integer = 0
+        Dim result_index As Integer = 0
+        Dim load_case_index As Integer = 0
 
         ' The toggle only runs when this is the only open form. With two or more forms open
         ' nothing is converted, but Me.Refresh below still runs.
@@ -221,34 +220,34 @@ Partial Public Class MAD_Propz
 
                 ' Columns 1 to 3 are forces (4.44822162 N per lbf). Columns 4 to 6 are moments:
                 ' 112.9848 N-mm per in-lb = 4.44822162 times 25.4.
-                For miscell_index = 1 To batch_cases Step 1 ' this sets the batch loads to print in (in-lbs)
-                    batch_loads(miscell_index, 1) /= 4.44822162
-                    batch_loads(miscell_index, 2) /= 4.44822162
-                    batch_loads(miscell_index, 3) /= 4.44822162
+                For load_case_index = 1 To batch_cases Step 1 ' this sets the batch loads to print in (in-lbs)
+                    batch_loads(load_case_index, 1) /= 4.44822162
+                    batch_loads(load_case_index, 2) /= 4.44822162
+                    batch_loads(load_case_index, 3) /= 4.44822162
 
-                    batch_loads(miscell_index, 4) /= 112.9848
-                    batch_loads(miscell_index, 5) /= 112.9848
-                    batch_loads(miscell_index, 6) /= 112.9848
+                    batch_loads(load_case_index, 4) /= 112.9848
+                    batch_loads(load_case_index, 5) /= 112.9848
+                    batch_loads(load_case_index, 6) /= 112.9848
                 Next
 
 
                 ' Columns 1 and 4 take the stress factor. Columns 2, 3, 5, 6, 8, 9, 11 and 12 are
                 ' lengths. Columns 7 and 10 are not changed.
-                For boundary_index = 1 To batch_results_num Step 1 ' this sets the underlying stress and strain points
+                For result_index = 1 To batch_results_num Step 1 ' this sets the underlying stress and strain points
                     ' this cycles thru all of the stresses
-                    batch_results(boundary_index, 1) *= (0.145037743897262)
-                    batch_results(boundary_index, 2) /= (25.4)
-                    batch_results(boundary_index, 3) /= (25.4)
+                    batch_results(result_index, 1) *= (0.145037743897262)
+                    batch_results(result_index, 2) /= (25.4)
+                    batch_results(result_index, 3) /= (25.4)
                     ' this cycles thru all of the strain values
-                    batch_results(boundary_index, 4) *= (0.145037743897262)
-                    batch_results(boundary_index, 5) /= (25.4)
-                    batch_results(boundary_index, 6) /= (25.4)
+                    batch_results(result_index, 4) *= (0.145037743897262)
+                    batch_results(result_index, 5) /= (25.4)
+                    batch_results(result_index, 6) /= (25.4)
                     ' this cycles thru all of the max / min stress values
-                    batch_results(boundary_index, 8) /= (25.4)
-                    batch_results(boundary_index, 9) /= (25.4)
+                    batch_results(result_index, 8) /= (25.4)
+                    batch_results(result_index, 9) /= (25.4)
                     ' this cycles thru all of the max / min stress values
-                    batch_results(boundary_index, 11) /= (25.4)
-                    batch_results(boundary_index, 12) /= (25.4)
+                    batch_results(result_index, 11) /= (25.4)
+                    batch_results(result_index, 12) /= (25.4)
                 Next
 
                 ' The min/max stresses take the stress factor, and their x and y locations take
@@ -521,34 +520,34 @@ Partial Public Class MAD_Propz
                 sect_props(0, 15) *= 25.4
                 If Propz_Row_2.Controls("Rgy_value").Text <> "" Then Propz_Row_2.Controls("Rgy_value").Text = Format(sect_props(0, 15), "0.000e+0")
 
-                For miscell_index = 1 To batch_cases Step 1
-                    batch_loads(miscell_index, 1) *= 4.44822162
-                    batch_loads(miscell_index, 2) *= 4.44822162
-                    batch_loads(miscell_index, 3) *= 4.44822162
+                For load_case_index = 1 To batch_cases Step 1
+                    batch_loads(load_case_index, 1) *= 4.44822162
+                    batch_loads(load_case_index, 2) *= 4.44822162
+                    batch_loads(load_case_index, 3) *= 4.44822162
 
-                    batch_loads(miscell_index, 4) *= 112.9848
-                    batch_loads(miscell_index, 5) *= 112.9848
-                    batch_loads(miscell_index, 6) *= 112.9848
+                    batch_loads(load_case_index, 4) *= 112.9848
+                    batch_loads(load_case_index, 5) *= 112.9848
+                    batch_loads(load_case_index, 6) *= 112.9848
                 Next
 
 
                 ' The same columns as in the english branch: 1 and 4 take the stress factor, the
                 ' listed length columns take 25.4, and 7 and 10 are unchanged.
-                For boundary_index = 1 To batch_results_num Step 1 ' this sets the underlying stress and strain points
+                For result_index = 1 To batch_results_num Step 1 ' this sets the underlying stress and strain points
                     ' this cycles thru all of the stresses
-                    batch_results(boundary_index, 1) /= (0.145037743897262)
-                    batch_results(boundary_index, 2) *= (25.4)
-                    batch_results(boundary_index, 3) *= (25.4)
+                    batch_results(result_index, 1) /= (0.145037743897262)
+                    batch_results(result_index, 2) *= (25.4)
+                    batch_results(result_index, 3) *= (25.4)
                     ' this cycles thru all of the strain values
-                    batch_results(boundary_index, 4) /= (0.145037743897262)
-                    batch_results(boundary_index, 5) *= (25.4)
-                    batch_results(boundary_index, 6) *= (25.4)
+                    batch_results(result_index, 4) /= (0.145037743897262)
+                    batch_results(result_index, 5) *= (25.4)
+                    batch_results(result_index, 6) *= (25.4)
                     ' this cycles thru all of the max / min stress values
-                    batch_results(boundary_index, 8) *= (25.4)
-                    batch_results(boundary_index, 9) *= (25.4)
+                    batch_results(result_index, 8) *= (25.4)
+                    batch_results(result_index, 9) *= (25.4)
                     ' this cycles thru all of the max / min stress values
-                    batch_results(boundary_index, 11) *= (25.4)
-                    batch_results(boundary_index, 12) *= (25.4)
+                    batch_results(result_index, 11) *= (25.4)
+                    batch_results(result_index, 12) *= (25.4)
                 Next
 
                 bb_sigzz_min = bb_sigzz_min / (0.145037743897262)
