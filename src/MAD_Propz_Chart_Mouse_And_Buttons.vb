@@ -33,9 +33,9 @@ Partial Public Class MAD_Propz
         Dim Area As Double
         Dim Moment_X As Double
         Dim Moment_Y As Double
-        Dim Load_X As Double
+        Dim shape_stress As Double
         Dim Axial As Double
-        Dim area_ratio As Double
+        Dim shape_modulus As Double
         Dim stress As Double
 
         ' Row 0 of sect_props holds whole-section values. Rows 1 to num_shapes hold one shape
@@ -86,7 +86,7 @@ Partial Public Class MAD_Propz
                     Y_adj = Y_area - Y_point
 
 
-                    area_ratio = sect_props(shape_index, 0)
+                    shape_modulus = sect_props(shape_index, 0)
 
                     ' The denominator is Izz*Iyy - Iyz^2. If it is zero, Double division gives
                     ' Infinity or NaN, not an error. For example, Izz=2, Iyy=3, Iyz=1,
@@ -94,16 +94,16 @@ Partial Public Class MAD_Propz
                     ' -4000, before Stress_Adj is applied.
                     stress = Stress_Adj * (((-((-Moment_Y * Izz - Moment_X * Iyz) / (Izz * Iyy - Iyz ^ 2)) * X_adj) - ((Moment_X * Iyy + Moment_Y * Iyz) / (Izz * Iyy - Iyz ^ 2)) * Y_adj) * 1000 + (Axial * 1000) / Area)
 
-                    ' The shape's area ratio scales the stress, and the /1000 undoes the *1000
-                    ' above. For example, stress 2000 with area_ratio 0.5 gives 1.
-                    Load_X = stress * area_ratio / 1000
+                    ' The shape's modulus scales the stress, and the /1000 undoes the *1000
+                    ' above. For example, stress 2000 with shape_modulus 0.5 gives 1.
+                    shape_stress = stress * shape_modulus / 1000
 
                     If Not shape_names(shape_index) = Nothing Then
                         ' The tip shows only when the pointer lies inside the hit shape's outline.
                         ' A hit on the series alone is not enough.
                         If Point_in_Chart_Polygon(X_point, Y_point, Chart.Series(shape_names(shape_index))) Then
 
-                            Area_Tip.Show("sig_zz=" & Format(Load_X, "0.000e+0") & vbCrLf & "x=" & Format(X_point, "0.000e+0") & ", y=" & Format(Y_point, "0.000e+0"), Chart, New Point(e.X + 16, e.Y + 16))
+                            Area_Tip.Show("sig_zz=" & Format(shape_stress, "0.000e+0") & vbCrLf & "x=" & Format(X_point, "0.000e+0") & ", y=" & Format(Y_point, "0.000e+0"), Chart, New Point(e.X + 16, e.Y + 16))
 
                         Else
                             Area_Tip.Hide(Chart)
@@ -138,13 +138,13 @@ Partial Public Class MAD_Propz
                     Y_adj = Y_area - Y_point
 
 
-                    area_ratio = sect_props(shape_index, 0)
+                    shape_modulus = sect_props(shape_index, 0)
 
                     ' Same pattern as the sig_zz branch, using this strain formula. With the
                     ' example inputs above it also gives -4000 before Stress_Adj.
                     stress = Stress_Adj * (((-((-Moment_Y * Izz - Moment_X * Iyz) / (Izz * Iyy - Iyz ^ 2)) * X_adj) - ((Moment_X * Iyy + Moment_Y * Iyz) / (Izz * Iyy - Iyz ^ 2)) * Y_adj) * 1000 + (Axial * 1000) / Area)
 
-                    Load_X = stress * area_ratio / 1000
+                    shape_stress = stress * shape_modulus / 1000
 
                     If Not shape_names(shape_index) = Nothing Then
                         If Point_in_Chart_Polygon(X_point, Y_point, Chart.Series(shape_names(shape_index))) Then
@@ -209,9 +209,9 @@ Partial Public Class MAD_Propz
         Dim Area As Double
         Dim Moment_X As Double
         Dim Moment_Y As Double
-        Dim Load_X As Double
+        Dim shape_stress As Double
         Dim Axial As Double
-        Dim area_ratio As Double
+        Dim shape_modulus As Double
         Dim stress As Double
 
         Izz = sect_props(0, 8)
@@ -248,18 +248,18 @@ Partial Public Class MAD_Propz
                     Y_adj = Y_area - Y_point
 
 
-                    area_ratio = sect_props(shape_index, 0)
+                    shape_modulus = sect_props(shape_index, 0)
 
                     stress = Stress_Adj * (((-((-Moment_Y * Izz - Moment_X * Iyz) / (Izz * Iyy - Iyz ^ 2)) * X_adj) - ((Moment_X * Iyy + Moment_Y * Iyz) / (Izz * Iyy - Iyz ^ 2)) * Y_adj) * 1000 + (Axial * 1000) / Area)
 
-                    Load_X = stress * area_ratio / 1000
+                    shape_stress = stress * shape_modulus / 1000
 
                     If Not shape_names(shape_index) = Nothing Then
                         If Point_in_Chart_Polygon(X_point, Y_point, Chart.Series(shape_names(shape_index))) Then
 
-                            ' Shows Load_X, the stress scaled by the shape's area ratio, not the
+                            ' Shows shape_stress, the stress scaled by the shape's modulus, not the
                             ' raw stress.
-                            Area_Tip.Show("   sig_zz=" & Format(Load_X, "0.000e+0"), Chart, e.Location)
+                            Area_Tip.Show("   sig_zz=" & Format(shape_stress, "0.000e+0"), Chart, e.Location)
 
                         Else
                             Area_Tip.Hide(Chart)
@@ -293,11 +293,11 @@ Partial Public Class MAD_Propz
                     Y_adj = Y_area - Y_point
 
 
-                    area_ratio = sect_props(shape_index, 0)
+                    shape_modulus = sect_props(shape_index, 0)
 
                     stress = Stress_Adj * (((-((-Moment_Y * Izz - Moment_X * Iyz) / (Izz * Iyy - Iyz ^ 2)) * X_adj) - ((Moment_X * Iyy + Moment_Y * Iyz) / (Izz * Iyy - Iyz ^ 2)) * Y_adj) * 1000 + (Axial * 1000) / Area)
 
-                    Load_X = stress * area_ratio / 1000
+                    shape_stress = stress * shape_modulus / 1000
 
                     If Not shape_names(shape_index) = Nothing Then
                         If Point_in_Chart_Polygon(X_point, Y_point, Chart.Series(shape_names(shape_index))) Then
@@ -443,8 +443,7 @@ Partial Public Class MAD_Propz
 
         ' A dialog opens only when this form is the only one open, so at most one child form is
         ' shown at a time. The same check is used by the buttons below.
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
             If num_shapes = nul Then
                 MsgBox("Please add a shape to the section first.", vbExclamation)
@@ -459,24 +458,21 @@ Partial Public Class MAD_Propz
         Chart.Focus()
 
 
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
             Modify_Shapes.Show()
         End If
     End Sub
 
     Private Sub Rect_Shape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Rect_Shape.Click
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
             Rectangular_Section.Show()
         End If
     End Sub
 
     Private Sub Circle_Shape_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Circle_Shape.Click
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
             Circular_Shape.Show()
         End If
@@ -486,8 +482,7 @@ Partial Public Class MAD_Propz
         Chart.Focus()
 
 
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
             If num_shapes = nul Then
                 MsgBox("Please add a shape to the section first.", vbExclamation)
                 Exit Sub
@@ -504,8 +499,7 @@ Partial Public Class MAD_Propz
     End Sub
 
     Private Sub Tri_Shape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tri_Shape.Click
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
             Triangular_Shape.Show()
         End If
@@ -516,8 +510,7 @@ Partial Public Class MAD_Propz
         Chart.Focus()
 
 
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
             Polygon__Shape.Show()
 
@@ -525,24 +518,21 @@ Partial Public Class MAD_Propz
     End Sub
 
     Private Sub Fillet_Shape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Fillet_Shape.Click
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
             Fillet__Shape.Show()
         End If
     End Sub
 
     Private Sub Radius_Shape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Radius_Shape.Click
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
             Radius__Shape.Show()
         End If
     End Sub
 
     Private Sub Angle_Shape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Angle_Shape.Click
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
 
             Angle__Shape.Show()
@@ -550,16 +540,14 @@ Partial Public Class MAD_Propz
     End Sub
 
     Private Sub C_Shape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C_Shape.Click
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
             C__Shape.Show()
         End If
     End Sub
 
     Private Sub Z_Shape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Z_Shape.Click
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
 
             Z__Shape.Show()
@@ -567,8 +555,7 @@ Partial Public Class MAD_Propz
     End Sub
 
     Private Sub T_Shape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_Shape.Click
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
 
             T__Shape.Show()
@@ -577,8 +564,7 @@ Partial Public Class MAD_Propz
     End Sub
 
     Private Sub I_Shape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles I_Shape.Click
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
             I__Shape.Show()
 
@@ -586,8 +572,7 @@ Partial Public Class MAD_Propz
     End Sub
 
     Private Sub Hat_Shape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Hat_Shape.Click
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
             Hat__Shape.Show()
 
@@ -597,8 +582,7 @@ Partial Public Class MAD_Propz
     Private Sub Channel_Shape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Channel_Shape.Click
 
 
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
             Channel__Shape.Show()
 
@@ -608,8 +592,7 @@ Partial Public Class MAD_Propz
     Private Sub Tube_Shape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tube_Shape.Click
 
 
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
             Tube__Shape.Show()
         End If
@@ -642,15 +625,13 @@ Partial Public Class MAD_Propz
     Private Sub Import_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Import.Click
         Chart.Focus()
 
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
             OpenFileDialog1.Title = "Please Select a File to Import Shape Data from"
             OpenFileDialog1.FileName = Nothing
 
             ' The dialog starts in the process's current working directory.
-            Dim IO_directory As String = Directory.GetCurrentDirectory
-            OpenFileDialog1.InitialDirectory = IO_directory
+            OpenFileDialog1.InitialDirectory = Directory.GetCurrentDirectory
             OpenFileDialog1.Filter = "Shape Files|*.shp|All Files|*.*"
 
             OpenFileDialog1.ShowDialog()
@@ -670,8 +651,7 @@ Partial Public Class MAD_Propz
     Private Sub Export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Export.Click
         Chart.Focus()
 
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
             If num_shapes = nul Then
                 MsgBox("Please add a shape to the section first.", vbExclamation)
             Else
@@ -684,8 +664,7 @@ Partial Public Class MAD_Propz
         Chart.Focus()
 
 
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
 
             mat_DB.Show()
@@ -702,8 +681,7 @@ Partial Public Class MAD_Propz
         Chart.Focus()
 
 
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
             If num_shapes = nul Then
                 MsgBox("Please add a shape to the section first.", vbExclamation)
@@ -721,8 +699,7 @@ Partial Public Class MAD_Propz
     Private Sub Angle_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Angle_Button.Click
         Chart.Focus()
 
-        Dim open_check = Application.OpenForms.Count
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
 
             If num_shapes = nul Then
                 MsgBox("Please add a shape to the section first.", vbExclamation)
@@ -738,9 +715,8 @@ Partial Public Class MAD_Propz
 
     Private Sub Shape_Propz_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Shape_Propz_Button.Click
         Chart.Focus()
-        Dim open_check = Application.OpenForms.Count
 
-        If open_check < 2 Then
+        If Application.OpenForms.Count < 2 Then
             If num_shapes = nul Then
                 MsgBox("Please add a shape to the section first.", vbExclamation)
                 Exit Sub
