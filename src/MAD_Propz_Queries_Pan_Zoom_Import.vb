@@ -148,8 +148,7 @@ Partial Class MAD_Propz
 
     Private Sub chart_zoom_in_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chart_zoom_in.Click
         Chart.Focus()
-        Dim y_interval As Double
-        Dim x_interval As Double
+        Dim grid_interval As Double
         Dim y_shift As Double
         Dim x_shift As Double
         Dim yrange As Double
@@ -181,10 +180,9 @@ Partial Class MAD_Propz
         yrange = Math.Abs(Chart.ChartAreas("ChartArea1").AxisY.Minimum - Chart.ChartAreas("ChartArea1").AxisY.Maximum)
         ' Both axes take a tenth of the new x range as their interval, e.g. 4.6 for an x range of
         ' 46, so grid spacing is equal in x and y.
-        y_interval = xrange / 10
-        x_interval = yrange / 10
-        Chart.ChartAreas("ChartArea1").AxisX.Interval = y_interval
-        Chart.ChartAreas("ChartArea1").AxisY.Interval = y_interval
+        grid_interval = xrange / 10
+        Chart.ChartAreas("ChartArea1").AxisX.Interval = grid_interval
+        Chart.ChartAreas("ChartArea1").AxisY.Interval = grid_interval
     End Sub
 
     Private Sub chart_zoom_out_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chart_zoom_out.Click
@@ -192,8 +190,7 @@ Partial Class MAD_Propz
         ' If the new axis limits are rejected, control goes to label 10, which re-centres the
         ' chart instead of leaving it half updated.
         On Error GoTo 10
-        Dim y_interval As Double
-        Dim x_interval As Double
+        Dim grid_interval As Double
         Dim y_shift As Double
         Dim x_shift As Double
         Dim yrange As Double
@@ -223,10 +220,9 @@ Partial Class MAD_Propz
 
         xrange = Math.Abs(Chart.ChartAreas("ChartArea1").AxisX.Minimum - Chart.ChartAreas("ChartArea1").AxisX.Maximum)
         yrange = Math.Abs(Chart.ChartAreas("ChartArea1").AxisY.Minimum - Chart.ChartAreas("ChartArea1").AxisY.Maximum)
-        y_interval = xrange / 10
-        x_interval = yrange / 10
-        Chart.ChartAreas("ChartArea1").AxisX.Interval = y_interval
-        Chart.ChartAreas("ChartArea1").AxisY.Interval = y_interval
+        grid_interval = xrange / 10
+        Chart.ChartAreas("ChartArea1").AxisX.Interval = grid_interval
+        Chart.ChartAreas("ChartArea1").AxisY.Interval = grid_interval
 
         ' Label 10 is reached only through the error handler.
         Exit Sub
@@ -274,23 +270,23 @@ Partial Class MAD_Propz
     End Sub
 
     Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
-        Dim line As String
-        Dim file As String
+        Dim file_path As String
+        Dim shape_type As String
         Dim shape As String
         Dim color As String
         Dim units As String
         Dim tablength As Integer
-        Dim loads(6) As Double
+        Dim shape_props(6) As Double
         Dim shapearray(20) As Double
         ' Points are stored from index 1 up to 300, with x in column 1 and y in column 2. Row 0
         ' and column 0 stay unused.
         Dim poly_points(300, 2) As Double
-        line = OpenFileDialog1.FileName.ToString
+        file_path = OpenFileDialog1.FileName.ToString
 
         Dim linenumber As Integer = 0
         Dim polygonpointcounter As Integer = 0
-        If line IsNot Nothing Then
-            Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(line)
+        If file_path IsNot Nothing Then
+            Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(file_path)
                 MyReader.TextFieldType = FileIO.FieldType.Delimited
                 MyReader.TrimWhiteSpace = True
                 MyReader.SetDelimiters(",")
@@ -312,7 +308,7 @@ Partial Class MAD_Propz
                             Or importarray(2) = "C" Or importarray(2) = "Z" Or importarray(2) = "T" Or importarray(2) = "I" _
                             Or importarray(2) = "Hat" Or importarray(2) = "Channel" Or importarray(2) = "Tube" _
                             Or importarray(2) = "Polygon" Then
-                                file = importarray(2)
+                                shape_type = importarray(2)
                             Else : GoTo 10
                             End If
                             If importarray(3) = "black" Or importarray(3) = "blue" Or importarray(3) = "green" Or importarray(3) = "yellow" Or importarray(3) = "red" _
@@ -329,7 +325,7 @@ Partial Class MAD_Propz
                         If linenumber = 3 Then
                             For i = 1 To 6
                                 If importarray.Count <> 6 OrElse Not IsNumeric(importarray(i - 1)) Then GoTo 10
-                                loads(i) = importarray(i - 1)
+                                shape_props(i) = importarray(i - 1)
                             Next
                         End If
                         If linenumber = 4 Then
@@ -346,7 +342,7 @@ Partial Class MAD_Propz
                         End If
                         ' Point lines are only read when the type is Polygon. For other shapes,
                         ' lines from 9 on are ignored.
-                        If linenumber >= 9 And file = "Polygon" Then
+                        If linenumber >= 9 And shape_type = "Polygon" Then
                             If importarray.Count <> 2 Then GoTo 10
                             If Not IsNumeric(importarray(0)) Then GoTo 10
                             If Not IsNumeric(importarray(1)) Then GoTo 10
@@ -383,15 +379,15 @@ Partial Class MAD_Propz
                 ' left as they are.
                 If Not shapearray(i) = 0 And Not i = 13 Then
                     ' For a Tube, slots 16 and 17 are also left unconverted.
-                    If file = "Tube" And (i = 16 Or i = 17) Then Continue For
+                    If shape_type = "Tube" And (i = 16 Or i = 17) Then Continue For
                     shapearray(i) = shapearray(i) * 25.4
                 End If
             Next
-            ' Only the first two loads are scaled by 6.895. The other four keep their file values.
-            ' The metric-to-english branch divides by the same factor, so converting both ways
-            ' returns the original value.
-            loads(1) = loads(1) * 6.895
-            loads(2) = loads(2) * 6.895
+            ' Only the first two shape_props, the modulus and the shear modulus, are scaled by 6.895.
+            ' The other four keep their file values. The metric-to-english branch divides by the
+            ' same factor, so converting both ways returns the original value.
+            shape_props(1) = shape_props(1) * 6.895
+            shape_props(2) = shape_props(2) * 6.895
             For i = 1 To polygonpointcounter
                 poly_points(i, 1) = poly_points(i, 1) * 25.4
                 poly_points(i, 2) = poly_points(i, 2) * 25.4
@@ -399,19 +395,19 @@ Partial Class MAD_Propz
         ElseIf units = "metric" And units_toggle = "english" Then
             For i = 1 To 17
                 If Not shapearray(i) = 0 And Not i = 13 Then
-                    If file = "Tube" And (i = 16 Or i = 17) Then Continue For
+                    If shape_type = "Tube" And (i = 16 Or i = 17) Then Continue For
                     shapearray(i) = shapearray(i) / 25.4
                 End If
             Next
-            loads(1) = loads(1) / 6.895
-            loads(2) = loads(2) / 6.895
+            shape_props(1) = shape_props(1) / 6.895
+            shape_props(2) = shape_props(2) / 6.895
             For i = 1 To polygonpointcounter
                 poly_points(i, 1) = poly_points(i, 1) / 25.4
                 poly_points(i, 2) = poly_points(i, 2) / 25.4
             Next
         End If
 
-        Call import_form_load(shape, file, color, shapearray, loads, poly_points, polygonpointcounter)
+        Call import_form_load(shape, shape_type, color, shapearray, shape_props, poly_points, polygonpointcounter)
 
     End Sub
 End Class
