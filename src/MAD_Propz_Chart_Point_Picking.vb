@@ -39,15 +39,11 @@ Partial Public Class MAD_Propz
                     ' and dy are measured against the x span only.
                     If dist / total_x_space < fractional_difference Then
 
-                        Dim picked_point_index As Integer = test.PointIndex
-                        Dim picked_point_series As String = test.Series.Name
-                        Dim picked_point_color As System.Drawing.Color = test.Series.Points(test.PointIndex).MarkerColor
-
                         ' These are fields, not locals, because the highlight is undone only after
                         ' the last point of a multi-click pick, in a later call.
-                        picked_point_index_1 = picked_point_index
-                        picked_point_series_1 = picked_point_series
-                        picked_point_color_1 = picked_point_color
+                        picked_point_index_1 = test.PointIndex
+                        picked_point_series_1 = test.Series.Name
+                        picked_point_color_1 = test.Series.Points(test.PointIndex).MarkerColor
 
                         test.Series.Points(test.PointIndex).MarkerColor = Color.Pink
                         test.Series.Font = New Font("Arial", 9, FontStyle.Bold, GraphicsUnit.Point, 0)
@@ -219,13 +215,9 @@ Partial Public Class MAD_Propz
 
                     Dim fractional_difference As Double = 0.02
                     If dist / total_x_space < fractional_difference Then
-                        Dim picked_point_index As Integer = test.PointIndex
-                        Dim picked_point_series As String = test.Series.Name
-                        Dim picked_point_color As System.Drawing.Color = test.Series.Points(test.PointIndex).MarkerColor
-
-                        picked_point_index_1 = picked_point_index
-                        picked_point_series_1 = picked_point_series
-                        picked_point_color_1 = picked_point_color
+                        picked_point_index_1 = test.PointIndex
+                        picked_point_series_1 = test.Series.Name
+                        picked_point_color_1 = test.Series.Points(test.PointIndex).MarkerColor
 
                         test.Series.Points(test.PointIndex).MarkerColor = Color.Pink
                         test.Series.Font = New Font("Arial", 9, FontStyle.Bold, GraphicsUnit.Point, 0)
@@ -294,7 +286,7 @@ Partial Public Class MAD_Propz
                     ElseIf num_region_points > 0 Then
                         Chart.Series("region").Points(num_region_points).XValue = mouse_chart_x
                         Chart.Series("region").Points(num_region_points).YValues(0) = mouse_chart_y
-                        Chart.Series("region").Points.AddXY(CType(Chart.Series("region").Points(0).XValue, Double), Chart.Series("region").Points(0).YValues(0))
+                        Chart.Series("region").Points.AddXY(Chart.Series("region").Points(0).XValue, Chart.Series("region").Points(0).YValues(0))
                         num_region_points += 1
                     End If
 
@@ -325,13 +317,9 @@ Partial Public Class MAD_Propz
 
                     Dim fractional_difference As Double = 0.02
                     If dist / total_x_space < fractional_difference Then
-                        Dim picked_point_index As Integer = test.PointIndex
-                        Dim picked_point_series As String = test.Series.Name
-                        Dim picked_point_color As System.Drawing.Color = test.Series.Points(test.PointIndex).MarkerColor
-
-                        picked_point_index_2 = picked_point_index
-                        picked_point_series_2 = picked_point_series
-                        picked_point_color_2 = picked_point_color
+                        picked_point_index_2 = test.PointIndex
+                        picked_point_series_2 = test.Series.Name
+                        picked_point_color_2 = test.Series.Points(test.PointIndex).MarkerColor
 
                         test.Series.Points(test.PointIndex).MarkerColor = Color.Pink
                         test.Series.Font = New Font("Arial", 9, FontStyle.Bold, GraphicsUnit.Point, 0)
@@ -441,13 +429,9 @@ Partial Public Class MAD_Propz
 
                     Dim fractional_difference As Double = 0.02
                     If dist / total_x_space < fractional_difference Then
-                        Dim picked_point_index As Integer = test.PointIndex
-                        Dim picked_point_series As String = test.Series.Name
-                        Dim picked_point_color As System.Drawing.Color = test.Series.Points(test.PointIndex).MarkerColor
-
-                        picked_point_index_1 = picked_point_index
-                        picked_point_series_1 = picked_point_series
-                        picked_point_color_1 = picked_point_color
+                        picked_point_index_1 = test.PointIndex
+                        picked_point_series_1 = test.Series.Name
+                        picked_point_color_1 = test.Series.Points(test.PointIndex).MarkerColor
 
                         test.Series.Points(test.PointIndex).MarkerColor = Color.Pink
                         test.Series.Font = New Font("Arial", 9, FontStyle.Bold, GraphicsUnit.Point, 0)
@@ -490,13 +474,9 @@ Partial Public Class MAD_Propz
 
                     Dim fractional_difference As Double = 0.02
                     If dist / total_x_space < fractional_difference Then
-                        Dim picked_point_index As Integer = test.PointIndex
-                        Dim picked_point_series As String = test.Series.Name
-                        Dim picked_point_color As System.Drawing.Color = test.Series.Points(test.PointIndex).MarkerColor
-
-                        picked_point_index_2 = picked_point_index
-                        picked_point_series_2 = picked_point_series
-                        picked_point_color_2 = picked_point_color
+                        picked_point_index_2 = test.PointIndex
+                        picked_point_series_2 = test.Series.Name
+                        picked_point_color_2 = test.Series.Points(test.PointIndex).MarkerColor
 
                         test.Series.Points(test.PointIndex).MarkerColor = Color.Pink
                         test.Series.Font = New Font("Arial", 9, FontStyle.Bold, GraphicsUnit.Point, 0)
@@ -537,13 +517,9 @@ Partial Public Class MAD_Propz
 
                     Dim fractional_difference As Double = 0.02
                     If dist / total_x_space < fractional_difference Then
-                        Dim picked_point_index As Integer = test.PointIndex
-                        Dim picked_point_series As String = test.Series.Name
-                        Dim picked_point_color As System.Drawing.Color = test.Series.Points(test.PointIndex).MarkerColor
-
-                        picked_point_index_3 = picked_point_index
-                        picked_point_series_3 = picked_point_series
-                        picked_point_color_3 = picked_point_color
+                        picked_point_index_3 = test.PointIndex
+                        picked_point_series_3 = test.Series.Name
+                        picked_point_color_3 = test.Series.Points(test.PointIndex).MarkerColor
 
                         test.Series.Points(test.PointIndex).MarkerColor = Color.Pink
                         test.Series.Font = New Font("Arial", 9, FontStyle.Bold, GraphicsUnit.Point, 0)
@@ -573,7 +549,7 @@ Partial Public Class MAD_Propz
                             ' The angle is computed from the three stored points in click order,
                             ' passed through degrees, made non-negative by Math.Abs and shown with
                             ' one decimal.
-                            Modify_Shapes.rotate_theta.Text = Format(Math.Abs(degrees(GetAngle(CType(angle_x1, Single), CType(angle_y1, Single), CType(angle_x2, Single), CType(angle_y2, Single), CType(angle_x3, Single), CType(angle_y3, Single)))), "0.0")
+                            Modify_Shapes.rotate_theta.Text = Format(Math.Abs(degrees(GetAngle(angle_x1, angle_y1, angle_x2, angle_y2, angle_x3, angle_y3))), "0.0")
                         Else
                             Me.Enabled = 0
                             Me.TopMost = 1
@@ -583,7 +559,7 @@ Partial Public Class MAD_Propz
                             Angle_Query.TopMost = 1
                             Angle_Query.BringToFront()
 
-                            Angle_Query.angle_angle.Text = Format(Math.Abs(degrees(GetAngle(CType(angle_x1, Single), CType(angle_y1, Single), CType(angle_x2, Single), CType(angle_y2, Single), CType(angle_x3, Single), CType(angle_y3, Single)))), "0.0")
+                            Angle_Query.angle_angle.Text = Format(Math.Abs(degrees(GetAngle(angle_x1, angle_y1, angle_x2, angle_y2, angle_x3, angle_y3))), "0.0")
                         End If
 
                         make_chart_small()
@@ -622,13 +598,9 @@ Partial Public Class MAD_Propz
                     Dim fractional_difference As Double = 0.02
                     If dist / total_x_space < fractional_difference Then
 
-                        Dim picked_point_index As Integer = test.PointIndex
-                        Dim picked_point_series As String = test.Series.Name
-                        Dim picked_point_color As System.Drawing.Color = test.Series.Points(test.PointIndex).MarkerColor
-
-                        picked_point_index_1 = picked_point_index
-                        picked_point_series_1 = picked_point_series
-                        picked_point_color_1 = picked_point_color
+                        picked_point_index_1 = test.PointIndex
+                        picked_point_series_1 = test.Series.Name
+                        picked_point_color_1 = test.Series.Points(test.PointIndex).MarkerColor
 
                         test.Series.Points(test.PointIndex).MarkerColor = Color.Pink
                         test.Series.Font = New Font("Arial", 9, FontStyle.Bold, GraphicsUnit.Point, 0)
@@ -666,10 +638,7 @@ Partial Public Class MAD_Propz
                             Chart.Focus()
                             Large_Panel.BringToFront()
                             Large_Panel.Show()
-                            Dim r As New Drawing.Point
-                            r.X = 377
-                            r.Y = 100
-                            Plot_Label.Location = r
+                            Plot_Label.Location = New Point(377, 100)
                             make_chart_small()
 
 
