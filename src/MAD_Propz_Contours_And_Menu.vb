@@ -15,7 +15,7 @@ Partial Public Class MAD_Propz
         Dim menu_option As String
         Dim shape_name As String
         Dim decision As DialogResult
-        Dim temp As Integer
+        Dim shape_index As Integer
 
         menu_option = selectedmenuitem.Name                    'SETS THE MENU_OPTION VARIABLE AS THE MENU ITEM SELECTED
         ' rightmenu_shape_name is read once here, and every branch acts on this copy.
@@ -56,31 +56,31 @@ Partial Public Class MAD_Propz
             Case "Show Propz"
                 Shape_Propz.Show()
                 Shape_Propz.Shape_List.Text = shape_name
-                For temp = 1 To num_shapes
+                For shape_index = 1 To num_shapes
                     ' Shapes are numbered from 1. Every name match writes the same controls, so
                     ' with duplicate names the last matching shape wins. With no match the
                     ' displayed values are left as they were.
-                    If shape_names(temp) = Shape_Propz.Shape_List.Text Then
+                    If shape_names(shape_index) = Shape_Propz.Shape_List.Text Then
                         ' "0.000e+0" gives four significant digits in scientific form, for example
                         ' 12345 shows as 1.235e+4.
-                        Shape_Propz.Shape_Propz_Row_2.Controls("Area_value").Text = Format(sect_props(temp, 1), "0.000e+0")
-                        Shape_Propz.Shape_Propz_Row_2.Controls("xbar_value").Text = Format(sect_props(temp, 2), "0.000e+0")
-                        Shape_Propz.Shape_Propz_Row_2.Controls("ybar_value").Text = Format(sect_props(temp, 3), "0.000e+0")
-                        Shape_Propz.Shape_Propz_Row_2.Controls("Eavg_value").Text = Format(sect_props(temp, 0), "0.000e+0")
+                        Shape_Propz.Shape_Propz_Row_2.Controls("Area_value").Text = Format(sect_props(shape_index, 1), "0.000e+0")
+                        Shape_Propz.Shape_Propz_Row_2.Controls("xbar_value").Text = Format(sect_props(shape_index, 2), "0.000e+0")
+                        Shape_Propz.Shape_Propz_Row_2.Controls("ybar_value").Text = Format(sect_props(shape_index, 3), "0.000e+0")
+                        Shape_Propz.Shape_Propz_Row_2.Controls("Eavg_value").Text = Format(sect_props(shape_index, 0), "0.000e+0")
                         ' Column 0 holds the average modulus, so dividing an EI column by it gives
                         ' the plain second moment. Columns 10, 11 and 12 hold EIx, EIy and EIxy.
-                        Shape_Propz.Shape_Propz_Row_2.Controls("Ixavg_value").Text = Format(sect_props(temp, 10) / sect_props(temp, 0), "0.000e+0")
-                        Shape_Propz.Shape_Propz_Row_2.Controls("Iyavg_value").Text = Format(sect_props(temp, 11) / sect_props(temp, 0), "0.000e+0")
-                        Shape_Propz.Shape_Propz_Row_2.Controls("Ixyavg_value").Text = Format(sect_props(temp, 12) / sect_props(temp, 0), "0.000e+0")
-                        Shape_Propz.Shape_Propz_Row_2.Controls("EA_value").Text = Format(sect_props(temp, 4), "0.000e+0")
-                        Shape_Propz.Shape_Propz_Row_2.Controls("EIx_value").Text = Format(sect_props(temp, 10), "0.000e+0")
-                        Shape_Propz.Shape_Propz_Row_2.Controls("EIy_value").Text = Format(sect_props(temp, 11), "0.000e+0")
-                        Shape_Propz.Shape_Propz_Row_2.Controls("EIxy_value").Text = Format(sect_props(temp, 12), "0.000e+0")
-                        Shape_Propz.Shape_Propz_Row_2.Controls("EImax_value").Text = Format(sect_props(temp, 13), "0.000e+0")
-                        Shape_Propz.Shape_Propz_Row_2.Controls("EImin_value").Text = Format(sect_props(temp, 14), "0.000e+0")
-                        Shape_Propz.Shape_Propz_Row_2.Controls("theta_value").Text = Format(sect_props(temp, 15), "0.000e+0")
-                        Shape_Propz.Shape_Propz_Row_2.Controls("Rgx_value").Text = Format(Math.Sqrt((sect_props(temp, 10) / sect_props(temp, 0)) / sect_props(temp, 1)), "0.000e+0")
-                        Shape_Propz.Shape_Propz_Row_2.Controls("Rgy_value").Text = Format(Math.Sqrt((sect_props(temp, 11) / sect_props(temp, 0)) / sect_props(temp, 1)), "0.000e+0")
+                        Shape_Propz.Shape_Propz_Row_2.Controls("Ixavg_value").Text = Format(sect_props(shape_index, 10) / sect_props(shape_index, 0), "0.000e+0")
+                        Shape_Propz.Shape_Propz_Row_2.Controls("Iyavg_value").Text = Format(sect_props(shape_index, 11) / sect_props(shape_index, 0), "0.000e+0")
+                        Shape_Propz.Shape_Propz_Row_2.Controls("Ixyavg_value").Text = Format(sect_props(shape_index, 12) / sect_props(shape_index, 0), "0.000e+0")
+                        Shape_Propz.Shape_Propz_Row_2.Controls("EA_value").Text = Format(sect_props(shape_index, 4), "0.000e+0")
+                        Shape_Propz.Shape_Propz_Row_2.Controls("EIx_value").Text = Format(sect_props(shape_index, 10), "0.000e+0")
+                        Shape_Propz.Shape_Propz_Row_2.Controls("EIy_value").Text = Format(sect_props(shape_index, 11), "0.000e+0")
+                        Shape_Propz.Shape_Propz_Row_2.Controls("EIxy_value").Text = Format(sect_props(shape_index, 12), "0.000e+0")
+                        Shape_Propz.Shape_Propz_Row_2.Controls("EImax_value").Text = Format(sect_props(shape_index, 13), "0.000e+0")
+                        Shape_Propz.Shape_Propz_Row_2.Controls("EImin_value").Text = Format(sect_props(shape_index, 14), "0.000e+0")
+                        Shape_Propz.Shape_Propz_Row_2.Controls("theta_value").Text = Format(sect_props(shape_index, 15), "0.000e+0")
+                        Shape_Propz.Shape_Propz_Row_2.Controls("Rgx_value").Text = Format(Math.Sqrt((sect_props(shape_index, 10) / sect_props(shape_index, 0)) / sect_props(shape_index, 1)), "0.000e+0")
+                        Shape_Propz.Shape_Propz_Row_2.Controls("Rgy_value").Text = Format(Math.Sqrt((sect_props(shape_index, 11) / sect_props(shape_index, 0)) / sect_props(shape_index, 1)), "0.000e+0")
                     End If
                 Next
             Case "Export"
@@ -330,10 +330,6 @@ Partial Public Class MAD_Propz
     ''' </summary>
     Private Sub zoom_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles zoom.Click                                          'THIS SUB CONTROLS WHAT OCCURS WHEN THE ZOOM BUTTON IS CLICKED/PRESSED
         Chart.Focus()
-        Dim zoom_loc As New Point
-        ' While zoomed, Plot_Label is placed at x 377, y 0, in pixels of its parent.
-        zoom_loc.X = 377
-        zoom_loc.Y = 0
         If num_shapes = 0 Then
             MsgBox("Please add a shape to the section first.", MsgBoxStyle.Exclamation)                                                     'ENSURES AT LEAST ONE SHAPE HAS BEEN DEFINED
 
@@ -341,7 +337,8 @@ Partial Public Class MAD_Propz
             Call make_chart_big()
             If sigzz_toggle = True Or epszz_toggle = True Then
                 Plot_Label.BringToFront()
-                Plot_Label.Location = zoom_loc
+                ' While zoomed, Plot_Label is placed at x 377, y 0, in pixels of its parent.
+                Plot_Label.Location = New Point(377, 0)
                 If sigzz_toggle = True Then
                     resize_contour_markers("sigzz", small_contour_marker_size, big_contour_marker_size)
                 ElseIf epszz_toggle = True Then
