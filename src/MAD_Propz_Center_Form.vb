@@ -12,13 +12,11 @@ Partial Public Class MAD_Propz
         ' Returns the top-left corner that centres the given form over this one, in the same
         ' coordinates as this form's Left and Top. If the given form is larger than this one, the
         ' offset is negative and it overhangs this form's edges.
-        Dim pt As New Point
         With Me
-            ' "/" gives a Double, and storing it in the Integer X rounds halves to even: a
+            ' "/" gives a Double, and passing it as the Integer X rounds halves to even: a
             ' 101-pixel gap gives 50.5, stored as 50, while 103 gives 51.5, stored as 52.
-            pt.X = .Left + (.Width - Form_to_Center.Width) / 2
-            pt.Y = .Top + (.Height - Form_to_Center.Height) / 2
+            Return New Point(.Left + (.Width - Form_to_Center.Width) / 2,
+                             .Top + (.Height - Form_to_Center.Height) / 2)
         End With
-        centerForm = pt
     End Function
 End Class
