@@ -17,16 +17,16 @@ Module Shape_Modify
         Dim num_points As Double
         Dim X() As Double
         Dim Y() As Double
-        Dim t() As Double
-        Dim u() As Double
+        Dim rev_x() As Double
+        Dim rev_y() As Double
 
         With MAD_Propz.Chart.Series(shp)
             num_points = .Points.Count
             ' With no points the arrays come out empty and the series is left empty.
             ReDim X(0 To num_points - 1)
             ReDim Y(0 To num_points - 1)
-            ReDim t(0 To num_points - 1)
-            ReDim u(0 To num_points - 1)
+            ReDim rev_x(0 To num_points - 1)
+            ReDim rev_y(0 To num_points - 1)
 
             'LOAD INTO ARRAY
             For i = 0 To num_points - 1
@@ -38,14 +38,14 @@ Module Shape_Modify
             For i = 0 To num_points - 1
                 ' Element i takes the point i places from the end, so with 4 points, 0 swaps with
                 ' 3 and 1 swaps with 2.
-                t(i) = X(num_points - 1 - i)
-                u(i) = Y(num_points - 1 - i)
+                rev_x(i) = X(num_points - 1 - i)
+                rev_y(i) = Y(num_points - 1 - i)
             Next i
 
             ' The series is rebuilt from the two arrays, so only X and the first Y value of each
             ' point survive.
             .Points.Clear()
-            .Points.DataBindXY(t, u)
+            .Points.DataBindXY(rev_x, rev_y)
 
         End With
 
@@ -576,7 +576,7 @@ Module Shape_Modify
         ' recalculates properties, bounds and overlays.
         Dim i, j As Integer
         Dim dp As DataPoint
-        Dim Y_NCp, Y_NC0 As Double
+        Dim shape_ymin, shape_ymax As Double
         Dim itemp As Double
 
         'FIND THE APPROPRIATE SHAPE NUMBER
@@ -709,12 +709,12 @@ Module Shape_Modify
             ' Overall bounds are rebuilt from scratch: X comes from each shape's stored extents
             ' and Y is read from the series. FindMinByValue and FindMaxByValue compare the first Y
             ' value by default.
-            Y_NCp = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMinByValue.YValues(0)
-            Y_NC0 = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMaxByValue.YValues(0)
+            shape_ymin = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMinByValue.YValues(0)
+            shape_ymax = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMaxByValue.YValues(0)
             If shape_min_x(i) < xmin Then xmin = shape_min_x(i)
             If shape_max_x(i) > xmax Then xmax = shape_max_x(i)
-            If Y_NCp < ymin Then ymin = Y_NCp
-            If Y_NC0 > ymax Then ymax = Y_NC0
+            If shape_ymin < ymin Then ymin = shape_ymin
+            If shape_ymax > ymax Then ymax = shape_ymax
         Next i
 
         update_propz_tot()
@@ -757,7 +757,7 @@ Module Shape_Modify
         ' mirror keeps the shapes' relative placement.
         Dim i As Integer
         Dim dp As DataPoint
-        Dim Y_NCp, Y_NC0 As Double
+        Dim shape_ymin, shape_ymax As Double
         Dim shp As String
         Dim itemp As Double
 
@@ -845,13 +845,13 @@ Module Shape_Modify
         Next i
 
         For i = 1 To num_shapes
-            Y_NCp = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMinByValue.YValues(0)
-            Y_NC0 = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMaxByValue.YValues(0)
+            shape_ymin = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMinByValue.YValues(0)
+            shape_ymax = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMaxByValue.YValues(0)
 
             If shape_min_x(i) < xmin Then xmin = shape_min_x(i)
             If shape_max_x(i) > xmax Then xmax = shape_max_x(i)
-            If Y_NCp < ymin Then ymin = Y_NCp
-            If Y_NC0 > ymax Then ymax = Y_NC0
+            If shape_ymin < ymin Then ymin = shape_ymin
+            If shape_ymax > ymax Then ymax = shape_ymax
         Next i
 
         update_propz_tot()
@@ -893,7 +893,7 @@ Module Shape_Modify
         ' direction. theta is in degrees, since the stored angles below are updated with it
         ' directly.
         Dim j, k As Integer
-        Dim x, y, theta_2, Xc0, Yc0, Xcp, Ycp, Xc, Yc, Y_NCp, Y_NC0 As Double
+        Dim x, y, theta_2, Xc0, Yc0, Xcp, Ycp, Xc, Yc, shape_ymin, shape_ymax As Double
         Dim dp As DataPoint
 
 
@@ -1026,12 +1026,12 @@ Module Shape_Modify
 
 
         For k = 1 To num_shapes
-            Y_NCp = MAD_Propz.Chart.Series(shape_names(k)).Points.FindMinByValue.YValues(0)
-            Y_NC0 = MAD_Propz.Chart.Series(shape_names(k)).Points.FindMaxByValue.YValues(0)
+            shape_ymin = MAD_Propz.Chart.Series(shape_names(k)).Points.FindMinByValue.YValues(0)
+            shape_ymax = MAD_Propz.Chart.Series(shape_names(k)).Points.FindMaxByValue.YValues(0)
             If shape_min_x(k) < xmin Then xmin = shape_min_x(k)
             If shape_max_x(k) > xmax Then xmax = shape_max_x(k)
-            If Y_NCp < ymin Then ymin = Y_NCp
-            If Y_NC0 > ymax Then ymax = Y_NC0
+            If shape_ymin < ymin Then ymin = shape_ymin
+            If shape_ymax > ymax Then ymax = shape_ymax
         Next k
 
         update_propz_tot()
@@ -1073,7 +1073,7 @@ Module Shape_Modify
         ' Rotates every shape about one centre. There is no overlap check, because a common rigid
         ' rotation keeps the shapes' relative placement.
         Dim i, k As Integer
-        Dim x, y, theta_2, Xc0, Yc0, Xcp, Ycp, Xc, Yc, Y_NCp, Y_NC0 As Double
+        Dim x, y, theta_2, Xc0, Yc0, Xcp, Ycp, Xc, Yc, shape_ymin, shape_ymax As Double
         Dim dp As DataPoint
         Dim shp As String
 
@@ -1167,12 +1167,12 @@ Module Shape_Modify
         Next i
 
         For k = 1 To num_shapes
-            Y_NCp = MAD_Propz.Chart.Series(shape_names(k)).Points.FindMinByValue.YValues(0)
-            Y_NC0 = MAD_Propz.Chart.Series(shape_names(k)).Points.FindMaxByValue.YValues(0)
+            shape_ymin = MAD_Propz.Chart.Series(shape_names(k)).Points.FindMinByValue.YValues(0)
+            shape_ymax = MAD_Propz.Chart.Series(shape_names(k)).Points.FindMaxByValue.YValues(0)
             If shape_min_x(k) < xmin Then xmin = shape_min_x(k)
             If shape_max_x(k) > xmax Then xmax = shape_max_x(k)
-            If Y_NCp < ymin Then ymin = Y_NCp
-            If Y_NC0 > ymax Then ymax = Y_NC0
+            If shape_ymin < ymin Then ymin = shape_ymin
+            If shape_ymax > ymax Then ymax = shape_ymax
         Next k
 
         update_propz_tot()
@@ -1214,7 +1214,7 @@ Module Shape_Modify
         ' Shifts every shape by (dx, dy). There is no overlap check, because moving all shapes by
         ' the same offset keeps their relative placement.
         Dim i, j As Integer
-        Dim Y_NCp, Y_NC0 As Double
+        Dim shape_ymin, shape_ymax As Double
         Dim dp As DataPoint
         Dim shp As String
 
@@ -1250,12 +1250,12 @@ Module Shape_Modify
         Next i
 
         For j = 1 To num_shapes
-            Y_NCp = MAD_Propz.Chart.Series(shape_names(j)).Points.FindMinByValue.YValues(0)
-            Y_NC0 = MAD_Propz.Chart.Series(shape_names(j)).Points.FindMaxByValue.YValues(0)
+            shape_ymin = MAD_Propz.Chart.Series(shape_names(j)).Points.FindMinByValue.YValues(0)
+            shape_ymax = MAD_Propz.Chart.Series(shape_names(j)).Points.FindMaxByValue.YValues(0)
             If shape_min_x(j) < xmin Then xmin = shape_min_x(j)
             If shape_max_x(j) > xmax Then xmax = shape_max_x(j)
-            If Y_NCp < ymin Then ymin = Y_NCp
-            If Y_NC0 > ymax Then ymax = Y_NC0
+            If shape_ymin < ymin Then ymin = shape_ymin
+            If shape_ymax > ymax Then ymax = shape_ymax
         Next j
 
         update_propz_tot()
@@ -1295,7 +1295,7 @@ Module Shape_Modify
         ' Shifts one shape by (dx, dy), checking the outline for overlap before the fill series or
         ' the arrays move.
         Dim i, j As Integer
-        Dim Y_NCp, Y_NC0 As Double
+        Dim shape_ymin, shape_ymax As Double
         Dim dp As DataPoint
 
 
@@ -1349,12 +1349,12 @@ Module Shape_Modify
         update_shape_propz(shp)
 
         For i = 1 To num_shapes
-            Y_NCp = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMinByValue.YValues(0)
-            Y_NC0 = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMaxByValue.YValues(0)
+            shape_ymin = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMinByValue.YValues(0)
+            shape_ymax = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMaxByValue.YValues(0)
             If shape_min_x(i) < xmin Then xmin = shape_min_x(i)
             If shape_max_x(i) > xmax Then xmax = shape_max_x(i)
-            If Y_NCp < ymin Then ymin = Y_NCp
-            If Y_NC0 > ymax Then ymax = Y_NC0
+            If shape_ymin < ymin Then ymin = shape_ymin
+            If shape_ymax > ymax Then ymax = shape_ymax
         Next i
 
         update_propz_tot()
@@ -1411,7 +1411,7 @@ Module Shape_Modify
         ' Removes one shape from the arrays and the chart, then rebuilds bounds, totals and
         ' overlays. When no shapes remain, it resets the view instead.
         Dim i, j As Integer
-        Dim Y_NCp, Y_NC0 As Double
+        Dim shape_ymin, shape_ymax As Double
 
         'FIND THE SHAPE ARRAY NUMBER
         For j = 1 To num_shapes
@@ -1525,12 +1525,12 @@ Module Shape_Modify
             ymax = -1.0E+15
 
             For j = 1 To num_shapes
-                Y_NCp = MAD_Propz.Chart.Series(shape_names(j)).Points.FindMinByValue.YValues(0)
-                Y_NC0 = MAD_Propz.Chart.Series(shape_names(j)).Points.FindMaxByValue.YValues(0)
+                shape_ymin = MAD_Propz.Chart.Series(shape_names(j)).Points.FindMinByValue.YValues(0)
+                shape_ymax = MAD_Propz.Chart.Series(shape_names(j)).Points.FindMaxByValue.YValues(0)
                 If shape_min_x(j) < xmin Then xmin = shape_min_x(j)
                 If shape_max_x(j) > xmax Then xmax = shape_max_x(j)
-                If Y_NCp < ymin Then ymin = Y_NCp
-                If Y_NC0 > ymax Then ymax = Y_NC0
+                If shape_ymin < ymin Then ymin = shape_ymin
+                If shape_ymax > ymax Then ymax = shape_ymax
             Next j
 
 
@@ -1650,7 +1650,7 @@ Module Shape_Modify
         ' Adds a copy of shape shp under copy_name, offset by (dx, dy), and cancels if the copy
         ' overlaps another shape.
         Dim i, j As Integer
-        Dim Y_NCp, Y_NC0 As Double
+        Dim shape_ymin, shape_ymax As Double
         Dim dp As DataPoint
 
         'FIND THE APPROPRIATE SHAPE NUMBER
@@ -1726,12 +1726,12 @@ Module Shape_Modify
         shape_form_data(num_shapes, 6) = shape_form_data(j, 6) + dy
 
         For i = 1 To num_shapes
-            Y_NCp = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMinByValue.YValues(0)
-            Y_NC0 = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMaxByValue.YValues(0)
+            shape_ymin = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMinByValue.YValues(0)
+            shape_ymax = MAD_Propz.Chart.Series(shape_names(i)).Points.FindMaxByValue.YValues(0)
             If shape_min_x(i) < xmin Then xmin = shape_min_x(i)
             If shape_max_x(i) > xmax Then xmax = shape_max_x(i)
-            If Y_NCp < ymin Then ymin = Y_NCp
-            If Y_NC0 > ymax Then ymax = Y_NC0
+            If shape_ymin < ymin Then ymin = shape_ymin
+            If shape_ymax > ymax Then ymax = shape_ymax
         Next i
 
         update_propz_tot()
