@@ -554,8 +554,8 @@ Module Chart_Operations
     Sub toggle_principal()
 
         Dim theta As Double = Nothing
-        Dim xdumb As Double = Nothing
-        Dim ydumb As Double = Nothing
+        Dim x_span As Double = Nothing
+        Dim y_span As Double = Nothing
         Dim Length_Principal As Double = Nothing
         Dim char_length As Double = Nothing
         ' Toggles the coordinate system axes lines to show the principal axes
@@ -572,12 +572,12 @@ Module Chart_Operations
 
 
             ' It not already there, add and name series
-            xdumb = Math.Abs(MAD_Propz.Chart.ChartAreas("ChartArea1").AxisX.Minimum - MAD_Propz.Chart.ChartAreas("ChartArea1").AxisX.Maximum)
-            ydumb = Math.Abs(MAD_Propz.Chart.ChartAreas("ChartArea1").AxisY.Minimum - MAD_Propz.Chart.ChartAreas("ChartArea1").AxisY.Maximum)
+            x_span = Math.Abs(MAD_Propz.Chart.ChartAreas("ChartArea1").AxisX.Minimum - MAD_Propz.Chart.ChartAreas("ChartArea1").AxisX.Maximum)
+            y_span = Math.Abs(MAD_Propz.Chart.ChartAreas("ChartArea1").AxisY.Minimum - MAD_Propz.Chart.ChartAreas("ChartArea1").AxisY.Maximum)
             ' The half-length is five times the larger visible axis span, so the ends lie
             ' off-screen. Example: spans 120 and 110 give char_length = 600. The lines are tied to
             ' the axis limits at draw time and need redrawing after a zoom.
-            char_length = 5 * Math.Max(ydumb, xdumb)
+            char_length = 5 * Math.Max(y_span, x_span)
             theta = (Math.PI / 180.0) * sect_props(0, 13)
 
             '==================================
