@@ -4,15 +4,13 @@ Public Class Threshold
         'Handles Loading of the form.  The form places itself relative to the
         'top left corner of the toolbox.
 
-        Dim center As New Drawing.Point    'Variable to hold the screen (not form) coordinates
-        center = New Drawing.Point
         ' Positions are taken from the toolbox's top-left corner in screen coordinates, so the
         ' dialog follows the toolbox wherever the main form is.
-        center = MAD_Propz.Toolbox.PointToScreen(New Drawing.Point(0, 0))  'The location on the screen
-        'of the toolbox
-        center.X = CInt(center.X - (0.17 * Me.Width))  'Offset the form from the toolbox corner
-        center.Y = CInt(center.Y + (0.05 * Me.Height))
-        Me.Location = center                    'Move the current form (instance of it being loaded)
+        Dim form_location As Drawing.Point = MAD_Propz.Toolbox.PointToScreen(New Drawing.Point(0, 0))  'The location on the screen
+        'of the toolbox, in screen (not form) coordinates
+        form_location.X = CInt(form_location.X - (0.17 * Me.Width))  'Offset the form from the toolbox corner
+        form_location.Y = CInt(form_location.Y + (0.05 * Me.Height))
+        Me.Location = form_location             'Move the current form (instance of it being loaded)
         ' The main form stays disabled while this dialog is open. Closing by the X box or by
         ' Me.Close both raise FormClosed, which is where it is enabled again.
         MAD_Propz.Enabled = False               'Disable the main form
