@@ -13,7 +13,7 @@ Module Composites
         'OUTPUT: the desired value of the chosen material modulus property
         'MODIFICATION HISTORY: Started 2/14/11, 2/16/11
         '***************************************************************
-        Dim moduli(4) As Double, ply_angle As Double
+        Dim ply_angles(4) As Double, ply_angle As Double
         Dim Ainverse(3, 3) As Double, A(3, 3) As Double
         Dim h(3, 3) As Double 'temp variable for passing value by reference since VB doesn't allow it with property arrays
         Dim i3(3, 3) As Double 'temp variable for passing value by reference since VB doesn't allow it with property arrays'
@@ -27,10 +27,10 @@ Module Composites
         nplies(2) = n2
         nplies(3) = n3
         nplies(4) = n4
-        moduli(1) = a1
-        moduli(2) = a2
-        moduli(3) = a3
-        moduli(4) = a4
+        ply_angles(1) = a1
+        ply_angles(2) = a2
+        ply_angles(3) = a3
+        ply_angles(4) = a4
 
         'First, collect the contribution of each of the four ply directions...
         For plyrow = 1 To 4
@@ -41,7 +41,7 @@ Module Composites
             temp_props(3) = nu
             temp_props(4) = G
 
-            ply_angle = moduli(plyrow)
+            ply_angle = ply_angles(plyrow)
             ' h and i3 are arrays, so the routines fill them even though they are passed ByVal.
             ' Index 3 holds the shear terms.
             Call GET_QMATRIX(temp_props, h)     'Load Q transform arra
