@@ -39,8 +39,7 @@ Module Polygon_Operations
         area = area / 2
         ' Negating makes clockwise input positive. The unit square (0,0),(0,1),(1,1),(1,0),(0,0)
         ' sums to -2, halves to -1 and returns 1.
-        Dim result As Double = -area
-        Return result
+        Return -area
     End Function
 
     Public Function Polygon_Area_Chart(ByVal shape As DataVisualization.Charting.Series) As Double
@@ -60,8 +59,7 @@ Module Polygon_Operations
             area = area + x1 * y2 - x2 * y1
         Next i
         area = area / 2
-        Dim result As Double = -area
-        Return result
+        Return -area
     End Function
 
 
@@ -314,13 +312,11 @@ Module Polygon_Operations
     End Function
 
     Public Function degrees(ByVal radians As Double) As Double
-        Dim result As Double = (180 / Math.PI) * radians
-        Return result
+        Return (180 / Math.PI) * radians
     End Function
 
     Public Function radians(ByVal degrees As Double) As Double
-        Dim result As Double = (Math.PI / 180) * degrees
-        Return result
+        Return (Math.PI / 180) * degrees
     End Function
 
 
@@ -390,8 +386,6 @@ Module Polygon_Operations
                         ByVal y3 As Double, ByVal theta_step As Integer) As Double(,)
         'Calculates the coordinates for a circle
         Dim radius As Double = distance_2points(center_x, center_y, x3, y3)
-        'find angle of point1
-        Dim theta2 As Double = distance_2points(center_x, center_y, x2, y2)
         ' This is the angle at the centre between the leftward direction and the point, from 0 to
         ' 180. Points below the centre are mapped to 360 minus that, which matches draw_circle: 90
         ' is the top and 270 the bottom.
