@@ -4,17 +4,17 @@ Module Matrix_Operations
 
     Public Function MInverse(ByVal A As Double(,)) As Double(,)
 
-        Dim Aaug(,) As Double ' STEP 1
-        Dim M(,) As Double ' STEP 1
-        Dim sz As Long ' STEP 1
-        Dim l As Long ' STEP 1
-        Dim col As Integer 'STEP 5
-        Dim row As Integer 'STEP 2
-        Dim clm As Integer 'STEP 5
+        Dim Aaug(,) As Double
+        Dim M(,) As Double
+        Dim sz As Long
+        Dim l As Long
+        Dim col As Integer
+        Dim row As Integer
+        Dim clm As Integer
         Dim pivot As Double
         Dim pRow As Double
-        Dim temp(,) As Double 'STEP 3
-        Dim template_num As Double 'STEP 4
+        Dim temp(,) As Double
+        Dim template_num As Double
         Dim size As Integer
 
 
