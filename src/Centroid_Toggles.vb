@@ -5,12 +5,9 @@ Public Class Centroid_Toggles
         My.Forms.MAD_Propz.TopMost = True
         Me.TopMost = True
 
-        Dim loc As New Point()
         ' Puts this dialog's top-left corner on the Toggles control's top-left corner, in screen
         ' coordinates.
-        loc = My.Forms.MAD_Propz.Toggles.PointToScreen(New Point(0, 0))
-        loc.X -= 0.0 * Me.Width
-        loc.Y += 0.0 * Me.Height
+        Dim loc As Point = My.Forms.MAD_Propz.Toggles.PointToScreen(New Point(0, 0))
 
         Me.Location = loc
     End Sub

@@ -72,8 +72,7 @@ Public Class Delete_Shapes
         MAD_Propz.TopMost = True            'Make sure that the main form stays on top of other windows
         Me.TopMost = True                   ''Make sure that this form stays on top of other windows
         Me.TopMost = True
-        Dim pos As New Point
-        pos = MAD_Propz.Toolbox.PointToScreen(New Point(0, 0))
+        Dim pos As Point = MAD_Propz.Toolbox.PointToScreen(New Point(0, 0))
         'Bring up the form just to the left and several pixels below the upper left corner of the toolbox on the main form.
         pos.X = pos.X - (0.14 * Me.Width)
         pos.Y = pos.Y + (0.12 * Me.Height)

@@ -11,11 +11,9 @@ Public Class Export_Shapes
         MAD_Propz.TopMost = True
         Me.TopMost = True
         Me.TopMost = True
-        Dim dialog_loc As Point
-        dialog_loc = New Point
         'shift the form to the left by 14% of the width of the form, and down by 12% of the height
         'because windows bases everything at the top left of the form...
-        dialog_loc = MAD_Propz.Toolbox.PointToScreen(New Point(0, 0))
+        Dim dialog_loc As Point = MAD_Propz.Toolbox.PointToScreen(New Point(0, 0))
         ' Point.X is an Integer, so the offset is rounded: a 263-pixel-wide form moves left by
         ' 36.82, about 37 pixels.
         dialog_loc.X -= 0.14 * Me.Width

@@ -2,8 +2,7 @@ Public Class Load__Shift
     Private Sub Load_Shift_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Set location relative to main form
         Me.TopMost = True
-        Dim location As New Point
-        location = MAD_Propz.Loads_Toolbox_Launch.PointToScreen(New Point(0, 0))
+        Dim location As Point = MAD_Propz.Loads_Toolbox_Launch.PointToScreen(New Point(0, 0))
         ' The Double result is rounded on assignment, so a width of 241 moves the dialog 29 pixels
         ' left.
         location.X = location.X - 0.12 * Me.Width

@@ -6,9 +6,7 @@ Public Class Loading
         Me.TopMost = True
 
         'make sure window is positioned next to loads toolbox (essential for when the choose point from plot button is pressed)
-        Dim p_send_form As Point
-        p_send_form = New Point
-        p_send_form = MAD_Propz.Loads_Toolbox_Launch.PointToScreen(New Point(0, 0))
+        Dim p_send_form As Point = MAD_Propz.Loads_Toolbox_Launch.PointToScreen(New Point(0, 0))
         ' This shifts the dialog left by 12% of its width and up by 1% of its height. For a form
         ' 240 px wide, that is about 29 px left.
         p_send_form.X = p_send_form.X - 0.12 * Me.Width

@@ -7,11 +7,8 @@ Public Class Loads_Toolbox
         MAD_Propz.TopMost = True
         Me.TopMost = True
 
-        Dim loc As Point
-
         'Makes the form appear above and to the left of the button that called it
-        loc = New Point()
-        loc = MAD_Propz.Loads_Toolbox_Launch.PointToScreen(New Point(0, 0))
+        Dim loc As Point = MAD_Propz.Loads_Toolbox_Launch.PointToScreen(New Point(0, 0))
         ' The offsets are fractions of this form's size; a 200-pixel-wide form shifts 2 pixels
         ' left.
         loc.X = loc.X - 0.01 * Me.Width

@@ -43,9 +43,7 @@ Public Class Modify_Shapes
         Me.TopMost = True
 
         'CALCULATE LOCATION OF FORM'
-        Dim loc As New Point
-
-        loc = MAD_Propz.Toolbox.PointToScreen(New Point(0, 0))
+        Dim loc As Point = MAD_Propz.Toolbox.PointToScreen(New Point(0, 0))
         ' The dialog is placed relative to the top-left corner of Toolbox on screen. The Double
         ' results are narrowed to Integer when assigned. For example, with a width of 300 and a
         ' height of 460, X moves 42 pixels left and Y moves 23 pixels down.

@@ -9,8 +9,7 @@ Public Class Range_Toggles
         Me.TopMost = True
 
         'Get location of toggles box
-        Dim subform_location As New Point
-        subform_location = MAD_Propz.Toggles.PointToScreen(New Point(0, 0))
+        Dim subform_location As Point = MAD_Propz.Toggles.PointToScreen(New Point(0, 0))
 
         subform_location.X -= (0.0) * (Me.Width)
         subform_location.Y += (0.0) * (Me.Height)

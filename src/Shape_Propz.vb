@@ -27,8 +27,7 @@ Public Class Shape_Propz
         ' The form is placed at the screen position of the Toolbox's client origin, moved left by
         ' a tenth of this form's width. A 240-pixel-wide form therefore sits 24 pixels left of the
         ' toolbox, with no vertical shift because the Y factor is 0.0.
-        Dim toolbox_pos As New Point
-        toolbox_pos = MAD_Propz.Toolbox.PointToScreen(New Point)
+        Dim toolbox_pos As Point = MAD_Propz.Toolbox.PointToScreen(New Point)
         toolbox_pos.X = CInt(toolbox_pos.X - 0.1 * Me.Width)
         toolbox_pos.Y = CInt(toolbox_pos.Y + 0.0 * Me.Height)
         ' TopMost, set above, keeps this small window over the main form while the main form is
