@@ -470,6 +470,22 @@ Module Polygon_Operations
             Return False
         End If
     End Function
+    ''' <summary>
+    ''' True when a vertex of shp lies inside other and not on its perimeter. Only points 0 to n-2
+    ''' are tested, so the closing repeat of the first point is skipped. Perimeter points are
+    ''' excluded because Point_in_Chart_Polygon counts them as inside.
+    ''' </summary>
+    Private Function vertex_strictly_inside(ByVal shp As DataVisualization.Charting.Series, _
+                                            ByVal other As DataVisualization.Charting.Series) As Boolean
+        Dim x, y As Double
+        For i As Integer = 1 To shp.Points.Count - 1
+            x = shp.Points(i - 1).XValue
+            y = shp.Points(i - 1).YValues(0)
+            If Point_in_Chart_Polygon(x, y, other) And Not point_on_polygon_perimeter(x, y, other) Then Return True
+        Next i
+        Return False
+    End Function
+
     Public Function polygons_intersect(ByVal shp1 As DataVisualization.Charting.Series, _
                                       ByVal shp2 As DataVisualization.Charting.Series) As Boolean
 
@@ -516,36 +532,19 @@ Module Polygon_Operations
                 End If
             Next j
         Next i
-        'see if any point in shp1 is inside of shp 2
-        For i = 1 To total_i - 1
-            ' Only points 0 to n-2 are tested, so the closing repeat of the first point is
-            ' skipped. shp1's vertices are tested against shp2 here, and the reverse follows.
-            ' Perimeter points are excluded because Point_in_Chart_Polygon counts them as inside.
-            x1 = shp1.Points(i - 1).XValue
-            y1 = shp1.Points(i - 1).YValues(0)
-            If Point_in_Chart_Polygon(x1, y1, shp2) And Not point_on_polygon_perimeter(x1, y1, shp2) _
-                Then
-                polygons_intersect = True
-                Exit Function
-            End If
-        Next i
-        For j = 1 To total_j - 1
-            x3 = shp2.Points(j - 1).XValue
-            y3 = shp2.Points(j - 1).YValues(0)
-            If Point_in_Chart_Polygon(x3, y3, shp1) And Not point_on_polygon_perimeter(x3, y3, shp1) _
-                Then
-                polygons_intersect = True
-                Exit Function
-            End If
-        Next j
+        'see if any point of either polygon is inside of the other
+        If vertex_strictly_inside(shp1, shp2) OrElse vertex_strictly_inside(shp2, shp1) Then
+            polygons_intersect = True
+            Exit Function
+        End If
 
         'if not, then metric below checks whether one shape is fully contained in the
         'other
         If Polygon_Area_Chart(shp1) = Polygon_Area_Chart(shp2) Then
-            ' This is reached only when no edges cross and no vertex of shp1 is strictly inside
-            ' shp2. Exact Double equality of area, Ixx and Iyy, together with shp1's centroid
-            ' lying inside shp2, catches two matching outlines stacked on top of each other. Any
-            ' rounding difference defeats it.
+            ' This is reached only when no edges cross and no vertex of either polygon is strictly
+            ' inside the other. Exact Double equality of area, Ixx and Iyy, together with shp1's
+            ' centroid lying inside shp2, catches two matching outlines stacked on top of each
+            ' other. Any rounding difference defeats it.
             xycentroid = polygon_centroid_chart(shp1)
             x0 = xycentroid(1)
             y0 = xycentroid(2)
