@@ -64,6 +64,7 @@ Public Class Angle__Shape
     Private Sub Angle__Shape_FormClosed(ByVal sender As Object, _
                 ByVal e As System.Windows.Forms.FormClosedEventArgs) _
                 Handles MyBase.FormClosed
+        restore_shape_for_editing()
 
         If editing_shape Then
             If Modify_Shapes.Created Then

@@ -564,7 +564,8 @@ Public Class Batch__Loads
                         minlong = sigzz_temp
                         xminlong = xloc
                         yminlong = yloc
-                    ElseIf sigzz_temp > maxlong Then
+                    End If
+                    If sigzz_temp > maxlong Then
                         maxlong = sigzz_temp
                         xmaxlong = xloc
                         ymaxlong = yloc
@@ -575,7 +576,8 @@ Public Class Batch__Loads
                         min = epszz_temp
                         xmin_pt = xloc
                         ymin_pt = yloc
-                    ElseIf epszz_temp > max Then
+                    End If
+                    If epszz_temp > max Then
                         max = epszz_temp
                         xmax_pt = xloc
                         ymax_pt = yloc
@@ -603,7 +605,8 @@ Public Class Batch__Loads
                                 minlong = sigzz_temp
                                 xminlong = xloc
                                 yminlong = yloc
-                            ElseIf sigzz_temp > maxlong Then
+                            End If
+                            If sigzz_temp > maxlong Then
                                 maxlong = sigzz_temp
                                 xmaxlong = xloc
                                 ymaxlong = yloc
@@ -614,7 +617,8 @@ Public Class Batch__Loads
                                 min = epszz_temp
                                 xmin_pt = xloc
                                 ymin_pt = yloc
-                            ElseIf epszz_temp > max Then
+                            End If
+                            If epszz_temp > max Then
                                 max = epszz_temp
                                 xmax_pt = xloc
                                 ymax_pt = yloc
@@ -689,7 +693,8 @@ Public Class Batch__Loads
                         minlong = sigzz_temp
                         xminlong = xloc
                         yminlong = yloc
-                    ElseIf sigzz_temp > maxlong Then
+                    End If
+                    If sigzz_temp > maxlong Then
                         maxlong = sigzz_temp
                         xmaxlong = xloc
                         ymaxlong = yloc
@@ -700,7 +705,8 @@ Public Class Batch__Loads
                         min = epszz_temp
                         xmin_pt = xloc
                         ymin_pt = yloc
-                    ElseIf epszz_temp > max Then
+                    End If
+                    If epszz_temp > max Then
                         max = epszz_temp
                         xmax_pt = xloc
                         ymax_pt = yloc

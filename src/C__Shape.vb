@@ -62,6 +62,7 @@ Public Class C__Shape
     ''' ok_Click after validation.
     ''' </summary>
     Private Sub C__Shape_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        restore_shape_for_editing()
         If editing_shape = True Then
             If Modify_Shapes.Created Then
                 Modify_Shapes.Show()

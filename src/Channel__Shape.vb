@@ -58,6 +58,7 @@ Public Class Channel__Shape
     End Sub
 
     Private Sub Channel__Shape_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        restore_shape_for_editing()
 
         ' When editing, control returns to Modify_Shapes if it still exists.
         If editing_shape Then

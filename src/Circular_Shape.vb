@@ -47,6 +47,7 @@ Public Class Circular_Shape
     ''' to the main form.
     ''' </summary>
     Private Sub Circular_Shape_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        restore_shape_for_editing()
         If editing_shape Then
             If Modify_Shapes.Created Then
                 Modify_Shapes.Show()

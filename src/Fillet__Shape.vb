@@ -72,6 +72,7 @@ Public Class Fillet__Shape
     End Sub
 
     Private Sub Fillet__Shape_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        restore_shape_for_editing()
         ' An edit returns to Modify_Shapes if it is still open; otherwise the main form is
         ' re-enabled.
         If editing_shape Then

@@ -72,6 +72,7 @@ Public Class Hat__Shape
     ''' than the modify list.
     ''' </summary>
     Private Sub Hat__Shape_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        restore_shape_for_editing()
 
         '-----cancelling the shape-----
         '---activate parent form---
@@ -211,6 +212,10 @@ Public Class Hat__Shape
         ElseIf Not (IsNumeric(shape_t2.Text) And Val(shape_t2.Text) > 0) Then
             MsgBox("t2 must be a number greater than 0.", MsgBoxStyle.Exclamation)
             shape_t2.Focus()
+            Exit Sub
+        ElseIf Not (IsNumeric(shape_t3.Text) And Val(shape_t3.Text) > 0) Then
+            MsgBox("t3 must be a number greater than 0.", MsgBoxStyle.Exclamation)
+            shape_t3.Focus()
             Exit Sub
 
             '------check length----

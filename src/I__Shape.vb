@@ -77,6 +77,7 @@ Public Class I__Shape
     ''' returns to Modify_Shapes if that form still exists.
     ''' </summary>
     Private Sub I__Shape_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        restore_shape_for_editing()
         'if you are editing a shape, turn the shape modification form back on
         If Global_Variables.editing_shape = True Then
             If Modify_Shapes.Created = True Then

@@ -69,8 +69,8 @@ Public Class Load__Shift
             load_shift_y.Focus()
             Exit Sub
         End If
-        shift_x = Val(load_shift_x.Text)
-        shift_y = Val(load_shift_y.Text)
+        shift_x = CDbl(load_shift_x.Text)
+        shift_y = CDbl(load_shift_y.Text)
 
         'Perform the shifting and fill boxes
         Dim vx, vy, mx, my, pz, mz As Double

@@ -166,23 +166,23 @@ Public Class Loading
         Dim M_y As Double
         Dim Mz As Double
 
-        Dim x_loc As Double = Val(load_app_x.Text)
-        Dim y_loc As Double = Val(load_app_y.Text)
+        Dim x_loc As Double = CDbl(load_app_x.Text)
+        Dim y_loc As Double = CDbl(load_app_y.Text)
 
         ' Moments are moved from the load point to the centroid using offsets from ybar and zbar.
         ' Example: Pz = 100 at y_loc - zbar = 2 adds 200 to Mx, and the same Pz at x_loc - ybar =
         ' 3 takes 300 off My.
-        Mx = Val(Mx_.Text) + Val(Pz_.Text) * (y_loc - zbar)
-        M_y = Val(My_.Text) - Val(Pz_.Text) * (x_loc - ybar)
+        Mx = CDbl(Mx_.Text) + CDbl(Pz_.Text) * (y_loc - zbar)
+        M_y = CDbl(My_.Text) - CDbl(Pz_.Text) * (x_loc - ybar)
         ' Shears only make a twisting moment about z. Vy acts on the x offset and Vx on the y
         ' offset, with opposite signs.
-        Mz = Val(Mz_.Text) + Val(Vy_.Text) * (x_loc - ybar) - Val(Vx_.Text) * (y_loc - zbar)
+        Mz = CDbl(Mz_.Text) + CDbl(Vy_.Text) * (x_loc - ybar) - CDbl(Vx_.Text) * (y_loc - zbar)
 
         ' Shears and axial force are stored as entered. Only the three moments are stored after
         ' the transfer to the centroid.
-        sect_loads(1) = Val(Vx_.Text)
-        sect_loads(2) = Val(Vy_.Text)
-        sect_loads(3) = Val(Pz_.Text)
+        sect_loads(1) = CDbl(Vx_.Text)
+        sect_loads(2) = CDbl(Vy_.Text)
+        sect_loads(3) = CDbl(Pz_.Text)
         sect_loads(4) = Mx
         sect_loads(5) = M_y
         sect_loads(6) = Mz

@@ -59,6 +59,7 @@ Public Class Polygon__Shape
     ''' editing flag is cleared so the next open starts as a new shape.
     ''' </summary>
     Private Sub Polygon__Shape_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        restore_shape_for_editing()
 
         If editing_shape Then
             If Modify_Shapes.Created Then

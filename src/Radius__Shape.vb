@@ -25,6 +25,7 @@ Public Class Radius__Shape
     End Sub
 
     Private Sub Radius__Shape_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        restore_shape_for_editing()
 
         ' When editing, control returns to Modify_Shapes if it is still open, otherwise to the
         ' main form.

@@ -452,6 +452,7 @@ Public Class Rectangular_Section
     End Sub
 
     Private Sub Rectangular_Section_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        restore_shape_for_editing()
         ' When editing, control returns to Modify_Shapes if it still exists, otherwise to the main
         ' form.
         If editing_shape Then

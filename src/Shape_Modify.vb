@@ -9,6 +9,11 @@ Imports System.Windows.Forms.DataVisualization.Charting
 ''' </summary>
 Module Shape_Modify
 
+    ' The section as it stood when an edit deleted its shape, kept until the shape's dialog closes.
+    Private kept_names, kept_colors, kept_types As String()
+    Private kept_min_x, kept_max_x As Double(), kept_props, kept_form_data As Double(,)
+    Private kept_num_shapes As Integer, kept_series, kept_fill As Series
+
     'REVERSES THE ORDER OF THE POINTS DEFINING A POLYGON SERIES.
     Sub reverse_points(ByVal shp As String)
         ' Reverses the point order of the chart series named shp in place. The mirror routines
@@ -1406,6 +1411,73 @@ Module Shape_Modify
         Return False
     End Function
 
+    ''' <summary>
+    ''' Called as a shape dialog closes. If an edit deleted its shape and no shape took its place,
+    ''' because the new geometry failed a check and the dialog was then closed, the section is put
+    ''' back as it stood before the edit. Either way the kept copy is dropped.
+    ''' </summary>
+    Sub restore_shape_for_editing()
+        Dim j As Integer
+        Dim shape_ymin, shape_ymax As Double
+
+        If kept_series IsNot Nothing AndAlso num_shapes < kept_num_shapes Then
+            Array.Copy(kept_names, shape_names, kept_names.Length)
+            Array.Copy(kept_colors, shape_colors, kept_colors.Length)
+            Array.Copy(kept_types, shape_types, kept_types.Length)
+            Array.Copy(kept_min_x, shape_min_x, kept_min_x.Length)
+            Array.Copy(kept_max_x, shape_max_x, kept_max_x.Length)
+            Array.Copy(kept_props, sect_props, kept_props.Length)
+            Array.Copy(kept_form_data, shape_form_data, kept_form_data.Length)
+            num_shapes = kept_num_shapes
+            MAD_Propz.Chart.Series.Add(kept_series)
+            MAD_Propz.Chart.Series.Add(kept_fill)
+
+            xmin = 1.0E+15
+            xmax = -1.0E+15
+            ymin = 1.0E+15
+            ymax = -1.0E+15
+            For j = 1 To num_shapes
+                shape_ymin = MAD_Propz.Chart.Series(shape_names(j)).Points.FindMinByValue.YValues(0)
+                shape_ymax = MAD_Propz.Chart.Series(shape_names(j)).Points.FindMaxByValue.YValues(0)
+                If shape_min_x(j) < xmin Then xmin = shape_min_x(j)
+                If shape_max_x(j) > xmax Then xmax = shape_max_x(j)
+                If shape_ymin < ymin Then ymin = shape_ymin
+                If shape_ymax > ymax Then ymax = shape_ymax
+            Next j
+
+            update_propz_tot()
+            center_chart()
+
+            If centroid_toggle = True Then
+                toggle_centroid()
+                toggle_centroid()
+            End If
+
+            If shape_centroids_toggle = True Then
+                toggle_shape_centroids()
+                toggle_shape_centroids()
+            End If
+
+            If principal_toggle = True Then
+                toggle_principal()
+                toggle_principal()
+            End If
+
+            If coord_sys_toggle = True Then
+                toggle_coord_sys()
+                toggle_coord_sys()
+            End If
+
+            If fill_toggle = True Then
+                clear_fill()
+                fill_shapes()
+            End If
+
+            MAD_Propz.Refresh()
+        End If
+        kept_series = Nothing
+    End Sub
+
     'DELETES A SHAPE WITHIN THE CHART WINDOW. 
     Sub delete_shape(ByVal shp As String)
         ' Removes one shape from the arrays and the chart, then rebuilds bounds, totals and
@@ -1417,6 +1489,21 @@ Module Shape_Modify
         For j = 1 To num_shapes
             If shape_names(j) = shp Then Exit For
         Next j
+
+        ' An edit deletes its shape before the new geometry is checked, so the section is kept
+        ' for restore_shape_for_editing.
+        If editing_shape And shp = shape_for_editing Then
+            kept_names = shape_names.Clone()
+            kept_colors = shape_colors.Clone()
+            kept_types = shape_types.Clone()
+            kept_min_x = shape_min_x.Clone()
+            kept_max_x = shape_max_x.Clone()
+            kept_props = sect_props.Clone()
+            kept_form_data = shape_form_data.Clone()
+            kept_num_shapes = num_shapes
+            kept_series = MAD_Propz.Chart.Series(shp)
+            kept_fill = MAD_Propz.Chart.Series(shp & "_fill")
+        End If
 
         ' A shape is removed by moving the last shape into the freed slot. With five shapes,
         ' deleting number 2 copies shape 5 into slot 2 and the count drops to 4. Shape numbers are

@@ -73,6 +73,7 @@ Public Class T__Shape
     ''' main form. editing_shape is cleared on every close.
     ''' </summary>
     Private Sub T__Shape_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        restore_shape_for_editing()
 
         'Show Modify_Shapes form or MAD_Propz form if not modifying shape.
         If editing_shape Then

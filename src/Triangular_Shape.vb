@@ -638,6 +638,7 @@ Public Class Triangular_Shape
     End Sub
 
     Private Sub Triangular_Shape_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        restore_shape_for_editing()
 
         ' When a shape is being edited, control returns to Modify_Shapes if it still exists, and
         ' to the main form otherwise.

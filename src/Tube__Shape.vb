@@ -53,6 +53,7 @@ Public Class Tube__Shape
     End Sub
 
     Private Sub Tube__Shape_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        restore_shape_for_editing()
 
         ' When editing, control goes back to Modify_Shapes if it still exists, otherwise to the
         ' main form.

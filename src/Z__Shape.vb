@@ -71,6 +71,7 @@ Public Class Z__Shape
     ''' form is re-enabled directly. The editing flag is always cleared here.
     ''' </summary>
     Private Sub Z__Shape_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        restore_shape_for_editing()
         If editing_shape Then
 
             If Modify_Shapes.Created Then

@@ -52,7 +52,8 @@ Public Class LoadsTests
         Assert.Equal("5.000e+0", Text(f, "sigzz_min_value"))
         Assert.Equal("5.000e+0", Text(f, "sigzz_max_value"))
         Assert.Equal("2.500e+1", Text(f, "epszz_max_value"))
-        Apply(f, "", "10000", "", "Section Centroid")
+        ' A thousands separator is read as part of the number.
+        Apply(f, "", "10,000", "", "Section Centroid")
         ' Mx*c/I = 10000*10/6666.7 = 15 MPa, tension at the top edge.
         Assert.Equal("-1.500e+1", Text(f, "sigzz_min_value"))
         Assert.Equal("1.500e+1", Text(f, "sigzz_max_value"))

@@ -125,7 +125,7 @@ Public Class ShapeManagementTests
     End Sub
 
     <Fact>
-    Public Sub Modify_edit_to_another_shapes_name_is_refused_and_keeps_the_shape()
+    Public Sub Modify_edit_refused_for_another_shapes_name_or_an_overlap_keeps_the_shape()
         Harness.Fresh()
         AddRect("R1", "0", "0", "10", "20")
         AddRect("R2", "20", "0", "10", "20")
@@ -137,6 +137,15 @@ Public Class ShapeManagementTests
         r.ok.PerformClick()
         Assert.Equal({"Please choose a unique name for this shape."}, Harness.Said)
         Assert.Equal({"R1", "R2"}, MAD_Propz.Global_Variables.shape_names.Skip(1).Take(MAD_Propz.Global_Variables.num_shapes).OrderBy(Function(n) n))
+        ' Moved onto R2, the edit is refused; cancelling then leaves R1 where it was.
+        r.shape_name.Text = "R1" : r.shape_x1.Text = "15"
+        r.ok.PerformClick()
+        Assert.Equal("Intersection detected with shape 'R2'. Please re-enter shape geometry.", Harness.Said.Last())
+        r.cancel.PerformClick()
+        Harness.Pump()
+        Assert.Equal({"R1", "R2"}, MAD_Propz.Global_Variables.shape_names.Skip(1).Take(MAD_Propz.Global_Variables.num_shapes).OrderBy(Function(n) n))
+        Assert.Equal({"4.000e+2", "1.500e+1"}, Props("Area_value", "xbar_value"))
+        Assert.Equal(0.0, Main.Chart.Series("R1").Points.Min(Function(p) p.XValue))
     End Sub
 
     <Fact>

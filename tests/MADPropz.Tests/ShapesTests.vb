@@ -193,7 +193,12 @@ Public Class ShapesTests
     <Fact>
     Public Sub Hat_with_crown_radius_turned_30_degrees_stays_symmetric()
         Dim m = Harness.Fresh()
-        Add(m.Hat_Shape, F.Hat__Shape, "shape_name=H1;color_list=black;shape_x1=0;shape_y1=0;shape_L1=3;shape_L2=10;shape_H=8;shape_t1=1;shape_t2=2;shape_t3=1;shape_r1=No Radius;shape_r2=1;theta=0;theta_global=30")
+        Add(m.Hat_Shape, F.Hat__Shape, "shape_name=H1;color_list=black;shape_x1=0;shape_y1=0;shape_L1=3;shape_L2=10;shape_H=8;shape_t1=1;shape_t2=2;shape_t3=;shape_r1=No Radius;shape_r2=1;theta=0;theta_global=30")
+        Assert.Equal("t3 must be a number greater than 0.", Harness.Said.Single())
+        Assert.Equal(0, num_shapes)
+        F.Hat__Shape.shape_t3.Text = "1"
+        F.Hat__Shape.ok.PerformClick()
+        Harness.Pump()
         ' Crown 10x2, walls 1x5, flanges 3x1 give A = 36; the crown corners (outer radius 3, inner 1)
         ' take 2 (1 - pi/4)(3^2 - 1^2) = 3.43. Symmetric about its own axis, so turned by 30 degrees
         ' its principal axes are at 30 degrees, for the section and the shape alike.
